@@ -1,0 +1,78 @@
+Imports System.Data.OleDb
+Imports C1.Win.C1FlexGrid
+Imports System.Environment
+
+Partial Public Class frmSmartSync
+    Inherits System.Windows.Forms.Form
+
+    Private Sub btnShowCaptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnShowCaptions.Click
+        On Error Resume Next
+
+        ' Keeps the two buttons opposite to each other. The grid is reloaded only after a database
+        ' file has been chosen.
+        btnShowNames.Checked = Not btnShowCaptions.Checked
+
+        If General.dataFilename.Trim = "" Then
+            Return
+        End If
+
+        LoadGINT(xFactor)
+
+    End Sub
+
+    Private Sub btnShowNames_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnShowNames.Click
+        On Error Resume Next
+        ' Mirrors btnShowCaptions_Click so that exactly one of the two modes stays checked.
+        btnShowCaptions.Checked = Not btnShowNames.Checked
+
+        If General.dataFilename.Trim = "" Then
+            Return
+        End If
+
+        LoadGINT(xFactor)
+
+    End Sub
+
+    Private Sub btnGallaRa_Click(ByVal sender As Object, ByVal e As EventArgs)
+        On Error Resume Next
+        Shell(strIDgBoreholes, AppWinStyle.MaximizedFocus)
+    End Sub
+
+    Private Sub btnImportGAEA_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnImportGAEA.Click
+
+        Try
+
+            Dim OpenFileDialog1 As New OpenFileDialog
+            With OpenFileDialog1
+                .Title = strBrowse4datF
+                .Filter = strGaeaWellFilter
+                .FileName = "" 'not important what it is - what is important is the Folder to start browsing from.
+                .FilterIndex = 1
+
+                Select Case .ShowDialog
+                    Case DialogResult.Cancel
+                        ' On Cancel, the current file and database type stay as they were.
+                        Return
+                End Select
+
+                ' Set before LoadGINT. The name and caption buttons reload only once this value is
+                ' non-empty.
+                General.dataFilename = .FileName
+
+                ' Filter entry 1 means a GAEA file. Any other filter entry is treated as Access.
+                If .FilterIndex = 1 Then
+                    General.DatabaseType = SmartSync.enDatabaseType.GAEA
+                Else
+                    General.DatabaseType = SmartSync.enDatabaseType.Access
+                End If
+
+                LoadGINT(xFactor)
+                LoadMySettings("")
+
+            End With
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+
+    End Sub
+End Class
