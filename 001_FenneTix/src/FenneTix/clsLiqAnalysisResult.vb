@@ -123,6 +123,8 @@ Public Class clsLiqAnalysisResult
         Public SPT_BaseValue As Single
         Public Vs As Single
         Public BPT As Single
+        Public MSF_IB As Single
+        Public MSF_Others As Single
     End Structure
 
     Public Structure stKsigma

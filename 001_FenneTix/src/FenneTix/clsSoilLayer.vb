@@ -13,10 +13,10 @@ Public Class clsSoilLayer
     ''' </summary>
     Public Shared Function getDefaultD50(ByVal st As enSoilType) As Single
         Select Case st
-            Case enSoilType.Sand : Return 0.2 / 100
+            Case enSoilType.Sand : Return 0.2
             Case enSoilType.Silt : Return 2 / 100
             Case enSoilType.Gravel : Return 2
-            Case enSoilType.Clay : Return 4
+            Case enSoilType.Clay : Return 0.2 / 100
         End Select
     End Function
 
