@@ -201,9 +201,11 @@ Public Class clsLiqCalculationParameters
 
                 crr(0) = CrrNCEER(N1cs) : k(0) = MsfIdriss(M) * r.Ksigma.NCEER1997
                 crr(1) = CrrBoulangerIdriss(N1csIB) : k(1) = Min(1.8, 6.9 * Exp(-M / 4) - 0.058) * kIB
+                ' Vancouver Task Force (2007): the Youd et al. (2001) curve with the Boulanger & Idriss Ksigma, at most 1
                 crr(2) = crr(0) : k(2) = MsfIdriss(M) * r.Ksigma.Vancouver2007
                 crr(3) = CrrCetinSeed(N1, fc, se, M, r.CSR, r.PL_CetinSeed2004) : k(3) = (M / 7.5) ^ (-29.53 / 13.32) * r.Ksigma.Cetin2004
                 crr(4) = FsChineseCode(N60, z, Min(gwt, z), amax) * r.CSR : k(4) = 1
+                ' Seed 1993: the Seed et al. (1985) curve (as fitted in Youd et al. 2001) with the Seed & Idriss (1982) MSF table
                 crr(5) = crr(0) : k(5) = Interpolate(M, {5.25, 6, 6.75, 7.5, 8.5}, {1.5, 1.32, 1.13, 1, 0.89}) * r.Ksigma.NCEER1997
                 Dim N1jp As Double = 170 * N60 / (se + 70)   ' N1 = 1.7 N / (sigma' + 0.7), sigma' in kgf/cm2
                 crr(6) = CrrJapanBridgeCode(N1jp, fc) : k(6) = MsfIdriss(M)
