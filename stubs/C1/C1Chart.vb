@@ -333,7 +333,7 @@ Namespace C1.Win.C1Chart
             MyBase.OnPaint(e)
             Dim g = e.Graphics
             If UseAntiAliasedGraphics Then g.SmoothingMode = SmoothingMode.AntiAlias
-            If Style.BackColor <> Color.Empty Then g.Clear(Style.BackColor)
+            If Style.BackColor.A > 0 Then g.FillRectangle(New SolidBrush(Style.BackColor), ClientRectangle)
             Dim f = Font, fh = f.GetHeight(g), ca = ChartArea, inv = ca.Inverted
             Dim hAx = If(inv, ca.AxisY, ca.AxisX), vAx = If(inv, ca.AxisX, ca.AxisY)
             Dim r As New RectangleF(ca.Margins.Left, ca.Margins.Top, Width - ca.Margins.Left - ca.Margins.Right - 1, Height - ca.Margins.Top - ca.Margins.Bottom - 1)
@@ -343,31 +343,22 @@ Namespace C1.Win.C1Chart
             End If
             Dim items = Series().ToList()
             If Legend.Visible AndAlso items.Count > 0 Then
-                If Legend.Compass = CompassEnum.South OrElse Legend.Compass = CompassEnum.North Then
-                    Dim x = r.X + 4, y = If(Legend.Compass = CompassEnum.South, r.Bottom - fh, r.Y)
-                    For Each s In items
-                        g.DrawLine(New Pen(s.LineStyle.Color, 2), x, y + fh / 2, x + 14, y + fh / 2)
-                        g.DrawString(s.Label, f, Brushes.Black, x + 16, y)
-                        x += 24 + g.MeasureString(s.Label, f).Width
-                    Next
-                    r.Height -= fh + 4
-                    If Legend.Compass = CompassEnum.North Then r.Y += fh + 4
-                Else
-                    Dim lw = 20 + items.Max(Function(s) g.MeasureString(s.Label, f).Width), y = r.Y + 4
-                    Dim x = If(Legend.Compass = CompassEnum.East, r.Right - lw, r.X)
-                    For Each s In items
-                        g.DrawLine(New Pen(s.LineStyle.Color, 2), x, y + fh / 2, x + 14, y + fh / 2)
-                        g.DrawString(s.Label, f, Brushes.Black, x + 16, y)
-                        y += fh + 2
-                    Next
-                    r.Width -= lw + 4
-                    If Legend.Compass = CompassEnum.West Then r.X += lw + 4
-                End If
+                Dim lc = Legend.Compass, horiz = lc = CompassEnum.South OrElse lc = CompassEnum.North
+                Dim lw = 20 + items.Max(Function(s) g.MeasureString(s.Label, f).Width)
+                Dim x = If(lc = CompassEnum.East, r.Right - lw, r.X + 4), y = If(lc = CompassEnum.South, r.Bottom - fh, r.Y + 4)
+                For Each s In items
+                    g.DrawLine(New Pen(s.LineStyle.Color, 2), x, y + fh / 2, x + 14, y + fh / 2)
+                    g.DrawString(s.Label, f, Brushes.Black, x + 16, y)
+                    If horiz Then x += 24 + g.MeasureString(s.Label, f).Width Else y += fh + 2
+                Next
+                If horiz Then r.Height -= fh + 4 Else r.Width -= lw + 4
+                If lc = CompassEnum.North Then r.Y += fh + 4
+                If lc = CompassEnum.West Then r.X += lw + 4
             End If
             ' Room for the numbers and titles of both axes.
             Dim top = hAx.Compass = CompassEnum.North, right = vAx.Compass = CompassEnum.East
             Dim hs As Double, vs As Double, hr = Range(hAx, hs), vr = Range(vAx, vs)
-            Dim numW = Math.Max(g.MeasureString(vr.Item1.ToString("G5"), f).Width, g.MeasureString(vr.Item2.ToString("G5"), f).Width) + 4
+            Dim numW = {vr.Item1, vr.Item2, vr.Item1 + vs}.Max(Function(v) g.MeasureString(Math.Round(v, 10).ToString("G5"), f).Width) + 4
             Dim vTitle = If(vAx.Text <> "", fh + 2, 0), hTitle = If(hAx.Text <> "", fh + 2, 0)
             Dim p As New RectangleF(r.X + If(right, 4, numW + vTitle), r.Y + If(top, fh + hTitle + 2, 6), 0, 0)
             p.Width = r.Right - p.X - If(right, numW + vTitle, 8)
@@ -376,7 +367,7 @@ Namespace C1.Win.C1Chart
             Dim px = Function(v As Double) CSng(If(hAx.Reversed, p.Right - (v - hr.Item1) / (hr.Item2 - hr.Item1) * p.Width, p.X + (v - hr.Item1) / (hr.Item2 - hr.Item1) * p.Width))
             Dim py = Function(v As Double) CSng(If(vAx.Reversed, p.Y + (v - vr.Item1) / (vr.Item2 - vr.Item1) * p.Height, p.Bottom - (v - vr.Item1) / (vr.Item2 - vr.Item1) * p.Height))
             Dim pt = Function(x As Double, y As Double) If(inv, New PointF(px(y), py(x)), New PointF(px(x), py(y)))
-            If ca.PlotArea.BackColor <> Color.Empty AndAlso ca.PlotArea.BackColor <> Color.Transparent Then g.FillRectangle(New SolidBrush(ca.PlotArea.BackColor), p)
+            If ca.PlotArea.BackColor.A > 0 Then g.FillRectangle(New SolidBrush(ca.PlotArea.BackColor), p)
             Dim clip = g.Clip
             g.SetClip(p)
             For Each z In ca.PlotArea.AlarmZones.Where(Function(a) a.Visible)

@@ -96,9 +96,7 @@ Namespace C1.Win.C1FlexGrid
     End Structure
 
     Partial Public Class Row
-        Friend g As C1FlexGrid
-        Friend Data As Object() = {}
-        Private _height As Integer = -1
+        Friend g As C1FlexGrid, Data As Object() = {}, H As Integer = -1
         Public AllowMerging As Boolean
         Friend Sub New(grid As C1FlexGrid)
             g = grid
@@ -135,22 +133,13 @@ Namespace C1.Win.C1FlexGrid
         End Property
         Public Property Height As Integer
             Get
-                Return If(_height > 0, _height, g.Rows.DefaultSize)
+                Return If(H > 0, H, g.Rows.DefaultSize)
             End Get
             Set(value As Integer)
-                _height = value : g.SyncView()
+                H = value : g.SyncView()
             End Set
         End Property
-        Friend ReadOnly Property HeightSet As Integer
-            Get
-                Return _height
-            End Get
-        End Property
-        Public Property Selected As Boolean
-            Get
-                Dim i = Index
-                Return i < g.ViewRows.Count AndAlso g.ViewRows(i).Cells.Cast(Of DataGridViewCell).Any(Function(c) c.Selected)
-            End Get
+        Public WriteOnly Property Selected As Boolean
             Set(value As Boolean)
                 Dim i = Index
                 If i >= g.ViewRows.Count Then Return
@@ -163,11 +152,9 @@ Namespace C1.Win.C1FlexGrid
     End Class
 
     Partial Public Class Column
-        Friend g As C1FlexGrid
-        Private _name As String = "", _caption As String = "", _format As String
-        Private _width As Integer = -1, _visible As Boolean = True, _edit As Boolean = True, _type As Type
-        Private _align As TextAlignEnum, _alignFixed As TextAlignEnum
-        Public AllowMerging As Boolean
+        Friend g As C1FlexGrid, Cap As String = "", W As Integer = -1, Vis As Boolean = True
+        Public Name As String = "", DataType As Type, Format As String, AllowMerging As Boolean, AllowEditing As Boolean = True
+        Public TextAlign As TextAlignEnum, TextAlignFixed As TextAlignEnum
         Friend Sub New(grid As C1FlexGrid)
             g = grid
         End Sub
@@ -176,98 +163,36 @@ Namespace C1.Win.C1FlexGrid
                 Return g.ColList.IndexOf(Me)
             End Get
         End Property
-        Public Property Name As String
-            Get
-                Return _name
-            End Get
-            Set(value As String)
-                _name = If(value, "")
-            End Set
-        End Property
         ' The caption is the text of the first fixed row, as in the grid it stands in for.
         Public Property Caption As String
             Get
-                If g.Rows.Fixed > 0 AndAlso g.RowList.Count > 0 Then
-                    Dim v = g.RowList(0).GetValue(Index)
-                    Return If(v Is Nothing, "", v.ToString())
-                End If
-                Return _caption
+                If g.Rows.Fixed > 0 AndAlso g.RowList.Count > 0 Then Return CStr(g.RowList(0).GetValue(Index))
+                Return Cap
             End Get
             Set(value As String)
-                _caption = value
+                Cap = value
                 If g.Rows.Fixed > 0 AndAlso g.RowList.Count > 0 Then g.SetData(0, Index, value)
             End Set
         End Property
-        Friend ReadOnly Property StoredCaption As String
-            Get
-                Return _caption
-            End Get
-        End Property
         Public Property Width As Integer
             Get
-                Return If(_width > 0, _width, 75)
+                Return If(W > 0, W, 75)
             End Get
             Set(value As Integer)
-                _width = value : g.SyncView()
+                W = value : g.SyncView()
             End Set
-        End Property
-        Friend ReadOnly Property WidthSet As Integer
-            Get
-                Return _width
-            End Get
         End Property
         Public Property Visible As Boolean
             Get
-                Return _visible
+                Return Vis
             End Get
             Set(value As Boolean)
-                _visible = value : g.SyncView()
-            End Set
-        End Property
-        Public Property AllowEditing As Boolean
-            Get
-                Return _edit
-            End Get
-            Set(value As Boolean)
-                _edit = value : g.SyncView()
-            End Set
-        End Property
-        Public Property DataType As Type
-            Get
-                Return _type
-            End Get
-            Set(value As Type)
-                _type = value
-            End Set
-        End Property
-        Public Property Format As String
-            Get
-                Return _format
-            End Get
-            Set(value As String)
-                _format = value : g.SyncView()
-            End Set
-        End Property
-        Public Property TextAlign As TextAlignEnum
-            Get
-                Return _align
-            End Get
-            Set(value As TextAlignEnum)
-                _align = value : g.SyncView()
-            End Set
-        End Property
-        Public Property TextAlignFixed As TextAlignEnum
-            Get
-                Return _alignFixed
-            End Get
-            Set(value As TextAlignEnum)
-                _alignFixed = value : g.SyncView()
+                Vis = value : g.SyncView()
             End Set
         End Property
     End Class
 
     Partial Public Class RowCollection
-        Implements IEnumerable
         Private g As C1FlexGrid, _fixed As Integer = 1, _size As Integer = 20
         Friend Sub New(grid As C1FlexGrid)
             g = grid
@@ -320,13 +245,9 @@ Namespace C1.Win.C1FlexGrid
             Next
             g.SyncView()
         End Sub
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return g.RowList.GetEnumerator()
-        End Function
     End Class
 
     Partial Public Class ColumnCollection
-        Implements IEnumerable
         Private g As C1FlexGrid, _fixed As Integer = 1
         Friend Sub New(grid As C1FlexGrid)
             g = grid
@@ -374,9 +295,6 @@ Namespace C1.Win.C1FlexGrid
             Me.Count += count
             Return g.ColList(g.ColList.Count - 1)
         End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return g.ColList.GetEnumerator()
-        End Function
     End Class
 
     Partial Public Class C1FlexGrid
@@ -386,17 +304,17 @@ Namespace C1.Win.C1FlexGrid
         Friend ReadOnly RowList As New List(Of Row), ColList As New List(Of Column)
         Private _rows As RowCollection, _cols As ColumnCollection, _template As Row
         Private _init As Boolean, _busy As Boolean, _edited As Boolean, _row As Integer = -1, _col As Integer = -1
-        Private _selMode As SelectionModeEnum, _editing As Boolean = True, _colInfo As String
+        Private _selMode As SelectionModeEnum, _colInfo As String
 
         Public Event AfterEdit As EventHandler(Of RowColEventArgs)
         Public Event CellChanged As EventHandler(Of RowColEventArgs)
 
+        Public AllowEditing As Boolean = True, ExtendLastCol As Boolean
         Public AllowDelete As Boolean, AllowResizing As AllowResizingEnum, AllowSorting As AllowSortingEnum
         Public AllowMerging As AllowMergingEnum, AutoClipboard As Boolean, AutoResize As Boolean
         Public ScrollOptions As ScrollFlags, ShowCellLabels As Boolean, ShowSortPosition As ShowSortPositionEnum
         Public VisualStyle As VisualStyle, StyleInfo As String
         Public Shadows BorderStyle As Util.BaseControls.BorderStyleEnum
-        Private _extend As Boolean
 
         Public Sub New()
             _rows = New RowCollection(Me) : _cols = New ColumnCollection(Me)
@@ -449,23 +367,7 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public Property AllowEditing As Boolean
-            Get
-                Return _editing
-            End Get
-            Set(value As Boolean)
-                _editing = value : SyncView()
-            End Set
-        End Property
 
-        Public Property ExtendLastCol As Boolean
-            Get
-                Return _extend
-            End Get
-            Set(value As Boolean)
-                _extend = value : SyncView()
-            End Set
-        End Property
 
         Public Shadows Property SelectionMode As SelectionModeEnum
             Get
@@ -502,7 +404,7 @@ Namespace C1.Win.C1FlexGrid
                         Dim v = kv.Substring(k + 1).Trim()
                         If v.Length >= 2 AndAlso v.StartsWith("""") AndAlso v.EndsWith("""") Then v = v.Substring(1, v.Length - 2)
                         Select Case kv.Substring(0, k).Trim()
-                            Case "Name" : c.Name = v
+                            Case "Name" : c.Name = If(v, "")
                             Case "Caption" : c.Caption = v
                             Case "Width" : c.Width = CInt(Val(v))
                             Case "Visible" : c.Visible = CBool(v)
@@ -535,7 +437,7 @@ Namespace C1.Win.C1FlexGrid
             End While
             If wasEmpty AndAlso n > 0 AndAlso Rows.Fixed > 0 Then
                 For Each c In ColList
-                    If c.StoredCaption <> "" Then RowList(0).SetValue(c.Index, c.StoredCaption)
+                    If c.Cap <> "" Then RowList(0).SetValue(c.Index, c.Cap)
                 Next
             End If
             If _template IsNot Nothing Then RowList.Add(_template)
@@ -565,14 +467,15 @@ Namespace C1.Win.C1FlexGrid
             Return v.ToString()
         End Function
 
+        ' Values are converted to the column's DataType unless coerceType is False.
         Public Function SetData(row As Integer, col As Integer, value As Object) As Boolean
-            RowList(row).SetValue(col, value)
+            Return SetData(row, col, value, True)
+        End Function
+        Public Function SetData(row As Integer, col As Integer, value As Object, coerceType As Boolean) As Boolean
+            RowList(row).SetValue(col, If(coerceType, Coerce(col, value), value))
             If Not _busy AndAlso row < MyBase.RowCount AndAlso col < ColumnCount Then InvalidateCell(col, row)
             RaiseEvent CellChanged(Me, New RowColEventArgs(row, col))
             Return True
-        End Function
-        Public Function SetData(row As Integer, col As Integer, value As Object, coerceType As Boolean) As Boolean
-            Return SetData(row, col, If(coerceType, Coerce(col, value), value))
         End Function
         Public Function SetData(row As Integer, colKey As String, value As Object) As Boolean
             Return SetData(row, Cols(colKey).Index, value)
@@ -663,7 +566,7 @@ Namespace C1.Win.C1FlexGrid
                     Dim r = If(IsNumeric(x) AndAlso IsNumeric(y), CDbl(x).CompareTo(CDbl(y)), String.Compare(x.ToString(), y.ToString(), StringComparison.CurrentCultureIgnoreCase))
                     Return If((flags And SortFlags.Descending) <> 0, -r, r)
                 End Function
-            part = part.Select(Function(r, i) New KeyValuePair(Of Row, Integer)(r, i)).OrderBy(Function(p) p.Key, Comparer(Of Row).Create(cmp)).ThenBy(Function(p) p.Value).Select(Function(p) p.Key).ToList()
+            part = part.OrderBy(Function(r) r, Comparer(Of Row).Create(cmp)).ToList()
             RowList.RemoveRange(f, n) : RowList.InsertRange(f, part)
             SyncView()
         End Sub
@@ -736,41 +639,53 @@ Namespace C1.Win.C1FlexGrid
                 If ColumnCount <> nc Then ColumnCount = nc
                 If MyBase.RowCount <> nr Then MyBase.RowCount = nr
                 RowTemplate.Height = Rows.DefaultSize
-                MyBase.ReadOnly = Not _editing
-                Dim lastVisible = ColList.FindLastIndex(Function(c) c.Visible)
                 For c = 0 To nc - 1
                     Dim m = ColList(c), v = Columns(c), fx = c < Cols.Fixed
                     v.SortMode = DataGridViewColumnSortMode.NotSortable
-                    v.Visible = m.Visible
-                    v.AutoSizeMode = If(_extend AndAlso c = lastVisible, DataGridViewAutoSizeColumnMode.Fill, DataGridViewAutoSizeColumnMode.NotSet)
-                    v.Width = m.Width
-                    v.Frozen = fx
-                    v.ReadOnly = fx OrElse Not m.AllowEditing
-                    v.DefaultCellStyle.Format = m.Format
-                    v.DefaultCellStyle.Alignment = Align(If(fx, m.TextAlignFixed, m.TextAlign))
-                    v.DefaultCellStyle.BackColor = If(fx, SystemColors.Control, Color.Empty)
+                    v.Visible = m.Visible : v.Width = m.Width : v.Frozen = fx
                 Next
                 For r = 0 To nr - 1
                     Dim m = RowList(r), fx = r < Rows.Fixed
-                    If fx OrElse m.HeightSet > 0 OrElse ViewRows(r).Height <> Rows.DefaultSize Then
+                    If fx OrElse m.H > 0 OrElse ViewRows(r).Height <> Rows.DefaultSize Then
                         Dim v = ViewRows(r)
-                        v.Height = m.Height
-                        v.Frozen = fx
-                        v.ReadOnly = fx
-                        v.DefaultCellStyle.BackColor = If(fx, SystemColors.Control, Color.Empty)
-                        v.DefaultCellStyle.Alignment = If(fx, DataGridViewContentAlignment.MiddleCenter, DataGridViewContentAlignment.NotSet)
+                        v.Height = m.Height : v.Frozen = fx
                         v.DefaultCellStyle.WrapMode = If(fx, DataGridViewTriState.True, DataGridViewTriState.NotSet)
                     End If
                 Next
+                FillLastCol()
+                If CurrentCell Is Nothing OrElse CurrentCell.RowIndex < Rows.Fixed OrElse CurrentCell.ColumnIndex < Cols.Fixed Then MoveTo(Rows.Fixed, Cols.Fixed)
             Finally
                 _busy = False
             End Try
             Invalidate()
         End Sub
 
-        Private Shared Function Align(a As TextAlignEnum) As DataGridViewContentAlignment
-            Return If(a = TextAlignEnum.CenterCenter, DataGridViewContentAlignment.MiddleCenter, DataGridViewContentAlignment.NotSet)
-        End Function
+        ' ExtendLastCol: the last visible column takes up the width that the others leave.
+        Private Sub FillLastCol()
+            Dim last = ColList.FindLastIndex(Function(c) c.Visible)
+            If Not ExtendLastCol OrElse last < 0 OrElse last >= ColumnCount Then Return
+            Dim rest = ClientSize.Width - 2 - ColList.Where(Function(c, i) c.Visible AndAlso i <> last).Sum(Function(c) c.Width)
+            If Controls.OfType(Of VScrollBar).Any(Function(b) b.Visible) Then rest -= SystemInformation.VerticalScrollBarWidth
+            Columns(last).Width = Math.Max(ColList(last).Width, rest)
+        End Sub
+
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            If Not _busy Then FillLastCol()
+        End Sub
+
+        ' Fixed cells look like headers; Format and TextAlign apply to the shown text.
+        Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
+            MyBase.OnCellFormatting(e)
+            If e.RowIndex < 0 OrElse e.RowIndex >= RowList.Count OrElse e.ColumnIndex >= ColList.Count Then Return
+            Dim c = ColList(e.ColumnIndex), fr = e.RowIndex < Rows.Fixed, fx = fr OrElse e.ColumnIndex < Cols.Fixed
+            If fx Then
+                e.CellStyle.BackColor = SystemColors.Control : e.CellStyle.SelectionBackColor = SystemColors.Control
+                e.CellStyle.SelectionForeColor = SystemColors.ControlText
+            End If
+            If fr OrElse If(fx, c.TextAlignFixed, c.TextAlign) = TextAlignEnum.CenterCenter Then e.CellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            e.Value = DisplayText(e.RowIndex, e.ColumnIndex) : e.FormattingApplied = True
+        End Sub
 
         Protected Overrides Sub OnCellValueNeeded(e As DataGridViewCellValueEventArgs)
             If e.RowIndex < RowList.Count AndAlso e.ColumnIndex < ColList.Count Then e.Value = RowList(e.RowIndex).GetValue(e.ColumnIndex)
@@ -787,8 +702,14 @@ Namespace C1.Win.C1FlexGrid
                 _template = New Row(Me) : RowList.Add(_template)
                 BeginInvoke(New MethodInvoker(AddressOf SyncView))
             End If
-            SetData(e.RowIndex, e.ColumnIndex, v, True)
+            SetData(e.RowIndex, e.ColumnIndex, v)
             _edited = True
+        End Sub
+
+        ' Fixed cells, and cells that AllowEditing (grid or column) refuses, open no editor.
+        Protected Overrides Sub OnCellBeginEdit(e As DataGridViewCellCancelEventArgs)
+            If Not AllowEditing OrElse e.RowIndex < Rows.Fixed OrElse e.ColumnIndex < Cols.Fixed OrElse Not ColList(e.ColumnIndex).AllowEditing Then e.Cancel = True
+            MyBase.OnCellBeginEdit(e)
         End Sub
 
         Protected Overrides Sub OnCellEndEdit(e As DataGridViewCellEventArgs)
