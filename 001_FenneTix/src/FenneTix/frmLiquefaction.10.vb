@@ -68,7 +68,7 @@ Partial Public Class frmLiquefaction
         intGWTBorderPen.Brush = Brushes.LightBlue
         ' intX is never assigned, so the profile starts at the left edge (x = 0).
         graph.FillRectangle(intHatchBrush, New Rectangle(intX, intGraphStartyAt + Val(Me.txtGWT.Text) * intScale, intLayerWidth, (intTotalDepth - Val(Me.txtGWT.Text)) * intScale))
-        graph.DrawLine(intGWTBorderPen, intX, intGraphStartyAt + Val(Me.txtGWT.Text) * intScale, intLayerWidth, intGraphStartyAt + Val(Me.txtGWT.Text) * intScale)
+        graph.DrawLine(intGWTBorderPen, intX, CSng(intGraphStartyAt + Val(Me.txtGWT.Text) * intScale), intLayerWidth, CSng(intGraphStartyAt + Val(Me.txtGWT.Text) * intScale))
 
         For i = 1 To Me.dgSoil.Rows.Count - 2
             If Not Me.dgSoil.Rows(i).Item(0) Is Nothing Then
@@ -115,7 +115,7 @@ Partial Public Class frmLiquefaction
         End If
 
 
-        graph.DrawImage(IMGSoniclogo, intX + intLayerWidth / 2 - 18.0, intGraphStartyAt - 41, 43, 43)
+        graph.DrawImage(IMGSoniclogo, intX + intLayerWidth / 2 - 18.0!, intGraphStartyAt - 41, 43, 43)
         ' Two adjacent 1 px lines form a 2 px ground surface line.
         graph.DrawLine(Pens.Green, intX, intGraphStartyAt, intLayerWidth, intGraphStartyAt)
         graph.DrawLine(Pens.Green, intX, intGraphStartyAt + 1, intLayerWidth, intGraphStartyAt + 1)

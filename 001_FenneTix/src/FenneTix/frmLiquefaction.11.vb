@@ -16,7 +16,7 @@ Partial Public Class frmLiquefaction
     Private mvarSuspendScreenUpdate As Boolean
 
     ' the current-working liquefaction assessment object
-    Private thisLiquefactionAssessment As Liquefaction
+    Private thisLiquefactionAssessment As New Liquefaction
 
 #End Region
 

@@ -130,9 +130,9 @@ Partial Public Class frmLiquefaction
                 If d = SmartSync.enDatabaseType.LogPlot Then
                     ' The requested depth unit follows the form's unit system, so imported depths
                     ' arrive in the units already shown.
-                    .Import_LogPLot7(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meter, SmartSync.enDepthUnits.Foot))
+                    .Import_LogPLot7(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 Else
-                    .Import_SmartSync(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meter, SmartSync.enDepthUnits.Foot), "", False, d)
+                    .Import_SmartSync(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
                 End If
                 ' If the user does not confirm, the project and grids are left untouched.
                 If .blnConfirmed = True Then
@@ -188,7 +188,7 @@ Partial Public Class frmLiquefaction
         ImportSmartsync(SmartSync.enDatabaseType.GAEA)
     End Sub
     Private Sub btnImportGeoSystem_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles btnImportGeoSystem.Click, mnuImportGeoSystem.Click
-        ImportSmartsync(SmartSync.enDatabaseType.GeoSystem)
+        ImportSmartsync(SmartSync.enDatabaseType.GeoSystems)
     End Sub
     Private Sub btnImportAccess_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles btnImportAccess.Click, mnuImportAccess.Click
         ImportSmartsync(SmartSync.enDatabaseType.Access)

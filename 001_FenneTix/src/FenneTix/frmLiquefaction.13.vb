@@ -5,7 +5,11 @@ Namespace FenneTix
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
-    Private myLiq As clsLiq
+    Private ReadOnly Property myLiq As Liquefaction
+        Get
+            Return thisLiquefactionAssessment
+        End Get
+    End Property
     Private MyVisualStyler As SkinSoft.VisualStyler.VisualStyler
 
 

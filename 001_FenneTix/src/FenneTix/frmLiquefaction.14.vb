@@ -6,7 +6,11 @@ Namespace FenneTix
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
-    Dim LiqSSProv As New WpyZ2EQx0cascJl4r6.RyaZWNp7wyEc4Yp9Ev
+    Private ReadOnly Property LiqSSProv As clsLiqCalculationParameters
+        Get
+            Return m_LiqParams
+        End Get
+    End Property
 
     Public Sub New()
         InitializeComponent()
@@ -170,9 +174,9 @@ Partial Public Class frmLiquefaction
             With vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV
 
                 Dim tmp As String = ""
-                If LiqSSProv.o1KGpEnsdq = "" Then
+                If LiqSSProv.SeismicInfo.Custom_CSR = "" Then
                 Else
-                    tmp = LiqSSProv.o1KGpEnsdq.Replace(",", ",")
+                    tmp = LiqSSProv.SeismicInfo.Custom_CSR.Replace(",", ",")
                 End If
 
                 If Not vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV.EditSeismicInfo(.SeismicInfo.IsGentlySloped, .SeismicInfo.Slope, .SeismicInfo.H, .SeismicInfo.L, .SeismicInfo.M, .SeismicInfo.PGA, _
@@ -183,10 +187,10 @@ Partial Public Class frmLiquefaction
                                           vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.sGn5fIOryb = 1) Then Exit Sub
 
                 ' LiqSSProv keeps the edited settings for this form after the dialog closes.
-                LiqSSProv.BmAGzjpKP6 = vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV.SeismicInfo
+                LiqSSProv.SeismicInfo = vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV.SeismicInfo
                 ' Cleared first so that each edit replaces the custom points instead of appending
                 ' to them.
-                LiqSSProv.stUX4HX7un.Clear()
+                LiqSSProv.UserCSRList.Clear()
 
                 Dim csr_arr As String = .SeismicInfo.Custom_CSR
 
@@ -199,7 +203,7 @@ Partial Public Class frmLiquefaction
                         ' A segment without a comma or with a non-numeric part throws. The Catch
                         ' reports it, points added before it stay in the list, and no
                         ' recalculation is offered.
-                        LiqSSProv.stUX4HX7un.Add(New WpyZ2EQx0cascJl4r6.RyaZWNp7wyEc4Yp9Ev.X1DHpJR1GiwtvJc4Y9(CSng(csr_arr.Split("|")(i).ToString.Split(",")(0)), CSng(csr_arr.Split("|")(i).ToString.Split(",")(1))))
+                        LiqSSProv.UserCSRList.Add(New clsLiqCalculationParameters.stUserCSR(CSng(csr_arr.Split("|")(i).ToString.Split(",")(0)), CSng(csr_arr.Split("|")(i).ToString.Split(",")(1))))
 
                     End If
                 Next i

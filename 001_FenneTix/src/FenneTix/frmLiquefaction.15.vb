@@ -2,13 +2,13 @@ Imports Microsoft.Win32
 Imports System.Runtime.InteropServices
 
 Namespace FenneTix
-<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
 #Region "Captured Windows"
 
 #Region "CaptureWindow"
+#If False Then ' declared in frmLiquefaction.vb
     ''' <summary>
     ''' BitBlt copies a block of pixels from the source DC at nXSrc,nYSrc to the destination DC at
     ''' nXDest,nYDest. Sizes are device pixels, and dwRop is the raster operation that combines
@@ -30,6 +30,7 @@ Partial Public Class frmLiquefaction
     Public Shared Function GetWindowDC( _
     ByVal hwnd As IntPtr) As System.IntPtr
     End Function
+#End If
 #End Region
 
 #End Region
@@ -41,10 +42,13 @@ Partial Public Class frmLiquefaction
     ''' </summary>
     Private licenseValid As Boolean
     ''' <summary>
-    ''' This field holds Nothing until it is assigned, so any member call on it must come after that
-    ''' assignment.
+    ''' The calculation object of the form, the one the calculation reads.
     ''' </summary>
-    Private license As WpyZ2EQx0cascJl4r6.RyaZWNp7wyEc4Yp9Ev
+    Private ReadOnly Property license As clsLiqCalculationParameters
+        Get
+            Return m_LiqParams
+        End Get
+    End Property
     ''' <summary>
     ''' This field also stays Nothing until assigned, so skin calls made before then have no styler
     ''' to act on.

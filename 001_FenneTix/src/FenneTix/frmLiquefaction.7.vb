@@ -2,6 +2,7 @@ Namespace FenneTix
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
+#If False Then ' chart set-up of another version, on an analysis type no file holds; called by nothing (README)
     Private bLiq As JaldetiaSoilPlus.LiquefactionAnalysis
 
     Private Sub frmResults(ByVal sCRRTitle As String)
@@ -138,6 +139,7 @@ Partial Public Class frmLiquefaction
         Application.DoEvents()
 
     End Sub
+#End If
 
     Private Sub AddAlarmZone(ByVal oChart As C1.Win.C1Chart.C1Chart, ByVal c As Color, ByVal nMin As Single, ByVal nMax As Single)
         Dim zone1 As New C1.Win.C1Chart.AlarmZone

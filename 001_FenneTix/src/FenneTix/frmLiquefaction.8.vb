@@ -8,7 +8,11 @@ Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
     Private pbStopUpdateSPTChart As Boolean
-    Private pcProj As LiqProject
+    Private ReadOnly Property pcProj As Liquefaction
+        Get
+            Return thisLiquefactionAssessment
+        End Get
+    End Property
 
     ''' <summary>
     ''' Fills the grid from a delimited text file, asking for the file when no name is given. Any
@@ -109,7 +113,7 @@ Partial Public Class frmLiquefaction
 
     End Sub
 
-    Private Sub frmLiquefaction_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub frmLiquefaction_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim answer As Int16
 
         ' The viewer version closes without asking to save.
@@ -165,7 +169,7 @@ Partial Public Class frmLiquefaction
 
 #End Region
 
-    Private Sub frmLiquefaction_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmLiquefaction_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         SaveSetting("FenneTix", "StartingDirectory", "Dir", Application.ExecutablePath)
         gbLoadDefaults = True
@@ -264,7 +268,7 @@ Partial Public Class frmLiquefaction
             tabMain.SelectedIndex = 0
         Else
             MostRecentFilesList.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
-            pcProj.Boreholes.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
+            pcProj.UserProjectInfo.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
 
             lblTrial.ForeColor = Color.DarkBlue
 

@@ -180,7 +180,7 @@ Partial Public Class frmLiquefaction
         End With
     End Sub
 
-    Private Sub frmLiquefaction_HelpButtonClicked(ByVal d As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmLiquefaction_HelpButtonClicked(ByVal d As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.HelpButtonClicked
         If tabMain.SelectedIndex = 0 Then
             OpenFile(Me, r.GetString(20494))
         Else

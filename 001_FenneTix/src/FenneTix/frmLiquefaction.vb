@@ -42,11 +42,6 @@ Partial Public Class frmLiquefaction
     ''' </summary>
     Private isLoaded As Boolean
     ''' <summary>
-    ''' Holds Nothing until a model is assigned, so any use before then must check for Nothing
-    ''' first.
-    ''' </summary>
-    Private siteData As SiteModel
-    ''' <summary>
     ''' The form designer expects a container with exactly this name and type.
     ''' </summary>
     Private components As System.ComponentModel.IContainer

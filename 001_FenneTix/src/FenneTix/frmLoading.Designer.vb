@@ -1,8 +1,8 @@
 Namespace FenneTix
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmLoading
     Inherits System.Windows.Forms.Form
 
+#If False Then
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -13,10 +13,12 @@ Partial Class frmLoading
         End If
         MyBase.Dispose(disposing)
     End Sub
+#End If
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+#If False Then ' frmLoading.2.Designer.vb builds the window (README)
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -191,6 +193,7 @@ Partial Class frmLoading
         Me.PerformLayout()
 
     End Sub
+#End If
 
     Friend WithEvents chLoading As C1.Win.C1Chart.C1Chart
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -2,7 +2,8 @@ Imports DalroVo.InstructRevProc
 Imports Analysis.SiteModel
 
 Namespace FenneTix
-Public Class frmLoading
+Partial Public Class frmLoading
+#If False Then ' another version of the dialog, on a load-request type no file holds; frmLoading.2.vb is the one in use (README)
     Friend _loadRequest As StatusReport
     Public blnConfirmed As Boolean
 
@@ -84,5 +85,6 @@ OnErr:
     Private Sub lnkHelp_Click(sender As Object, e As EventArgs)
 
     End Sub
+#End If
 End Class
 End Namespace

@@ -1,8 +1,8 @@
 Namespace FenneTix
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmOptions
     Inherits System.Windows.Forms.Form
 
+#If False Then
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -14,10 +14,12 @@ Partial Class frmOptions
             MyBase.Dispose(disposing)
         End Try
     End Sub
+#End If
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+#If False Then ' frmOptions.2.designer.vb builds the window (README)
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -664,6 +666,7 @@ Me.GroupBox3.ResumeLayout(False)
 Me.ResumeLayout(False)
 
     End Sub
+#End If
     Friend WithEvents tabMain As System.Windows.Forms.TabControl
     Friend WithEvents tabRanges As System.Windows.Forms.TabPage
     Friend WithEvents Label1 As System.Windows.Forms.Label

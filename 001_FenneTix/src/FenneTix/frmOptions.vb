@@ -1,7 +1,8 @@
 Imports System.Windows.Forms.Form
 Imports System.Drawing.Font
 Namespace FenneTix
-Public Class frmOptions
+Partial Public Class frmOptions
+#If False Then ' the My.Settings version of the dialog; frmOptions.2.vb, which the main window reads, is the one in use (README)
 
     Public blnShowSeismicInfo As Boolean
 
@@ -241,5 +242,6 @@ Public Class frmOptions
 
 #End Region
 
+#End If
 End Class
 End Namespace

@@ -4,6 +4,7 @@ Option Explicit On
 
 Namespace My
 
+#If False Then ' Settings.2.Designer.vb holds the MySettings class (README)
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "15.9.0.0"), _
      Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Partial Friend NotInheritable Class MySettings
@@ -43,6 +44,7 @@ Namespace My
             End Get
         End Property
     End Class
+#End If
 End Namespace
 
 Namespace SettingsAccess

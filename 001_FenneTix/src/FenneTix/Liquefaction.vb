@@ -1,0 +1,159 @@
+Imports System.IO
+Imports System.Xml.Serialization
+
+Namespace FenneTix
+Public Enum LiquefactionDataType
+    SPT
+    CPT
+    VS
+End Enum
+
+''' <summary>
+''' The project document of the main window: project information, the input tables as text, the
+''' correction and method settings. It is written to and read from an XML project file.
+''' </summary>
+Public Class Liquefaction
+    Public Enum enuBDTMethod
+        NCEER = 1
+    End Enum
+
+    Public Enum enuThinLayerMethod
+        Boulanger2014 = 1
+    End Enum
+
+    Public Class stCorrections
+        Public ApplyCorrections As Boolean = True
+        Public ER As Single = 60
+        Public Cn As Integer = 2, CB As Integer = 1, CS As Integer = 1
+    End Class
+
+    Public Class stSoilProfile
+        Public GWT As WaterLevelReading
+    End Class
+
+    Public Class stBDT
+        Public BDTMethod As Integer = enuBDTMethod.NCEER
+        Public ApplyDepthCorrection As Boolean = True
+        Public DepthCorrectionMethod As Integer = 3
+    End Class
+
+    Public Class stCPTParameters
+        Public ThinLayerMethod As Integer = enuThinLayerMethod.Boulanger2014
+    End Class
+
+    Public Class stCRRcurves
+        Public deterministicCurve_NCEER1997, deterministicCurve_Youd2001, deterministicCurve_Idriss2003, deterministicCurve_Moss2006, deterministicCurve_Kayen2010 As Boolean
+        Public deterministicCurve_Cetin2004, empiricalCurve_Seed1983, empiricalCurve_Vs_1996, probabilisticCurve_Moss2006, probabilisticCurve_Boulanger2012 As Boolean
+    End Class
+
+    Public Class stUnitWeight
+        Public DoInterpolation As Boolean
+        Public GradeBgFrom, GradeBgTo As Single
+    End Class
+
+    Public Class stProgressLoadData
+        Public IsProgressValid As Boolean
+        Public currentValue, maxValue As Integer
+        Public lastProgressMsg As String = ""
+    End Class
+
+    Public UserProjectInfo As New JaldetiaTools.Project(False)
+    Public Boreholes As String = ""
+    Public FieldTests As String = ""
+    Public ProjectFilename As String = ""
+    Public Corrections As New stCorrections
+    Public SoilProfile As New stSoilProfile
+    Public DataType As LiquefactionDataType = LiquefactionDataType.SPT
+    Public BDT As New stBDT
+    Public ThinLayerMethod As Integer = enuThinLayerMethod.Boulanger2014
+    Public CPTParameters As New stCPTParameters
+    Public CRRcurves As New stCRRcurves With {.deterministicCurve_NCEER1997 = True, .deterministicCurve_Youd2001 = True, .deterministicCurve_Idriss2003 = True,
+        .deterministicCurve_Moss2006 = True, .deterministicCurve_Kayen2010 = True, .deterministicCurve_Cetin2004 = True, .empiricalCurve_Seed1983 = True,
+        .empiricalCurve_Vs_1996 = True, .probabilisticCurve_Moss2006 = True, .probabilisticCurve_Boulanger2012 = True}
+    Public UnitWeight As New stUnitWeight
+    Public ProgressLoadData As New stProgressLoadData
+
+    ''' <summary>
+    ''' The project information of the loading data (frmLoading): the document's project information.
+    ''' </summary>
+    <XmlIgnore> Public Property myProject As JaldetiaTools.Project
+        Get
+            Return UserProjectInfo
+        End Get
+        Set(ByVal value As JaldetiaTools.Project)
+            UserProjectInfo = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Writes the project file, asking for its name when it has none; False when nothing was written.
+    ''' </summary>
+    Public Function Save() As Boolean
+        If ProjectFilename = "" Then
+            Using d As New SaveFileDialog With {.Filter = "Project (*" & EXT_LIQ & ")|*" & EXT_LIQ, .DefaultExt = EXT_LIQ}
+                If d.ShowDialog() <> DialogResult.OK Then Return False
+                ProjectFilename = d.FileName
+            End Using
+        End If
+        Using w As New StreamWriter(ProjectFilename)
+            Call New XmlSerializer(GetType(Liquefaction)).Serialize(w, Me)
+        End Using
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Reads a project file into this document, asking for it when no name is given.
+    ''' </summary>
+    Public Function LoadFromFile(ByVal fileName As String) As Boolean
+        If fileName = "" Then
+            Using d As New OpenFileDialog With {.Filter = "Project (*" & EXT_LIQ & ")|*" & EXT_LIQ}
+                If d.ShowDialog() <> DialogResult.OK Then Return False
+                fileName = d.FileName
+            End Using
+        End If
+        If Not File.Exists(fileName) Then Return False
+        Dim loaded As Liquefaction
+        Using r As New StreamReader(fileName)
+            loaded = New XmlSerializer(GetType(Liquefaction)).Deserialize(r)
+        End Using
+        For Each f As Reflection.FieldInfo In GetType(Liquefaction).GetFields()
+            f.SetValue(Me, f.GetValue(loaded))
+        Next
+        ProjectFilename = fileName
+        Return True
+    End Function
+
+    Public Function LoadProjectFile(ByVal fileName As String) As Boolean
+        Return LoadFromFile(fileName)
+    End Function
+End Class
+
+''' <summary>
+''' The input of the accelerated-loading dialog: shielding thickness, irradiation time and the
+''' half-life of the activity.
+''' </summary>
+Friend Class Cls_Loading
+    Public sngShield, sngAcTime, sngDisAhr As Single
+
+    ''' <summary>
+    ''' Attenuation of the dose per inch of shielding.
+    ''' </summary>
+    Private Const ShieldAttenuation As Single = 0.5
+
+    ''' <summary>
+    ''' The load that gives this dose once the activity has decayed over the irradiation time and the
+    ''' shielding has attenuated it.
+    ''' </summary>
+    Public Function Give_Load_by_Dose(ByVal dose As Single) As Single
+        Dim decay As Double = IIf(sngDisAhr > 0, 2 ^ (sngAcTime / sngDisAhr), 1)
+        Return dose * decay * Math.Exp(ShieldAttenuation * sngShield)
+    End Function
+End Class
+
+Partial Public Class frmLoading
+    ''' <summary>
+    ''' The project whose loading data the dialog shows; the main window hands it in and takes it back.
+    ''' </summary>
+    Public myProject As JaldetiaTools.Project
+End Class
+End Namespace
