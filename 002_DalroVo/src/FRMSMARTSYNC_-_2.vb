@@ -1,7 +1,7 @@
 Partial Public Class frmSmartSync
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Errors are ignored so that empty combos at startup do not stop the saved settings from
         ' loading.
         On Error Resume Next
@@ -205,6 +205,20 @@ Partial Public Class frmSmartSync
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
+    End Sub
+
+    Private Sub cmbCoordinatesTable_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoordinatesTable.SelectedIndexChanged
+        ' Index 0 is "<Not in Project Table>": no coordinate fields then.
+        If cmbCoordinatesTable.SelectedIndex = 0 Then
+            cmbX.Items.Clear()
+            cmbY.Items.Clear()
+            cmbZ.Items.Clear()
+        Else
+            FillFieldsListCombo(cmbCoordinatesTable.Text, cmbX)
+            FillFieldsListCombo(cmbCoordinatesTable.Text, cmbY)
+            FillFieldsListCombo(cmbCoordinatesTable.Text, cmbZ)
+        End If
+        RefreshCoordinates()
     End Sub
 
     Private Sub cmbSoilLayers_Table_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSoilLayers_Table.SelectedIndexChanged

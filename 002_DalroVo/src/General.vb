@@ -150,6 +150,7 @@ Module General
         Dim strListOfMWsWithCoordinates As New List(Of String)
 
         rdr = cmd.ExecuteReader
+        If rdr Is Nothing Then Return strListOfMWsWithCoordinates
         While rdr.Read
             ' Null values become "" and duplicates are kept, in the order the provider returns
             ' them.

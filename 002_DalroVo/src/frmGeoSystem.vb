@@ -60,8 +60,8 @@ Public Class frmGeoSystem
             Dim objPDT As Object
             objPDT = objGINT.OpenProject(strGPJ, strPath, 0, 0, False)
 
-            'set to meter
-            If objPDT.FEET <> 0 Then cmbDepthUnit.SelectedIndex = 0 Else cmbDepthUnit.SelectedIndex = 4
+            'set to feet (4) or meter (0)
+            If objPDT.FEET <> 0 Then cmbDepthUnit.SelectedIndex = 4 Else cmbDepthUnit.SelectedIndex = 0
 
             lstBoreholes.Items.Clear()
             Try

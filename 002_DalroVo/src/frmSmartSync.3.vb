@@ -305,8 +305,7 @@ Partial Public Class frmSmartSync
                 Else
                     DatabaseType = enDatabaseType.Access
                 End If
-                ' Passes whether a conversion factor has already been computed by an import.
-                LoadGINT(Not xFactor = 0)
+                LoadGINT(MetricOutputUnits)
                 ' Runs after LoadGINT because the checked lists only restore entries that are
                 ' already in their items.
                 LoadMySettings()
@@ -367,7 +366,7 @@ Partial Public Class frmSmartSync
     ''' Updates the Soil Layers whenever the Soil Layer information is changed. Updates the current Coordinates
     ''' </summary>
     Private Sub cmbSoilLayers_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSoilLayers_To.SelectedIndexChanged, cmbSoilLayers_From.SelectedIndexChanged, _
-        cmbSoilLayers_Symbol.SelectedIndexChanged
+        cmbSoilLayers_Symbol.SelectedIndexChanged, cmbX.SelectedIndexChanged, cmbY.SelectedIndexChanged, cmbZ.SelectedIndexChanged, lstBoreholes.SelectedIndexChanged
         ' Any failure leaves the previous soil layers and coordinates in place.
         On Error Resume Next
         RefreshSoilLayers()
@@ -395,5 +394,82 @@ Partial Public Class frmSmartSync
         SoilLayers = General.getSoilLayers(lstBoreholes.Text, cmbBorehole_Title.Text, cmbSoilLayers_Table.Text, cmbSoilLayers_From.Text, cmbSoilLayers_To.Text, _
                             cmbSoilLayers_Symbol.Text, xFactor)
     End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        blnConfirmed = False
+        Me.Close()
+    End Sub
+
+    Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
+        On Error Resume Next
+        Help.ShowHelp(Me, Application.StartupPath & "\SmartSync.chm")
+    End Sub
+
+    ''' <summary>
+    ''' Updates the SPT preview whenever the borehole or the test information is changed
+    ''' </summary>
+    Private Sub RefreshSPT(sender As Object, e As EventArgs) Handles lstBoreholes.SelectedIndexChanged, cmbTest_Depth.SelectedIndexChanged, _
+        lstBlows.SelectedIndexChanged, lstPenetrations.SelectedIndexChanged, chkRefusalBlows.CheckedChanged, chkRefusalPenetration.CheckedChanged, btnT_Refresh.Click
+        txtRefusalBlows.Enabled = chkRefusalBlows.Checked
+        txtRefusalPenetration.Enabled = chkRefusalPenetration.Checked
+        CalculateAllSPT(False)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the SPT tests of the selected borehole into SPT (depths times xFactor) and shows them in dgTests.
+    ''' The checked blow fields are the increments in their order; their penetrations come from the checked
+    ''' penetration fields, or from the same field after the separator. N is the sum of the last two
+    ''' increments. A refusal (an increment reaching the refusal blows, or a penetration under the refusal
+    ''' penetration) counts the refusal blows, and is left out when chkRemoveRefusals is checked.
+    ''' </summary>
+    ''' <param name="blnRemoveEmpty">True leaves out the depths with no blows</param>
+    Private Sub CalculateAllSPT(ByVal blnRemoveEmpty As Boolean)
+        SPT = New List(Of stData_SPT)()
+        dgTests.Rows.Count = 1
+        dgTests.SetData(0, 1, "N")
+        Dim nBlows As Integer = lstBlows.CheckedItems.Count
+        Dim strFields As String = getSelectedItemsAsString(lstBlows)
+        If rbSeparate.Checked Then strFields &= "|" & getSelectedItemsAsString(lstPenetrations)
+        Dim Depths As List(Of Single) = getAllDepth_Tests(lstBoreholes.Text, cmbTest_Table.Text, cmbTest_Depth.Text, cmbBorehole_Title.Text)
+        If Depths Is Nothing Or nBlows = 0 Then Exit Sub
+
+        For Each Z As Single In Depths
+            Dim Values As List(Of String) = getAllSPTblows_AtDepth(cmbTest_Table.Text, cmbTest_Depth.Text, Z, strFields, lstBoreholes.Text, cmbBorehole_Title.Text)
+            If Values Is Nothing OrElse Values.Count < nBlows Then Continue For
+            Dim Blows As New List(Of Single)
+            Dim Penetration As Single = 0
+            Dim Refusal As Boolean = False
+            For i As Integer = 0 To nBlows - 1
+                Dim strBlow As String = Values(i)
+                Dim strPenetration As String = ""
+                If rbSame.Checked Then
+                    strBlow = Split(Values(i), txtSameField_Separator.Text)(0)
+                    If Values(i).Contains(txtSameField_Separator.Text) Then strPenetration = Split(Values(i), txtSameField_Separator.Text)(1)
+                ElseIf nBlows + i < Values.Count Then
+                    strPenetration = Values(nBlows + i)
+                End If
+                If strBlow.Trim <> "" Then Blows.Add(Val(strBlow))
+                Penetration += Val(strPenetration)
+                If chkRefusalBlows.Checked And strBlow.Trim <> "" And Val(strBlow) >= Val(txtRefusalBlows.Text) Then Refusal = True
+            Next
+            If chkRefusalPenetration.Checked And Penetration > 0 And Penetration < Val(txtRefusalPenetration.Text) Then Refusal = True
+
+            If blnRemoveEmpty And Blows.Count = 0 Then Continue For
+            If Refusal And chkRemoveRefusals.Checked Then Continue For
+            Dim N As Single = If(Refusal, Val(txtRefusalBlows.Text), Blows.Skip(Math.Max(0, Blows.Count - 2)).Sum())
+
+            SPT.Add(New stData_SPT With {.Depth = Z * xFactor, .N60 = N})
+            dgTests.Rows.Add()
+            dgTests.Rows(dgTests.Rows.Count - 1).Item(0) = Z
+            dgTests.Rows(dgTests.Rows.Count - 1).Item(1) = N
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The checked items in list order, separated by "|"
+    ''' </summary>
+    Private Function getSelectedItemsAsString(ByVal lst As CheckedListBox) As String
+        Return String.Join("|", lst.CheckedItems.Cast(Of Object)())
+    End Function
 
 End Class

@@ -16,7 +16,7 @@ Partial Public Class frmSmartSync
             Return
         End If
 
-        LoadGINT(xFactor)
+        LoadGINT(MetricOutputUnits)
 
     End Sub
 
@@ -29,7 +29,7 @@ Partial Public Class frmSmartSync
             Return
         End If
 
-        LoadGINT(xFactor)
+        LoadGINT(MetricOutputUnits)
 
     End Sub
 
@@ -66,7 +66,7 @@ Partial Public Class frmSmartSync
                     General.DatabaseType = SmartSync.enDatabaseType.Access
                 End If
 
-                LoadGINT(xFactor)
+                LoadGINT(MetricOutputUnits)
                 LoadMySettings("")
 
             End With
@@ -74,5 +74,64 @@ Partial Public Class frmSmartSync
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
+    End Sub
+
+    Private Sub btnT_Access_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnT_Access.Click
+        Try
+            Dim OpenFileDialog1 As New OpenFileDialog
+            With OpenFileDialog1
+                .Title = strBrowse4datF
+                .Filter = "MS Access Database (*.mdb;*.accdb)|*.mdb;*.accdb"
+                .FileName = ""
+                If .ShowDialog = DialogResult.Cancel Then Return
+
+                General.dataFilename = .FileName
+                General.DatabaseType = SmartSync.enDatabaseType.Access
+                LoadGINT(MetricOutputUnits)
+                LoadMySettings("")
+            End With
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Saves the SPT preview as an Excel sheet, as comma-separated text or as a picture
+    ''' </summary>
+    Private Sub btnT_Save_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnT_SaveExcel.Click, btnT_SaveText.Click, btnT_SaveImage.Click
+        Try
+            Dim SaveFileDialog1 As New SaveFileDialog
+            With SaveFileDialog1
+                .Title = CType(sender, ToolStripItem).Text
+                If sender Is btnT_SaveExcel Then
+                    .Filter = "Excel Files (*.xls)|*.xls"
+                ElseIf sender Is btnT_SaveText Then
+                    .Filter = "Text Files (*.csv)|*.csv"
+                Else
+                    .Filter = "PNG Images (*.png)|*.png"
+                End If
+                If .ShowDialog = DialogResult.Cancel Then Return
+
+                If sender Is btnT_SaveExcel Then
+                    dgTests.SaveExcel(.FileName, "SPT", FileFlags.IncludeFixedCells)
+                ElseIf sender Is btnT_SaveText Then
+                    dgTests.SaveGrid(.FileName, FileFormatEnum.TextComma, FileFlags.IncludeFixedCells)
+                Else
+                    Dim bmp As New Bitmap(dgTests.Width, dgTests.Height)
+                    dgTests.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                    bmp.Save(.FileName, System.Drawing.Imaging.ImageFormat.Png)
+                End If
+            End With
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub btnT_Print_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnT_Print.Click
+        Try
+            dgTests.PrintGrid(Me.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
     End Sub
 End Class
