@@ -7,11 +7,11 @@ Public Class DalroVoTests
     ' A project in feet: two boreholes with groundwater, coordinates, layers and SPT blows (3 increments).
     Private Const ProjectSql As String =
         "create table PROJECT (PROJECT_NAME text, FEET integer); insert into PROJECT values ('Levee Study', 1);" &
-        "create table POINT (POINTID text, GWT real); insert into POINT values ('B-1', 10), ('B-2', 6);" &
-        "create table COORDS (POINTID text, X real, Y real, Z real); insert into COORDS values ('B-1', 1000, 2000, 50), ('B-2', 1100, 2100, 51);" &
-        "create table LITHOLOGY (POINTID text, DEPTH real, BOTTOM real, LITH_CODE text);" &
+        "create table POINT (POINTID text, GWT double); insert into POINT values ('B-1', 10), ('B-2', 6);" &
+        "create table COORDS (POINTID text, X double, Y double, Z double); insert into COORDS values ('B-1', 1000, 2000, 50), ('B-2', 1100, 2100, 51);" &
+        "create table LITHOLOGY (POINTID text, DEPTH double, BOTTOM double, LITH_CODE text);" &
         "insert into LITHOLOGY values ('B-1', 0, 10, 'CL'), ('B-1', 10, 25, 'SP'), ('B-2', 0, 20, 'ML');" &
-        "create table SAMPLE (POINTID text, DEPTH real, BLOW1 real, BLOW2 real, BLOW3 real, N60 real, SCAR_DNSTY text);" &
+        "create table SAMPLE (POINTID text, DEPTH double, BLOW1 double, BLOW2 double, BLOW3 double, N60 double, SCAR_DNSTY text);" &
         "insert into SAMPLE values ('B-1', 15, 6, 8, 9, 17, 'dense'), ('B-1', 5, 3, 4, 5, 9, 'loose'), ('B-2', 12, 2, 2, 3, 5, 'loose'), ('B-2', 4, 1, 1, 2, 3, 'soft');"
 
     Private Shared Function MakeProject() As String

@@ -409,7 +409,8 @@ Partial Public Class frmSmartSync
     ''' Updates the SPT preview whenever the borehole or the test information is changed
     ''' </summary>
     Private Sub RefreshSPT(sender As Object, e As EventArgs) Handles lstBoreholes.SelectedIndexChanged, cmbTest_Depth.SelectedIndexChanged, _
-        lstBlows.SelectedIndexChanged, lstPenetrations.SelectedIndexChanged, chkRefusalBlows.CheckedChanged, chkRefusalPenetration.CheckedChanged, btnT_Refresh.Click
+        lstBlows.SelectedIndexChanged, lstPenetrations.SelectedIndexChanged, chkRefusalBlows.CheckedChanged, chkRefusalPenetration.CheckedChanged, btnT_Refresh.Click, _
+        lblPreviewSPT.LinkClicked
         txtRefusalBlows.Enabled = chkRefusalBlows.Checked
         txtRefusalPenetration.Enabled = chkRefusalPenetration.Checked
         CalculateAllSPT(False)
