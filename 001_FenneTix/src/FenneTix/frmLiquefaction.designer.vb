@@ -986,7 +986,7 @@ Partial Class frmLiquefaction
         Me.GroupBox1.Controls.Add(Me.btnClear1)
         Me.GroupBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.GroupBox1.Location = New System.Drawing.Point(212, 6)
-        Me.GroupBox1.Size = New System.Drawing.Size(430, 460)
+        Me.GroupBox1.Size = New System.Drawing.Size(430, 500)
         Me.GroupBox1.Text = "Soil Layers"
         '
         'dgSoil
@@ -1021,26 +1021,27 @@ Partial Class frmLiquefaction
         Me.dgSoil.Rows.Fixed = 1
         Me.dgSoil.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgSoil.Location = New System.Drawing.Point(6, 19)
-        Me.dgSoil.Size = New System.Drawing.Size(418, 402)
+        Me.dgSoil.Size = New System.Drawing.Size(418, 442)
+        Me.dgSoil.ExtendLastCol = True
         '
         'btnImportSoil
         '
         Me.btnImportSoil.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnImportSoil.Location = New System.Drawing.Point(6, 427)
+        Me.btnImportSoil.Location = New System.Drawing.Point(6, 467)
         Me.btnImportSoil.Size = New System.Drawing.Size(100, 25)
         Me.btnImportSoil.Text = "Import Soil..."
         '
         'btnDelRowSoil
         '
         Me.btnDelRowSoil.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnDelRowSoil.Location = New System.Drawing.Point(112, 427)
+        Me.btnDelRowSoil.Location = New System.Drawing.Point(112, 467)
         Me.btnDelRowSoil.Size = New System.Drawing.Size(100, 25)
         Me.btnDelRowSoil.Text = "Delete Row"
         '
         'btnClear1
         '
         Me.btnClear1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnClear1.Location = New System.Drawing.Point(218, 427)
+        Me.btnClear1.Location = New System.Drawing.Point(218, 467)
         Me.btnClear1.Size = New System.Drawing.Size(75, 25)
         Me.btnClear1.Text = "Clear"
         '
@@ -1056,7 +1057,7 @@ Partial Class frmLiquefaction
         Me.GroupBox3.Controls.Add(Me.btnClear2)
         Me.GroupBox3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.GroupBox3.Location = New System.Drawing.Point(648, 6)
-        Me.GroupBox3.Size = New System.Drawing.Size(236, 460)
+        Me.GroupBox3.Size = New System.Drawing.Size(236, 500)
         Me.GroupBox3.Text = "Field Tests"
         '
         'dgFieldTest
@@ -1075,26 +1076,27 @@ Partial Class frmLiquefaction
         Me.dgFieldTest.Rows.Fixed = 1
         Me.dgFieldTest.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgFieldTest.Location = New System.Drawing.Point(6, 42)
-        Me.dgFieldTest.Size = New System.Drawing.Size(224, 379)
+        Me.dgFieldTest.Size = New System.Drawing.Size(224, 419)
+        Me.dgFieldTest.ExtendLastCol = True
         '
         'btnImportSPT
         '
         Me.btnImportSPT.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnImportSPT.Location = New System.Drawing.Point(6, 427)
+        Me.btnImportSPT.Location = New System.Drawing.Point(6, 467)
         Me.btnImportSPT.Size = New System.Drawing.Size(80, 25)
         Me.btnImportSPT.Text = "Import SPT..."
         '
         'btnDelRowSPT
         '
         Me.btnDelRowSPT.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnDelRowSPT.Location = New System.Drawing.Point(89, 427)
+        Me.btnDelRowSPT.Location = New System.Drawing.Point(89, 467)
         Me.btnDelRowSPT.Size = New System.Drawing.Size(80, 25)
         Me.btnDelRowSPT.Text = "Delete Row"
         '
         'btnClear2
         '
         Me.btnClear2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.btnClear2.Location = New System.Drawing.Point(172, 427)
+        Me.btnClear2.Location = New System.Drawing.Point(172, 467)
         Me.btnClear2.Size = New System.Drawing.Size(58, 25)
         Me.btnClear2.Text = "Clear"
         '
@@ -1138,8 +1140,8 @@ Partial Class frmLiquefaction
         Me.GroupBox4.Controls.Add(Me.Label39)
         Me.GroupBox4.Controls.Add(Me.Label37)
         Me.GroupBox4.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.GroupBox4.Location = New System.Drawing.Point(212, 472)
-        Me.GroupBox4.Size = New System.Drawing.Size(672, 150)
+        Me.GroupBox4.Location = New System.Drawing.Point(212, 512)
+        Me.GroupBox4.Size = New System.Drawing.Size(672, 110)
         Me.GroupBox4.Text = "Analysis"
         '
         'chkGWT
@@ -1990,6 +1992,16 @@ Partial Class frmLiquefaction
         Me.chCompare.ChartGroups(0).ChartData.SeriesList.AddNewSeries()
         Me.chCompare.ChartGroups(0).ChartData.SeriesList.AddNewSeries()
         Me.chCompare.ChartGroups(0).ChartData.SeriesList.AddNewSeries()
+        Me.chCompare.ChartGroups(0).ChartData(0).X(0) = 0
+        Me.chCompare.ChartGroups(0).ChartData(0).Y(0) = 1
+        Me.chCompare.ChartGroups(0).ChartData(1).X(0) = 0
+        Me.chCompare.ChartGroups(0).ChartData(1).Y(0) = 2
+        Me.chCompare.ChartGroups(0).ChartData(2).X(0) = 0
+        Me.chCompare.ChartGroups(0).ChartData(2).Y(0) = 3
+        Me.chCompare.ChartGroups(0).ChartData(3).X(0) = 0
+        Me.chCompare.ChartGroups(0).ChartData(3).Y(0) = 4
+        Me.chCompare.ChartGroups(0).ChartData(4).X(0) = 0
+        Me.chCompare.ChartGroups(0).ChartData(4).Y(0) = 5
         '
         'Label17
         '
