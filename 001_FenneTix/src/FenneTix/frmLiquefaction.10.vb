@@ -78,11 +78,11 @@ Partial Public Class frmLiquefaction
                     ' An unrecognised soil code leaves intColor unchanged, so that layer is drawn
                     ' in the previous layer's colour.
                     Select Case (Me.dgSoil.Rows(i).Item(1)).ToString.ToLower
-                        Case "s"
+                        Case "s", "sand"
                             intColor = Color.FromArgb(100, Color.Yellow)
-                        Case "c"
+                        Case "c", "clay"
                             intColor = Color.FromArgb(100, Color.Orange)
-                        Case "si"
+                        Case "si", "silt"
                             intColor = Color.FromArgb(100, Color.Green)
                         Case "cl"
                             intColor = Color.FromArgb(100, Color.DarkBlue)
@@ -226,9 +226,9 @@ Partial Public Class frmLiquefaction
         ' description is blank or missing.
         If e.Col = 1 Then
             If Not dgSoil.Rows(e.Row).Item(CSL_SOIL_Description) Is Nothing Then
-                If dgSoil.Rows(e.Row).Item(CSL_SOIL_Description).ToString = "" Then dgSoil.Rows(e.Row).Item(CSL_SOIL_Description) = DescribeSoil(dgSoil.Rows(e.Row).Item(CSL_SOIL_FC).ToString)
+                If dgSoil.Rows(e.Row).Item(CSL_SOIL_Description).ToString = "" Then dgSoil.Rows(e.Row).Item(CSL_SOIL_Description) = DescribeSoil(CStr(dgSoil.Rows(e.Row).Item(CSL_SOIL_FC)))
             Else
-                dgSoil.SetData(e.Row, 4, DescribeSoil(dgSoil.Rows(e.Row).Item(CSL_SOIL_FC).ToString), True)
+                dgSoil.SetData(e.Row, CSL_SOIL_Description, DescribeSoil(CStr(dgSoil.Rows(e.Row).Item(CSL_SOIL_FC))), True)
             End If
 
         ElseIf e.Col = 3 Then

@@ -59,8 +59,8 @@ Partial Public Class frmLiquefaction
             chkGWT.Text = chkGWT.Text.Replace("m", "ft")
             dgFieldTest(0, 0) = "Depth (Ft)"
             dgSoil(0, 0) = "Depth (Ft)"
-            dgSoil(0, "TotalUnitWeight") = "Total Unit Weight (lb/ft3)"
-            dgSoil(0, 2) = "Soil Type"
+            dgSoil(0, StringTable.GetText(15236)) = "Total Unit Weight (lb/ft3)"
+            dgSoil(0, 1) = "Soil Type"
             lblGIfrom.Text = lblGIfrom.Text.Replace("m", "ft")
             lblGIto.Text = lblGIto.Text.Replace("m", "ft")
             dgCRR(0, "Depth") = "Depth (Ft)"
@@ -74,8 +74,8 @@ Partial Public Class frmLiquefaction
             chkGWT.Text = chkGWT.Text.Replace("ft", "m")
             dgFieldTest(0, 0) = "Depth (m)"
             dgSoil(0, 0) = "Depth (m)"
-            dgSoil(0, "TotalUnitWeight") = "Total Unit Weight (kN/m3)"
-            dgSoil(0, 2) = "Soil Type"
+            dgSoil(0, StringTable.GetText(15236)) = "Total Unit Weight (kN/m3)"
+            dgSoil(0, 1) = "Soil Type"
             lblGIfrom.Text = lblGIfrom.Text.Replace("ft", "m")
             lblGIto.Text = lblGIto.Text.Replace("ft", "m")
             dgCRR(0, "Depth") = "Depth (m)"
@@ -106,15 +106,15 @@ Partial Public Class frmLiquefaction
         If e.Col = 1 Then 'Soil Type
             ' Matches on the displayed text in lower case. Types other than these four leave D50
             ' unchanged.
-            Select Case dgSoil.GetDataDisplay(e.Row, "Type").ToLower
+            Select Case dgSoil.GetDataDisplay(e.Row, StringTable.GetText(15244)).ToLower
                 Case "clay"
-                    dgSoil.Rows(e.Row)("D50") = clsSoilLayer.getDefaultD50(enSoilType.Clay)
+                    dgSoil.Rows(e.Row)(StringTable.GetText(15312)) = clsSoilLayer.getDefaultD50(enSoilType.Clay)
                 Case "silt"
-                    dgSoil.Rows(e.Row)("D50") = clsSoilLayer.getDefaultD50(enSoilType.Silt)
+                    dgSoil.Rows(e.Row)(StringTable.GetText(15312)) = clsSoilLayer.getDefaultD50(enSoilType.Silt)
                 Case "sand"
-                    dgSoil.Rows(e.Row)("D50") = clsSoilLayer.getDefaultD50(enSoilType.Sand)
+                    dgSoil.Rows(e.Row)(StringTable.GetText(15312)) = clsSoilLayer.getDefaultD50(enSoilType.Sand)
                 Case "gravel"
-                    dgSoil.Rows(e.Row)("D50") = clsSoilLayer.getDefaultD50(enSoilType.Gravel)
+                    dgSoil.Rows(e.Row)(StringTable.GetText(15312)) = clsSoilLayer.getDefaultD50(enSoilType.Gravel)
             End Select
         End If
     End Sub
