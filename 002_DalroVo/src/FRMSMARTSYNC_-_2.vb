@@ -209,7 +209,7 @@ Partial Public Class frmSmartSync
 
     Private Sub cmbCoordinatesTable_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCoordinatesTable.SelectedIndexChanged
         ' Index 0 is "<Not in Project Table>": no coordinate fields then.
-        If cmbCoordinatesTable.SelectedIndex = 0 Then
+        If cmbCoordinatesTable.SelectedIndex < 1 Then
             cmbX.Items.Clear()
             cmbY.Items.Clear()
             cmbZ.Items.Clear()
