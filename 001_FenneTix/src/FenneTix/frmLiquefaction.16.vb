@@ -103,8 +103,8 @@ Partial Public Class frmLiquefaction
     End Sub
 
     ''' <summary>
-    ''' The lists of the correction combos; the designer fills them, so only an empty list is filled
-    ''' here, and a second call adds nothing.
+    ''' The catalogue lists of the correction combos come with the window (InitializeComponent): nothing
+    ''' is added here, so Load's two calls leave them as they are.
     ''' </summary>
     Private Sub FillCatalogoDropDowns()
     End Sub
@@ -164,7 +164,8 @@ Partial Public Class frmLiquefaction
     ''' Ends a pending edit, so the calculation reads what was typed last.
     ''' </summary>
     Private Sub PrepareInput()
-        Validate()
+        dgSoil.FinishEditing()
+        dgFieldTest.FinishEditing()
     End Sub
 
     ''' <summary>
