@@ -5,12 +5,15 @@ Namespace JaldetiaTools
     ''' The current project: project information, boreholes, recent files, seismic input.
     ''' </summary>
     Partial Public Class Project
-        Public JobTitle, JobCode, Client, Address, CalculatedBy, CheckedBy, Testhole As String
+        Public JobTitle As String = "", JobCode As String = "", Client As String = "", Address As String = "", CalculatedBy As String = "", CheckedBy As String = "", Testhole As String = ""
         Public CompanyName, CompanyDescr, CompanyLogoPath As String
         Public ProjectNumber, Location, Area As String
         Public Boreholes As New List(Of Borehole)
 
-        Public Sub New(Optional ByVal loadSettings As Boolean = False)
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal loadSettings As Boolean)
         End Sub
 
         Public ReadOnly Property IsReady As Boolean

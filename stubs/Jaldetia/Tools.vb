@@ -1,4 +1,4 @@
-' Stand-in for the maker's shared libraries: export dialog, about box, seismic input, Excel import, PDF.
+' Stand-in for the maker's shared libraries: export dialog, about box, seismic input, Excel import (ClosedXML), PDF.
 Imports System.IO
 
 Namespace JaldetiaTools
@@ -45,19 +45,21 @@ Namespace JaldetiaTools
         Public ReadOnly ExcelData As New GeneralDefinitions_Jaldetia.stExcelData
 
         ''' <summary>
-        ''' Reads depth and test value pairs from a worksheet saved as delimited text.
+        ''' Reads depth and test value pairs, the first two columns of the first worksheet, from a workbook.
         ''' </summary>
         Public Function ImportFromExcel(ByVal testType As GeneralDefinitions_Jaldetia.enTestType, ByVal isMetric As Boolean) As Boolean
             Using d As New OpenFileDialog
-                d.Filter = "Worksheets as text (*.csv;*.txt)|*.csv;*.txt"
+                d.Filter = "Excel workbooks (*.xlsx)|*.xlsx"
                 If d.ShowDialog() <> DialogResult.OK Then Return False
                 ExcelData.SPT_BDT_Vs.Clear()
-                For Each ln As String In File.ReadAllLines(d.FileName)
-                    Dim f() As String = ln.Split({","c, ";"c, vbTab(0)})
-                    If f.Length > 1 AndAlso IsNumeric(f(0)) AndAlso IsNumeric(f(1)) Then
-                        ExcelData.SPT_BDT_Vs.Add(New GeneralDefinitions_Jaldetia.stTestData With {.Depth = Val(f(0)), .TestValue = Val(f(1))})
-                    End If
-                Next
+                Using book As New ClosedXML.Excel.XLWorkbook(d.FileName)
+                    For Each row In book.Worksheet(1).RowsUsed()
+                        Dim depth As Object = row.Cell(1).Value, value As Object = row.Cell(2).Value
+                        If IsNumeric(depth) AndAlso IsNumeric(value) Then
+                            ExcelData.SPT_BDT_Vs.Add(New GeneralDefinitions_Jaldetia.stTestData With {.Depth = depth, .TestValue = value})
+                        End If
+                    Next
+                End Using
             End Using
             Return ExcelData.SPT_BDT_Vs.Count > 0
         End Function
@@ -80,7 +82,9 @@ Namespace JaldetiaTools
                     End Using
                     bmp.Save(jpg, Imaging.ImageFormat.Jpeg)
                 End Using
-                Dim w As Integer = p.PhysicalSize.Width * 72 \ 100, h As Integer = p.PhysicalSize.Height * 72 \ 100
+                ' The page in points, turned as the page image is (landscape or portrait)
+                Dim a As Integer = p.PhysicalSize.Width * 72 \ 100, b As Integer = p.PhysicalSize.Height * 72 \ 100
+                Dim w As Integer = If(img.Width > img.Height, Math.Max(a, b), Math.Min(a, b)), h As Integer = a + b - w
                 Dim n As Integer = 3 + objects.Count
                 kids &= n & " 0 R "
                 objects.Add(Ascii("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " & w & " " & h & "] /Resources << /XObject << /I " & n + 1 & " 0 R >> >> /Contents " & n + 2 & " 0 R >>"))

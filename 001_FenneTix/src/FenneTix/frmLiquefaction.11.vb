@@ -177,9 +177,8 @@ Err_ReadGridData:
         If filename <> "" Then
             If Not File.Exists(filename) Then
                 MsgBox(ERRMSG_CANT_OPEN_FILE & filename, MsgBoxStyle.Critical)
-                ' fileHistoryIndex must point at the history entry for this filename. A non-empty
-                ' filename has to come with its index.
-                BoreholeMaster.RemoveFromHistory(WorkflowManager.ProjectState, mnuFileHistory.DropDownItems(fileHistoryIndex).ToolTipText)
+                ' fileHistoryIndex points at the history entry for this filename; -1 (no entry) removes none.
+                If fileHistoryIndex >= 0 Then BoreholeMaster.RemoveFromHistory(WorkflowManager.ProjectState, mnuFileHistory.DropDownItems(fileHistoryIndex).ToolTipText)
                 ' Otherwise, rebuild the list (deleting the non-existent file from it)
                 RebuildFileHistory()
                 Exit Sub

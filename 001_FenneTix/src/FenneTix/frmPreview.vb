@@ -172,7 +172,7 @@ Public Class frmPreview
         locpoint = e.MarginBounds.Left
         sz.Width = e.MarginBounds.Width
 
-        ' Every page asks for another except page index 3, so a run always yields four pages.
+        ' Every page asks for another except page index 4 (the result table), so a run always yields five pages.
         e.HasMorePages = True
         pagew = e.MarginBounds.Width * 0.25
         ' Images fill from 17% of the margin height down. Example: Letter landscape with 50
@@ -185,7 +185,7 @@ Public Class frmPreview
         ypos = e.MarginBounds.Top + e.MarginBounds.Height * 0.17
 
         ' A missing Assumptions or Images entry raises an error that is skipped here, so that
-        ' table or chart is left blank and the run still ends after page 4.
+        ' table or chart is left blank and the run still ends after page 5.
         On Error Resume Next
 
         ' Page 0 places the tables by fractions of the margin width: 0–35% and 40–70% at 17%
@@ -227,6 +227,8 @@ Public Class frmPreview
                 e.Graphics.DrawImage(Images(10), posX, ypos, pagew, ph)
                 posX = e.MarginBounds.Left + e.MarginBounds.Width * 0.75
                 e.Graphics.DrawImage(Images(11), posX, ypos, pagew, ph)
+            Case 4
+                DrawGridTable(Tables(0), New PointF(e.MarginBounds.Left, ypos), e.MarginBounds.Width, e, "", True)
                 e.HasMorePages = False
         End Select
         ' Incremented after drawing, so the footer's pIndex + 1 is the page being drawn.
@@ -248,8 +250,8 @@ Public Class frmPreview
         btnPrev.Enabled = True
         btnNext.Enabled = True
         If prev1.StartPage < pIndex Then prev1.StartPage += 1
-        ' pIndex is the page total only after the preview has been rendered. With four pages, Next
-        ' is disabled once the fourth page is shown.
+        ' pIndex is the page total only after the preview has been rendered. With five pages, Next
+        ' is disabled once the fifth page is shown.
         If (prev1.StartPage + 1 >= pIndex) Then btnNext.Enabled = False
         lblPage.Text = "Page " & prev1.StartPage + 1 & " of " & pIndex
 
@@ -279,6 +281,8 @@ Public Class frmPreview
             If LaserForceEnabled Then
                 MsgBox("Print on dials forbidden" & vbCr & "The number of printouts is limited" & vbCr & "Visualize charts ", MsgBoxStyle.Information)
             Else
+                ' The preview leaves its own controller on the document: the pages go to the printer.
+                prnDoc1.PrintController = New StandardPrintController
                 prnDoc1.Print()
             End If
 
