@@ -597,7 +597,8 @@ Namespace C1.Win.C1FlexGrid
             Return sb.ToString()
         End Function
 
-        ' Prints the data rows with the fixed rows, the columns shrunk to the page width.
+        ' Prints the data rows with the fixed rows, the columns shrunk to the page width; each text at a point, as
+        ' Mono's printer surface drops text laid out in a rectangle.
         Public Sub PrintGrid(docName As String)
             Dim cs As List(Of Integer) = Nothing, rows = CellsToWrite(FileFlags.IncludeFixedCells Or FileFlags.VisibleOnly, cs).ToList(), nxt = 0
             Using doc As New PrintDocument()
@@ -611,7 +612,7 @@ Namespace C1.Win.C1FlexGrid
                             For Each c In cs
                                 Dim rc As New RectangleF(x, y, ColList(c).Width * k, h)
                                 e.Graphics.DrawRectangle(Pens.Gray, rc.X, rc.Y, rc.Width, rc.Height)
-                                e.Graphics.DrawString(DisplayText(rows(nxt), c), Font, Brushes.Black, rc)
+                                e.Graphics.DrawString(DisplayText(rows(nxt), c), Font, Brushes.Black, rc.X, rc.Y)
                                 x += rc.Width
                             Next
                             y += h : nxt += 1

@@ -486,6 +486,17 @@ Partial Public Class frmLiquefaction
         OpenFile(owner, topic)
     End Sub
 
+    ''' <summary>
+    ''' The example projects of the Example menu, each in its own unit system, opened as mnuExample opens
+    ''' InitialData.sle.
+    ''' </summary>
+    Private Sub ExampleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MetricExampleToolStripMenuItem.Click, USCustomaryExampleToolStripMenuItem.Click
+        Dim metric As Boolean = sender Is MetricExampleToolStripMenuItem
+        UnitSystem = IIf(metric, UnitSystem.Metric, UnitSystem.English)
+        InitializeUnits(True)
+        u6D4sKPbSw(Application.StartupPath & IIf(metric, "/InitialData.sle", "/InitialDataUS.sle"), -1)
+    End Sub
+
 #End Region
 
 End Class

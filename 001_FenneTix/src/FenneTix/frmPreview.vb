@@ -281,9 +281,19 @@ Public Class frmPreview
             If LaserForceEnabled Then
                 MsgBox("Print on dials forbidden" & vbCr & "The number of printouts is limited" & vbCr & "Visualize charts ", MsgBoxStyle.Information)
             Else
-                ' The preview leaves its own controller on the document: the pages go to the printer.
-                prnDoc1.PrintController = New StandardPrintController
+                ' The pages are drawn as the preview shows them and printed as images: Mono's printer
+                ' surface lays out text in a rectangle at another scale and drops it.
+                Dim pages As New PreviewPrintController, n As Integer
+                prnDoc1.PrintController = pages
                 prnDoc1.Print()
+                Using doc As New PrintDocument
+                    doc.DocumentName = Text : doc.DefaultPageSettings = prnDoc1.DefaultPageSettings
+                    AddHandler doc.PrintPage, Sub(s, p)
+                                                  p.Graphics.DrawImage(pages.GetPreviewPageInfo()(n).Image, p.PageBounds)
+                                                  n += 1 : p.HasMorePages = n < pages.GetPreviewPageInfo().Length
+                                              End Sub
+                    doc.Print()
+                End Using
             End If
 
         Catch ex As Exception
@@ -299,6 +309,10 @@ Public Class frmPreview
             .Zoom = 1
             ' Margins are in hundredths of an inch, so 50 is 0.5 inch.
             prnDoc1.DefaultPageSettings.Landscape = True
+            With prnDoc1.DefaultPageSettings
+                ' Mono draws preview pages on the paper as it stands, whatever Landscape says: the paper itself is turned.
+                .PaperSize = New PaperSize(.PaperSize.PaperName, .PaperSize.Height, .PaperSize.Width) : .Landscape = False
+            End With
             prnDoc1.DefaultPageSettings.Margins.Top = 50
             prnDoc1.DefaultPageSettings.Margins.Bottom = 50
             prnDoc1.DefaultPageSettings.Margins.Left = 30
