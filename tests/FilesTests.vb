@@ -172,6 +172,20 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub TheSoilProfileIsSavedAsABitmap()
+        Dim f = Open()
+        f.txtGWT.Text = "9"
+        f.dgSoil.Rows.Count = 2
+        f.dgSoil(1, 0) = 10 : f.dgSoil(1, 1) = "sand"
+        Dim file = Path.Combine(Dir, "layering.bmp")
+        Run(f, "SaveBitMap", file)
+        Using bmp As New Drawing.Bitmap(file)
+            Assert.Contains(Enumerable.Range(10, 60).Select(Function(x) bmp.GetPixel(x, bmp.Height \ 4)), Function(c) c.R > 240 AndAlso c.G > 240 AndAlso c.B < 180)
+        End Using
+        f.Hide()
+    End Sub
+
+    <Fact>
     Public Sub OpeningAMissingFileShowsTheMessageAndChangesNothing()
         Dim f = Open()
         Fill(f)

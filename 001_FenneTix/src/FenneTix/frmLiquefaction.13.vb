@@ -288,8 +288,10 @@ Partial Public Class frmLiquefaction
         dc2 = GetWindowDC(Handle)
         ' GetWindowDC coordinates start at the window's outer corner, title bar and border
         ' included, not at the client area.
-        BitBlt(dc1, 0, 0, picSoil.Width + 2, picSoil.Height + 2, dc2, picSoil.Left + tabMain.Left + 6, tabMain.Top + 60, &HCC0020)
+        If dc2 <> IntPtr.Zero Then BitBlt(dc1, 0, 0, picSoil.Width + 2, picSoil.Height + 2, dc2, picSoil.Left + tabMain.Left + 6, tabMain.Top + 60, &HCC0020)
         mg.ReleaseHdc(dc1)
+        ' Where there is no window DC to copy from (Mono has no user32), the profile draws itself into the bitmap.
+        If dc2 = IntPtr.Zero Then picSoil.DrawToBitmap(map, New Rectangle(1, 1, picSoil.Width, picSoil.Height))
         Return map
     End Function
 
