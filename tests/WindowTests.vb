@@ -54,25 +54,4 @@ Public Class WindowTests
         Assert.Contains(row(7), Function(c) c.R > 240 AndAlso c.G > 200 AndAlso c.G < 235 AndAlso c.B < 180)
         f.Hide()
     End Sub
-
-    <Fact>
-    Public Sub CalculateRefusesAnEmptyFieldTestGridWithItsMessage()
-        Dim f = Open()
-        CurrentProject.JobTitle = "Test"
-        f.txtGWT.Text = "2"
-        Dim shown As String = Nothing
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               For Each w As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   Dim text = w.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   If text IsNot Nothing Then shown = text.GetValue(w) : w.Close()
-                               Next
-                           End Sub
-        t.Start()
-        f.btnCalculate.PerformClick()
-        t.Stop()
-        Assert.Equal(cCommon.RM.GetString("msg_NoFieldTest"), shown)
-        Assert.Equal(0, f.tabMain.SelectedIndex)
-        f.Hide()
-    End Sub
 End Class

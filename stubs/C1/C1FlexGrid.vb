@@ -461,7 +461,7 @@ Namespace C1.Win.C1FlexGrid
             Return DisplayText(row, Cols(colKey).Index)
         End Function
         Private Function DisplayText(row As Integer, col As Integer) As String
-            Dim v = RowList(row).GetValue(col), f = ColList(col).Format
+            Dim v = ColList(col).MapOut(RowList(row).GetValue(col)), f = ColList(col).Format
             If v Is Nothing Then Return ""
             If Not String.IsNullOrEmpty(f) AndAlso TypeOf v Is IFormattable Then Return DirectCast(v, IFormattable).ToString(f, Nothing)
             Return v.ToString()
@@ -501,6 +501,7 @@ Namespace C1.Win.C1FlexGrid
         ' Converts a value to the column's DataType; a value that does not convert is kept as given.
         Private Function Coerce(col As Integer, v As Object) As Object
             Dim t = ColList(col).DataType
+            v = ColList(col).MapIn(v)
             If v Is Nothing OrElse t Is Nothing OrElse t.IsInstanceOfType(v) Then Return v
             Try
                 If t Is GetType(Boolean) Then Return CBool(v)
@@ -637,6 +638,7 @@ Namespace C1.Win.C1FlexGrid
                 Dim nc = ColList.Count, nr = If(nc = 0, 0, RowList.Count)
                 If MyBase.RowCount > nr Then MyBase.RowCount = nr
                 If ColumnCount <> nc Then ColumnCount = nc
+                SyncMappedColumns()
                 If MyBase.RowCount <> nr Then MyBase.RowCount = nr
                 RowTemplate.Height = Rows.DefaultSize
                 For c = 0 To nc - 1
@@ -688,7 +690,7 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Protected Overrides Sub OnCellValueNeeded(e As DataGridViewCellValueEventArgs)
-            If e.RowIndex < RowList.Count AndAlso e.ColumnIndex < ColList.Count Then e.Value = RowList(e.RowIndex).GetValue(e.ColumnIndex)
+            If e.RowIndex < RowList.Count AndAlso e.ColumnIndex < ColList.Count Then e.Value = ColList(e.ColumnIndex).MapOut(RowList(e.RowIndex).GetValue(e.ColumnIndex))
             MyBase.OnCellValueNeeded(e)
         End Sub
 

@@ -37,21 +37,37 @@ Namespace JaldetiaTools
             Return True
         End Function
 
-        Friend Shared Function EditValues(ByVal title As String, ByVal names() As String, ByVal values() As String) As Boolean
-            Using f As New Form, grid As New DataGridView, ok As New Button
-                f.Text = title : f.StartPosition = FormStartPosition.CenterParent : f.Size = New Size(420, 120 + 24 * names.Length)
-                grid.Dock = DockStyle.Fill : grid.AllowUserToAddRows = False : grid.RowHeadersVisible = False
-                grid.Columns.Add("n", "") : grid.Columns.Add("v", "") : grid.Columns(0).ReadOnly = True
-                grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        ''' <summary>
+        ''' A dialog of labelled fields, one per value: a check box for a Boolean, a text box else (a number
+        ''' is read back with Val). Each input is named after its label. True when the user confirms.
+        ''' </summary>
+        Friend Shared Function EditValues(ByVal title As String, ByVal names() As String, ByVal values() As Object) As Boolean
+            Using f As New Form, table As New TableLayoutPanel, ok As New Button, cancel As New Button
+                f.Text = title : f.StartPosition = FormStartPosition.CenterParent : f.FormBorderStyle = FormBorderStyle.FixedDialog
+                f.MinimizeBox = False : f.MaximizeBox = False : f.AutoSize = True : f.AutoSizeMode = AutoSizeMode.GrowAndShrink
+                table.ColumnCount = 2 : table.AutoSize = True : table.Padding = New Padding(8)
+                Dim inputs As New List(Of Control)
                 For i As Integer = 0 To names.Length - 1
-                    grid.Rows.Add(names(i), values(i))
+                    Dim c As Control
+                    If TypeOf values(i) Is Boolean Then
+                        c = New CheckBox With {.Checked = values(i), .AutoSize = True}
+                    Else
+                        c = New TextBox With {.Text = CStr(values(i)), .Width = 160}
+                    End If
+                    c.Name = names(i) : inputs.Add(c)
+                    table.Controls.Add(New Label With {.Text = names(i), .AutoSize = True, .Anchor = AnchorStyles.Left})
+                    table.Controls.Add(c)
                 Next
-                ok.Text = "OK" : ok.Dock = DockStyle.Bottom : ok.DialogResult = DialogResult.OK
-                f.Controls.Add(grid) : f.Controls.Add(ok) : f.AcceptButton = ok
+                ok.Text = "OK" : ok.DialogResult = DialogResult.OK : cancel.Text = "Cancel" : cancel.DialogResult = DialogResult.Cancel
+                table.Controls.Add(ok) : table.Controls.Add(cancel)
+                f.Controls.Add(table) : f.AcceptButton = ok : f.CancelButton = cancel
                 If f.ShowDialog() <> DialogResult.OK Then Return False
-                grid.EndEdit()
                 For i As Integer = 0 To names.Length - 1
-                    values(i) = CStr(grid.Rows(i).Cells(1).Value)
+                    If TypeOf inputs(i) Is CheckBox Then
+                        values(i) = DirectCast(inputs(i), CheckBox).Checked
+                    Else
+                        values(i) = If(values(i) Is Nothing OrElse TypeOf values(i) Is String, inputs(i).Text, CObj(Val(inputs(i).Text)))
+                    End If
                 Next
             End Using
             Return True

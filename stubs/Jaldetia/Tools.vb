@@ -22,22 +22,23 @@ Namespace JaldetiaTools
         Public Function EditSeismicInfo(ByRef IsGentlySloped As Boolean, ByRef Slope As Single, ByRef H As Single, ByRef L As Single, ByRef M As Single, ByRef PGA As Single,
                                         ByRef IgnoreBelow2H As Boolean, ByRef IgnoreBelowDepth_Lateral As Boolean, ByRef IgnoreBelowDepth_Settlement As Boolean,
                                         ByRef Lateral_IgnoreDepth As Single, ByRef Settlement_IgnoreDepth As Single, ByRef CustomCSR As String,
-                                        ByRef Custom_PGA As Boolean, ByRef UseConstantPGA As Boolean, ByRef UseSimplifiedCSR As Boolean,
+                                        ByRef Custom_PGA As Single, ByRef UseConstantPGA As Boolean, ByRef UseSimplifiedCSR As Boolean,
                                         ByRef DistanceToFault As Single, ByRef ResidualPhi As Single, ByRef IgnoreFoS As Boolean, ByRef IgnoreFoS_Limit As Single,
                                         ByVal isMetric As Boolean) As Boolean
-            Dim names() As String = {"Gently sloped ground", "Slope (%)", "Free face height H", "Distance to free face L", "Magnitude M", "PGA (g)",
-                                     "Ignore below 2H", "Lateral: ignore below depth", "Settlement: ignore below depth", "Lateral: ignore depth",
-                                     "Settlement: ignore depth", "User CSR (depth,CSR|...)", "Custom PGA", "Constant PGA", "Simplified CSR",
-                                     "Distance to fault (km)", "Residual friction angle", "Ignore factor of safety", "Factor of safety limit"}
-            Dim v() As String = {IsGentlySloped, Slope, H, L, M, PGA, IgnoreBelow2H, IgnoreBelowDepth_Lateral, IgnoreBelowDepth_Settlement,
-                                 Lateral_IgnoreDepth, Settlement_IgnoreDepth, CustomCSR, Custom_PGA, UseConstantPGA, UseSimplifiedCSR,
+            Dim u As String = If(isMetric, " (m)", " (ft)")
+            Dim names() As String = {"Gently sloping ground", "Ground slope S (%)", "Free face height H" & u, "Distance to free face L" & u, "Magnitude M", "PGA (g)",
+                                     "Ignore below 2H", "Lateral spread: ignore below depth", "Settlement: ignore below depth", "Lateral spread: ignore depth" & u,
+                                     "Settlement: ignore depth" & u, "User CSR (depth,CSR|...)", "Constant PGA (g)", "Use the constant PGA", "Simplified CSR (else the user CSR)",
+                                     "Distance to fault R (km)", "Residual friction angle (deg)", "Ignore factors of safety above the limit", "Factor of safety limit"}
+            Dim v() As Object = {IsGentlySloped, Slope, H, L, M, PGA, IgnoreBelow2H, IgnoreBelowDepth_Lateral, IgnoreBelowDepth_Settlement,
+                                 Lateral_IgnoreDepth, Settlement_IgnoreDepth, If(CustomCSR, ""), Custom_PGA, UseConstantPGA, UseSimplifiedCSR,
                                  DistanceToFault, ResidualPhi, IgnoreFoS, IgnoreFoS_Limit}
-            If Not EditValues("Seismic information" & If(isMetric, " (m)", " (ft)"), names, v) Then Return False
-            IsGentlySloped = CBool(v(0)) : Slope = Val(v(1)) : H = Val(v(2)) : L = Val(v(3)) : M = Val(v(4)) : PGA = Val(v(5))
-            IgnoreBelow2H = CBool(v(6)) : IgnoreBelowDepth_Lateral = CBool(v(7)) : IgnoreBelowDepth_Settlement = CBool(v(8))
-            Lateral_IgnoreDepth = Val(v(9)) : Settlement_IgnoreDepth = Val(v(10)) : CustomCSR = v(11)
-            Custom_PGA = CBool(v(12)) : UseConstantPGA = CBool(v(13)) : UseSimplifiedCSR = CBool(v(14))
-            DistanceToFault = Val(v(15)) : ResidualPhi = Val(v(16)) : IgnoreFoS = CBool(v(17)) : IgnoreFoS_Limit = Val(v(18))
+            If Not EditValues("Seismic information", names, v) Then Return False
+            IsGentlySloped = v(0) : Slope = v(1) : H = v(2) : L = v(3) : M = v(4) : PGA = v(5)
+            IgnoreBelow2H = v(6) : IgnoreBelowDepth_Lateral = v(7) : IgnoreBelowDepth_Settlement = v(8)
+            Lateral_IgnoreDepth = v(9) : Settlement_IgnoreDepth = v(10) : CustomCSR = v(11)
+            Custom_PGA = v(12) : UseConstantPGA = v(13) : UseSimplifiedCSR = v(14)
+            DistanceToFault = v(15) : ResidualPhi = v(16) : IgnoreFoS = v(17) : IgnoreFoS_Limit = v(18)
             SeismicInfo.Custom_CSR = CustomCSR
             Return True
         End Function

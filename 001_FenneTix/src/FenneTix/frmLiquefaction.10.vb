@@ -78,11 +78,11 @@ Partial Public Class frmLiquefaction
                     ' An unrecognised soil code leaves intColor unchanged, so that layer is drawn
                     ' in the previous layer's colour.
                     Select Case (Me.dgSoil.Rows(i).Item(1)).ToString.ToLower
-                        Case "s", "sand"
+                        Case "s", StringTable.GetText(15276)
                             intColor = Color.FromArgb(100, Color.Yellow)
-                        Case "c", "clay"
+                        Case "c", StringTable.GetText(15252)
                             intColor = Color.FromArgb(100, Color.Orange)
-                        Case "si", "silt"
+                        Case "si", StringTable.GetText(15264)
                             intColor = Color.FromArgb(100, Color.Green)
                         Case "cl"
                             intColor = Color.FromArgb(100, Color.DarkBlue)

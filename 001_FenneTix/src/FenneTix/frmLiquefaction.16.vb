@@ -267,14 +267,15 @@ Partial Public Class frmLiquefaction
     End Sub
 
     ''' <summary>
-    ''' Draws the result charts from the result grids. The list of CRR columns that the calculation
-    ''' passes is built from hidden texts, so the columns are taken from the grid itself: the CRR and
-    ''' safety-factor columns (13 + i and 24 + i) of the methods left visible.
+    ''' Draws the result charts from the result grids. The calculation lists each CRR method shown as
+    ''' GetText(15544) &amp; its number &amp; GetText(15732), less the list's last character: the same strings
+    ''' are looked for in it, and method i plots its CRR and safety-factor columns (13 + i, 24 + i).
     ''' </summary>
     Private Sub ShowLiqResults(ByVal columns As String)
+        Dim sep As String = StringTable.GetText(15732), list As String = columns & sep.Substring(sep.Length - 1)
         Dim crr As New List(Of String), sf As New List(Of String)
         For i As Integer = 0 To 9
-            If dgCRR.Cols(13 + i).Visible Then crr.Add(dgCRR.Cols(13 + i).Name) : sf.Add(dgCRR.Cols(24 + i).Name)
+            If list.Contains(StringTable.GetText(15544) & CStr(i + 1) & sep) Then crr.Add(dgCRR.Cols(13 + i).Name) : sf.Add(dgCRR.Cols(24 + i).Name)
         Next
         crr.Add(StringTable.GetText(15358))
         sf.Add(StringTable.GetText(15656))

@@ -148,8 +148,8 @@ Partial Public Class frmLiquefaction
         ' Rows 0 and 1 are headers, so at least one data row is needed before a zone is added.
         If dgCRR.Rows.Count < 3 Then Exit Sub
 
-        sngMin = Val(dgCRR.Rows(2)("Zone"))
-        sngMax = Val(dgCRR.Rows(dgCRR.Rows.Count - 1)("Zone")) * 1.5
+        sngMin = Val(dgCRR.Rows(2)(StringTable.GetText(13758)))
+        sngMax = Val(dgCRR.Rows(dgCRR.Rows.Count - 1)(StringTable.GetText(13758))) * 1.5
 
         With zone1
             ' Alpha 40 of 255 keeps the zone translucent so the series behind it stay visible.

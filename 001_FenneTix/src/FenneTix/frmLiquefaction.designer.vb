@@ -1001,6 +1001,7 @@ Partial Class frmLiquefaction
         Me.dgSoil.Cols(1).Name = StringTable.GetText(15244)
         Me.dgSoil.Cols(1).Caption = "Soil type"
         Me.dgSoil.Cols(1).Width = 70
+        Me.dgSoil.Cols(1).DataMap = New System.Collections.Specialized.ListDictionary From {{StringTable.GetText(15252), "Clay"}, {StringTable.GetText(15264), "Silt"}, {StringTable.GetText(15276), "Sand"}, {StringTable.GetText(15288), "Gravel"}}
         Me.dgSoil.Cols(2).Name = StringTable.GetText(15236)
         Me.dgSoil.Cols(2).Caption = "Unit weight"
         Me.dgSoil.Cols(2).Width = 70

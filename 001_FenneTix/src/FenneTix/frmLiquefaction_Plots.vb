@@ -25,7 +25,7 @@ Partial Public Class frmLiquefaction
 
 
     ''' <summary>
-    ''' Plots each "|"-separated column of the chosen grid against its "e_v" column as depth. Row 0
+    ''' Plots each "|"-separated column of the chosen grid against its depth column (key 13758). Row 0
     ''' of the first column gives the axis title, row 1 of each column gives the series label, and
     ''' data starts at row 2.
     ''' </summary>
@@ -46,7 +46,7 @@ Partial Public Class frmLiquefaction
 
 
         group.ChartData.SeriesList.Clear()
-        ' Must match the -99999 written for "-" cells below, so those depths show as gaps instead
+        ' Must match the -99999 written below for cells marked as not computed (15416), so those depths show as gaps instead
         ' of plotted points.
         group.ChartData.Hole = -99999
         With chart
@@ -123,10 +123,10 @@ Partial Public Class frmLiquefaction
             For j = 2 To grid.Rows.Count - 1
                 ' Rows without a depth are skipped for every series, so X and Y stay the same
                 ' length and paired by row.
-                If Not grid.Rows(j)("e_v") Is Nothing Then
-                    If Not grid.Rows(j)("e_v").ToString.Trim = "" Then
-                        group.ChartData(i).Y.Add(Val(grid.Rows(j)("e_v")))
-                        If grid.Rows(j)(columns.Split("|")(i)).ToString = "-" Then
+                If Not grid.Rows(j)(StringTable.GetText(13758)) Is Nothing Then
+                    If Not grid.Rows(j)(StringTable.GetText(13758)).ToString.Trim = "" Then
+                        group.ChartData(i).Y.Add(Val(grid.Rows(j)(StringTable.GetText(13758))))
+                        If grid.Rows(j)(columns.Split("|")(i)).ToString = StringTable.GetText(15416) Then
                             group.ChartData(i).X.Add(-99999)
 
                         Else
@@ -170,7 +170,7 @@ Partial Public Class frmLiquefaction
     ''' <summary>
     ''' Draws one HiLo band per depth from the first two names in columns (low and high ends), with
     ''' depth on the X axis. The list must name at least two columns, or any row whose first column
-    ''' is not "-" fails on the second name.
+    ''' is not marked (15416) fails on the second name.
     ''' </summary>
     Private Sub InitPostChart(ByVal chart As C1.Win.C1Chart.C1Chart, ByVal columns As String, Optional ByVal colorOffset As Byte = 0)
 
@@ -221,10 +221,10 @@ Partial Public Class frmLiquefaction
 
         Dim row As Integer
         For row = 2 To dgPost.Rows.Count - 1
-            If Not dgPost.Rows(row)("e_v") Is Nothing Then
-                If Not dgPost.Rows(row)("e_v").ToString.Trim = "" Then
-                    group.ChartData(0).X.Add(Val(dgPost.Rows(row)("e_v")))
-                    If dgPost.Rows(row)(columns.Split("|")(0)).ToString = "-" Then
+            If Not dgPost.Rows(row)(StringTable.GetText(13758)) Is Nothing Then
+                If Not dgPost.Rows(row)(StringTable.GetText(13758)).ToString.Trim = "" Then
+                    group.ChartData(0).X.Add(Val(dgPost.Rows(row)(StringTable.GetText(13758))))
+                    If dgPost.Rows(row)(columns.Split("|")(0)).ToString = StringTable.GetText(15416) Then
                         group.ChartData(0).Y.Add(-99999)
                         group.ChartData(0).Y1.Add(-99999)
                     Else

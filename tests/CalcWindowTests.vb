@@ -1,0 +1,111 @@
+Imports C1.Win.C1Chart
+Imports C1.Win.C1FlexGrid
+Imports FenneTix
+
+Public Class CalcWindowTests
+
+    ' Runs a click while a timer answers each dialog it opens: message boxes are closed (No) and their
+    ' texts kept; any other dialog is handed to fill.
+    Private Shared Function Answering(click As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each w As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   Dim text = w.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   If text IsNot Nothing Then
+                                       shown.Add(text.GetValue(w)) : w.Close()
+                                   ElseIf w.Modal AndAlso fill IsNot Nothing Then
+                                       fill(w)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        click()
+        t.Stop()
+        Return shown
+    End Function
+
+    Private Shared Function Open() As frmLiquefaction
+        Dim f As New frmLiquefaction
+        f.Show()
+        Application.DoEvents()
+        CurrentProject.JobTitle = "Test"
+        Return f
+    End Function
+
+    ' The profile of EngineTests, typed into the window: 3 m sand over 5 m sand over 4 m clay (a clay
+    ' is never checked), water at 2 m, SPT 8 / 10 / 12 at 1.5 / 5 / 9 m, ER 60 %, Liao & Whitman CN.
+    Private Shared Sub TypeProfile(f As frmLiquefaction)
+        f.txtGWT.Text = "2" : f.txtER.Text = "60" : f.cmbCn.SelectedIndex = 0
+        Dim soil = f.dgSoil
+        soil.Rows.Count = 4
+        Dim layers = {({3, "sand", 18, 5, 0.2, True, 0}), ({5, "sand", 19, 5, 0.2, True, 0}), ({4, "clay", 17, 80, 0.002, True, 40})}
+        For i = 0 To 2
+            For c = 0 To 6
+                soil(i + 1, c) = layers(i)(c)
+            Next
+        Next
+        f.dgFieldTest.Rows.Count = 4
+        For Each p In {({1, 1.5, 8}), ({2, 5, 10}), ({3, 9, 12})}
+            f.dgFieldTest(p(0), 0) = p(1) : f.dgFieldTest(p(0), 1) = p(2)
+        Next
+    End Sub
+
+    Private Shared Function Key(id As Integer) As String
+        Return StringTable.GetText(id)
+    End Function
+
+    <Fact>
+    Public Sub SeismicInputAndCalculateFillTheResultTablesAndCharts()
+        Dim f = Open()
+        TypeProfile(f)
+        Dim asked = Answering(Sub() f.btnSeismicInfo.PerformClick(),
+                              Sub(d)
+                                  d.Controls.Find("Magnitude M", True)(0).Text = "7.5"
+                                  d.Controls.Find("PGA (g)", True)(0).Text = "0.3"
+                                  d.Controls.Find("Distance to fault R (km)", True)(0).Text = "20"
+                                  DirectCast(d.Controls.Find("Simplified CSR (else the user CSR)", True)(0), CheckBox).Checked = True
+                                  DirectCast(d.AcceptButton, Button).PerformClick()
+                              End Sub)
+        Assert.Single(asked)
+        Assert.Empty(Answering(Sub() f.btnCalculate.PerformClick()))
+        Assert.Equal(1, f.tabMain.SelectedIndex)
+
+        ' Row 3 is 5 m (rows 0-1 are headers); the hand-checked values are in EngineTests.
+        Dim crr = f.dgCRR, post = f.dgPost
+        Assert.Equal(5.0, crr(3, Key(13758)))
+        Assert.Equal(0.276, crr(3, Key(15358)))
+        Assert.Equal(0.12, crr(3, Key(15422)))
+        Assert.Equal(0.44, crr(3, Key(15554)))
+        Assert.Equal(13.39, post(3, Key(14558)))
+        Assert.Equal(13.0, f.dgMovements(1, Key(14862)))
+        For c = 13 To 22
+            Assert.InRange(CDbl(crr(3, c)), 0.01, 2)
+        Next
+        ' The clay at 9 m is not checked for liquefaction: its rows carry the mark.
+        Assert.Equal(Key(15416), crr(4, Key(15422)))
+        Assert.Equal(Key(15416), post(4, Key(14558)))
+        For Each ch In {f.chFieldTests, f.chRd, f.chSigmaV, f.chDr, f.chCRR, f.chKsigma, f.chSafetyFactor, f.chPL,
+                        f.chGammaMax, f.chVerticalStrain, f.chVD, f.chLDI, f.chSr, f.chDrySand}
+            Assert.True(ch.ChartGroups(0).ChartData(0).X.Length > 0, ch.Name)
+        Next
+        Assert.Equal(13.0, f.chCompare.ChartGroups(0).ChartData(0).X(0))
+        f.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub CalculateStopsOnInputThatViewInputRefuses()
+        Dim f = Open()
+        TypeProfile(f)
+        f.txtER.Text = "100"
+        Assert.Equal({cCommon.RM.GetString("msg_CheckEmbankmentRatio")}, Answering(Sub() f.btnCalculate.PerformClick()))
+        f.txtER.Text = "60"
+        f.dgFieldTest.Rows.Count = 1
+        Assert.Equal({cCommon.RM.GetString("msg_NoFieldTest")}, Answering(Sub() f.btnCalculate.PerformClick()))
+        Assert.Equal(0, f.tabMain.SelectedIndex)
+        Assert.Equal(2, f.dgCRR.Rows.Count)
+        Assert.False(f.btnResults2.Enabled)
+        f.Hide()
+    End Sub
+
+End Class
