@@ -11,6 +11,7 @@ Namespace JaldetiaTools
         Public Boreholes As New List(Of Borehole)
 
         Public Sub New(Optional ByVal loadSettings As Boolean = False)
+            JobTitle = ""
         End Sub
 
         Public ReadOnly Property IsReady As Boolean

@@ -224,10 +224,12 @@ Partial Public Class frmLiquefaction
     Private Sub TabularDataToolStripMenuItem_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles TabularDataToolStripMenuItem.Click
         ' Selecting the tab already open raises no SelectedIndexChanged, so the output buttons are
         ' not refreshed.
+        tabMain.SelectedIndex = 1
         tabOutputs.SelectedIndex = 3
     End Sub
     Private Sub LiquefactionTrigerringToolStripMenuItem_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles LiquefactionTrigerringToolStripMenuItem.Click
         On Error Resume Next
+        tabMain.SelectedIndex = 1
         ' Going through -1 forces SelectedIndexChanged to fire even when tab 3 is already open, so
         ' ModifyoutputBTNs runs.
         tabOutputs.SelectedIndex = -1
@@ -236,6 +238,7 @@ Partial Public Class frmLiquefaction
     End Sub
     Private Sub PostLiquefactionToolStripMenuItem_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles PostLiquefactionToolStripMenuItem.Click
         On Error Resume Next
+        tabMain.SelectedIndex = 1
         tabOutputs.SelectedIndex = -1
         tabOutputs.SelectedIndex = 3
         tabTabular.SelectedIndex = 1

@@ -161,7 +161,7 @@ Partial Public Class frmLiquefaction
         tabMain.SelectedIndex = 1 : tabOutputs.SelectedIndex = 3
     End Sub
 
-    Private Sub mnuOutput2_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuOutput2.Click
+    Private Sub mnuOutput2_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuOutput2.Click, btnResults2.ButtonClick
         On Error Resume Next
         tabMain.SelectedIndex = 1 : tabOutputs.SelectedIndex = 0
     End Sub
