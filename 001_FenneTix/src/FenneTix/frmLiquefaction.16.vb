@@ -129,6 +129,7 @@ Partial Public Class frmLiquefaction
                 .Item(i).X.Add(0)
                 .Item(i).Y.Add(i + 1)
                 .Item(i).LineStyle.Color = GetSeriesColor(i)
+                .Item(i).SymbolStyle.Size = 12
             Next
         End With
     End Sub
