@@ -112,7 +112,7 @@ Public Class FilesTests
         IO.File.WriteAllLines(file, {"Soil layers", "Thickness;Type;Unit weight", "2.5;sand;18", "4;clay;17.5", "", "9;ignored;1"})
         Dim f = Open()
         Run(f, "ImportTableAsCSV", f.dgSoil, file)
-        Assert.Equal("2.5;sand;18|4;clay;17.5", Cells(f.dgSoil, 3))
+        Assert.Equal("2.5;" & StringTable.GetText(15276) & ";18|4;" & StringTable.GetText(15252) & ";17.5", Cells(f.dgSoil, 3))
         f.Hide()
     End Sub
 
