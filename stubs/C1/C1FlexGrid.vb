@@ -733,6 +733,11 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         ' Del removes the selected data rows when rows are selected as a list and AllowDelete is set.
+        ' A right click (the table menu) starts no edit, as in the C1 grid: the grid stays the active control.
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If e.Button <> MouseButtons.Right Then MyBase.OnMouseDown(e)
+        End Sub
+
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             If e.KeyCode = Keys.Delete AndAlso AllowDelete AndAlso _selMode = SelectionModeEnum.ListBox AndAlso Not IsCurrentCellInEditMode Then
                 Dim idx = SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).Where(Function(i) i >= Rows.Fixed AndAlso i < DataEnd).OrderByDescending(Function(i) i).ToList()

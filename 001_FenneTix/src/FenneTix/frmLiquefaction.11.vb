@@ -211,6 +211,8 @@ Err_ReadGridData:
 
             With thisLiquefactionAssessment
                 BoreholeMaster = .UserProjectInfo
+                ' The calculation takes the seismic input of the project, as the seismic dialog hands it on.
+                m_LiqParams.SeismicInfo = BoreholeMaster.SeismicInfo
 
                 ' Which Corrections to apply
                 chkCorrections.Checked = .Corrections.ApplyCorrections
