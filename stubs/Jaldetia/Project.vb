@@ -137,6 +137,8 @@ Namespace JaldetiaTools
         ''' The chart drawn into an image, scale times its size on screen.
         ''' </summary>
         Public Function GenerateImageFromChart(ByVal chart As Control, ByVal scale As Single, ByVal whiteBack As Boolean) As Image
+            ' A chart on a tab page never shown has no size yet: it is drawn at the size of the chart window.
+            If chart.Width = 0 OrElse chart.Height = 0 Then chart.Size = New Size(600, 700)
             Dim full As New Bitmap(chart.Width, chart.Height)
             chart.DrawToBitmap(full, New Rectangle(0, 0, chart.Width, chart.Height))
             Dim img As New Bitmap(CInt(chart.Width * scale), CInt(chart.Height * scale))
