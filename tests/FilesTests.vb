@@ -68,6 +68,7 @@ Public Class FilesTests
         f.chkCorrections.Checked = False : f.txtER.Text = "70" : f.cmbCn.SelectedIndex = 0
         f.rbBPT.Checked = True : f.rbBDT_Sy.Checked = True : f.cmbBDT_Method.SelectedIndex = 1
         f.btnCRR3.Checked = False : f.chkGI.Checked = True : f.txtGIfrom.Text = "1" : f.txtGIto.Text = "3"
+        CurrentProject.SeismicInfo.M = 7.5 : CurrentProject.SeismicInfo.PGA = 0.3
         Dim file = Path.Combine(Dir, "saved.sle")
         IO.File.Delete(file)
         Dim soil = Cells(f.dgSoil), tests = Cells(f.dgFieldTest)
@@ -87,6 +88,7 @@ Public Class FilesTests
                      String.Join(" ", {f.chkCorrections.Checked, f.txtER.Text, f.cmbCn.SelectedIndex, f.rbBPT.Checked, f.rbBDT_Sy.Checked, f.cmbBDT_Method.SelectedIndex,
                                        f.btnCRR3.Checked, f.chkGI.Checked, f.txtGIfrom.Text, f.txtGIto.Text, f.txtGWT.Text}))
         Assert.Equal("Files", CurrentProject.JobTitle)
+        Assert.Contains("M 7.5, PGA 0.3 g", f.Label31.Text)
         Assert.Equal(file, f.lblFilename.Text)
         f.Hide()
     End Sub
