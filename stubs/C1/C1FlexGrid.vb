@@ -219,9 +219,10 @@ Namespace C1.Win.C1FlexGrid
                 _fixed = value : g.SyncView()
             End Set
         End Property
+        ' Never below the font's line height: Mono's grid paints no text in a shorter row.
         Public Property DefaultSize As Integer
             Get
-                Return _size
+                Return Math.Max(_size, g.Font.Height + 6)
             End Get
             Set(value As Integer)
                 _size = value : g.SyncView()
