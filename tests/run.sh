@@ -5,7 +5,8 @@ cd "$(dirname "$0")"
 dotnet build Tests.vbproj -v q -nologo || exit 1
 runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3" -name xunit.console.exe -path '*net48*' | head -1)
 export MONO_IOMAP=all
-xvfb-run -a mono "$runner" bin/Debug/net48/Tests.dll -noshadow "$@" | tee /tmp/xunit.out
+out=$(mktemp)
+xvfb-run -a mono "$runner" bin/Debug/net48/Tests.dll -noshadow "$@" | tee "$out"
 code=${PIPESTATUS[0]}
-awk -F'[:,] *' '/Tests +Total/ {print $2-$4-$6-$8 " passed, " $4+$6 " failed"}' /tmp/xunit.out
+awk -F'[:,] *' '/Tests +Total/ {print $2-$4-$6-$8 " passed, " $4+$6 " failed"}' "$out"
 exit $code
