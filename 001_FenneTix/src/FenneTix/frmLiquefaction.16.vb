@@ -110,11 +110,12 @@ Partial Public Class frmLiquefaction
     End Sub
 
     ''' <summary>
-    ''' Takes the unit system stored by the options dialog and shows it in the captions.
+    ''' Takes the unit system stored by the options dialog and shows it in the captions and the
+    ''' result grids' header rows.
     ''' </summary>
     Private Sub InitializeUnits(ByVal fromProject As Boolean)
         If Not fromProject Then UnitSystem = IIf(Val(GetSetting(strProductName, "Settings", "Default.Units", "1")) = 1, UnitSystem.Metric, UnitSystem.English)
-        AdditionalOptions()
+        GridAdjustments()
     End Sub
 
     ''' <summary>
