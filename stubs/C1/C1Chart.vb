@@ -83,9 +83,11 @@ Namespace C1.Win.C1Chart
         Public Color As Color = Color.Black, Shape As SymbolShapeEnum = SymbolShapeEnum.Circle, Size As Integer = 5
     End Class
 
-    ' A growable list of values: setting an index past the end extends it.
+    ' A growable list of values: setting an index past the end extends it. Changes counts the edits
+    ' of every chart's data, so that a chart redraws when its data change.
     Partial Public Class ChartDataArray
         Friend ReadOnly List As New List(Of Object)
+        Friend Shared Changes As Integer
         Default Public Property Item(index As Integer) As Object
             Get
                 Return List(index)
@@ -95,6 +97,7 @@ Namespace C1.Win.C1Chart
                     List.Add(Nothing)
                 End While
                 List(index) = value
+                Changes += 1
             End Set
         End Property
         Public ReadOnly Property Length As Integer
@@ -104,9 +107,11 @@ Namespace C1.Win.C1Chart
         End Property
         Public Sub Add(value As Object)
             List.Add(value)
+            Changes += 1
         End Sub
         Public Sub Clear()
             List.Clear()
+            Changes += 1
         End Sub
     End Class
 
@@ -329,7 +334,22 @@ Namespace C1.Win.C1Chart
             Return Tuple.Create(lo, hi)
         End Function
 
+        ' Data set after the chart was drawn show once the program is idle.
+        Private drawn As Integer = -1
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            AddHandler Application.Idle, AddressOf RedrawChangedData
+        End Sub
+        Protected Overrides Sub OnHandleDestroyed(e As EventArgs)
+            RemoveHandler Application.Idle, AddressOf RedrawChangedData
+            MyBase.OnHandleDestroyed(e)
+        End Sub
+        Private Sub RedrawChangedData(sender As Object, e As EventArgs)
+            If drawn <> ChartDataArray.Changes Then Invalidate()
+        End Sub
+
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            drawn = ChartDataArray.Changes
             MyBase.OnPaint(e)
             Dim g = e.Graphics
             If UseAntiAliasedGraphics Then g.SmoothingMode = SmoothingMode.AntiAlias

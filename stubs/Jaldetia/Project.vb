@@ -7,17 +7,10 @@ Namespace JaldetiaTools
     Partial Public Class Project
         Public JobTitle, JobCode, Client, Address, CalculatedBy, CheckedBy, Testhole As String
         Public CompanyName, CompanyDescr, CompanyLogoPath As String
-        Public ProjectNumber, Location, Area As String
         Public Boreholes As New List(Of Borehole)
 
         Public Sub New(Optional ByVal loadSettings As Boolean = False)
         End Sub
-
-        Public ReadOnly Property IsReady As Boolean
-            Get
-                Return ProjectNumber <> "" OrElse Location <> "" OrElse Area <> ""
-            End Get
-        End Property
 
         Public Sub AddBorehole(ByVal title As String, ByVal depth As Single, ByVal x As Single, ByVal y As Single, ByVal z As Single, ByVal index As Integer)
             Dim b As New Borehole With {.Title = title, .Depth = depth}
@@ -94,10 +87,15 @@ Namespace JaldetiaTools
         Public Const HomePage As String = "http://www.dallatix.com/"
 
         ''' <summary>
+        ''' The system's opener of documents and addresses; a test may put its own in its place.
+        ''' </summary>
+        Public Shared Opener As Action(Of String) = Sub(target) Diagnostics.Process.Start(target)
+
+        ''' <summary>
         ''' Opens a page of the maker's web site (a path relative to it, or a full address) in the browser.
         ''' </summary>
         Public Shared Sub Navigate2(ByVal page As String)
-            Diagnostics.Process.Start(If(page.StartsWith("http"), page, HomePage & page))
+            Opener(If(page.StartsWith("http"), page, HomePage & page))
         End Sub
 
         ''' <summary>

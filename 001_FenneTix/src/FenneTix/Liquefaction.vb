@@ -72,16 +72,17 @@ Public Class Liquefaction
         .empiricalCurve_Vs_1996 = True, .probabilisticCurve_Moss2006 = True, .probabilisticCurve_Boulanger2012 = True}
     Public UnitWeight As New stUnitWeight
     Public ProgressLoadData As New stProgressLoadData
+    Public Loading As New Cls_Loading
 
     ''' <summary>
-    ''' The project information of the loading data (frmLoading): the document's project information.
+    ''' The loading data of the project (frmLoading), under the name the main window uses.
     ''' </summary>
-    <XmlIgnore> Public Property myProject As JaldetiaTools.Project
+    <XmlIgnore> Public Property myProject As Cls_Loading
         Get
-            Return UserProjectInfo
+            Return Loading
         End Get
-        Set(ByVal value As JaldetiaTools.Project)
-            UserProjectInfo = value
+        Set(ByVal value As Cls_Loading)
+            Loading = value
         End Set
     End Property
 
@@ -129,31 +130,64 @@ Public Class Liquefaction
 End Class
 
 ''' <summary>
-''' The input of the accelerated-loading dialog: shielding thickness, irradiation time and the
-''' half-life of the activity.
+''' The input of the accelerated-loading dialog: shielding thickness (in), irradiation time and the
+''' half-life of the activity (hr). The main window shows the three values, in this order, as the
+''' project, location and area of its loading label.
 ''' </summary>
-Friend Class Cls_Loading
+Public Class Cls_Loading
     Public sngShield, sngAcTime, sngDisAhr As Single
 
     ''' <summary>
-    ''' Attenuation of the dose per inch of shielding.
+    ''' Data were entered: the condition under which the dialog opens with them (shield and time).
     ''' </summary>
-    Private Const ShieldAttenuation As Single = 0.5
+    Public ReadOnly Property IsReady As Boolean
+        Get
+            Return sngShield > 0 And sngAcTime > 0
+        End Get
+    End Property
+
+    Public ReadOnly Property ProjectNumber As Single
+        Get
+            Return sngShield
+        End Get
+    End Property
+
+    Public ReadOnly Property Location As Single
+        Get
+            Return sngAcTime
+        End Get
+    End Property
+
+    Public ReadOnly Property Area As Single
+        Get
+            Return sngDisAhr
+        End Get
+    End Property
 
     ''' <summary>
-    ''' The load that gives this dose once the activity has decayed over the irradiation time and the
-    ''' shielding has attenuated it.
+    ''' The load (lb) that gives this skin dose (rem). The dialog asks for no source strength, so a lb
+    ''' at saturation gives 1 rem; irradiation for a time t builds the activity up to 1 - 2^(-t / half-life)
+    ''' of saturation, and each inch of shielding halves the dose. 0 when nothing was activated.
     ''' </summary>
     Public Function Give_Load_by_Dose(ByVal dose As Single) As Single
-        Dim decay As Double = IIf(sngDisAhr > 0, 2 ^ (sngAcTime / sngDisAhr), 1)
-        Return dose * decay * Math.Exp(ShieldAttenuation * sngShield)
+        Dim buildUp As Double = 1 - 2 ^ (-sngAcTime / sngDisAhr)
+        If Not buildUp > 0 Then Return 0
+        Return dose * 2 ^ sngShield / buildUp
     End Function
 End Class
 
 Partial Public Class frmLoading
     ''' <summary>
-    ''' The project whose loading data the dialog shows; the main window hands it in and takes it back.
+    ''' The loading data the dialog edits (cls): a copy of the caller's, which the caller takes back
+    ''' only when the user confirms.
     ''' </summary>
-    Public myProject As JaldetiaTools.Project
+    Public Property myProject As Cls_Loading
+        Get
+            Return cls
+        End Get
+        Set(ByVal value As Cls_Loading)
+            cls = New Cls_Loading With {.sngShield = value.sngShield, .sngAcTime = value.sngAcTime, .sngDisAhr = value.sngDisAhr}
+        End Set
+    End Property
 End Class
 End Namespace

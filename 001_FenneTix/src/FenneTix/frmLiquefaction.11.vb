@@ -25,7 +25,7 @@ Partial Public Class frmLiquefaction
     ''' <summary>
     ''' Enter new project info
     ''' </summary>
-    Private Sub mnuProjectInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjectInfo.Click, mnuJobInfo.Click
+    Private Sub mnuProjectInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjectInfo.Click, mnuJobInfo.Click, btnProjectInfo.Click
         Try
             If BoreholeMaster.EditProjectInfo(True, False, IIf(CurrentProgramLanguage = cvbEnglish, True, False), True, True) Then
                 thisLiquefactionAssessment.UserProjectInfo = BoreholeMaster

@@ -181,7 +181,7 @@ Partial Public Class frmLiquefaction
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
-    Private Sub btnImport_gINT_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles btnImport_gINT.Click, mnuImportgINT.Click
+    Private Sub btnImport_gINT_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles btnImport_gINT.Click, mnuImportgINT.Click, btnSmartSync.ButtonClick
         ImportSmartsync(SmartSync.enDatabaseType.gINT)
     End Sub
     Private Sub btnImportGAEA_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles btnImportGAEA.Click, mnuImportGAEA.Click
@@ -278,7 +278,7 @@ Partial Public Class frmLiquefaction
             mnuTables.ShowDropDown()
         End If
     End Sub
-    Private Sub lnkFieldTest_LinkClicked(ByVal d As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkFieldTest.LinkClicked
+    Private Sub lnkFieldTest_LinkClicked(ByVal d As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkFieldTest.LinkClicked, lnkCPTuData.LinkClicked
         ' chSPT stays hidden on the form and is made visible only for the ShowChartImage call.
         chSPT.Visible = True
         Call ShowChartImage(chSPT)

@@ -211,7 +211,7 @@ Partial Public Class frmLiquefaction
         CheckAppActivation()
     End Sub
 
-    Private Sub lblTrial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTrial.Click
+    Private Sub lblTrial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTrial.Click, btnStatus.Click, mnuViewLicenseInfo.Click
         CheckAppActivation()
     End Sub
 

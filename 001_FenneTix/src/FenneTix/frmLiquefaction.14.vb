@@ -55,7 +55,7 @@ Partial Public Class frmLiquefaction
         End Try
     End Sub
 
-    Private Sub lblInputDetails_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCorrectionDetails.LinkClicked
+    Private Sub lblInputDetails_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCorrectionDetails.LinkClicked, lnkJaldetiaSPT.LinkClicked
         ShowCorrectionDetails()
     End Sub
 
@@ -86,7 +86,7 @@ Partial Public Class frmLiquefaction
         End If
     End Sub
 
-    Private Sub liqAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
+    Private Sub liqAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click, btnStart.Click
         Call zLI4NjyL8n()
     End Sub
 
@@ -152,7 +152,7 @@ Partial Public Class frmLiquefaction
         vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "")
     End Sub
 
-    Private Sub mnuInputOnlyGoFromStart_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuGettingStarted.Click
+    Private Sub mnuInputOnlyGoFromStart_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuGettingStarted.Click, UserManualToolStripMenuItem.Click
         Call vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "")
     End Sub
 
@@ -218,7 +218,7 @@ Partial Public Class frmLiquefaction
         End Try
      End Sub
 
-    Private Sub btnGroundImprovement_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuGroundImprovement.Click, btnGroundImprovement.Click
+    Private Sub btnGroundImprovement_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuGroundImprovement.Click, btnGroundImprovement.Click, lnkGroundImprovement.LinkClicked, GroundImprovementToolStripMenuItem.Click
 
         Try
             ' Set up the form
@@ -294,7 +294,7 @@ Partial Public Class frmLiquefaction
         System.Diagnostics.Process.Start("http://www.dallatix.com/")
     End Sub
 
-    Private Sub SlopeStabilityAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuSeismicInfo.Click, btnSeismicInfo.Click
+    Private Sub SlopeStabilityAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuSeismicInfo.Click, btnSeismicInfo.Click, btnSiteSpecificData.Click
 
 
         ShowSeismicInfo()
@@ -309,7 +309,7 @@ Partial Public Class frmLiquefaction
 
     End Sub
 
-    Private Sub lblGotoResultsPage1_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnk_dz.LinkClicked
+    Private Sub lblGotoResultsPage1_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnk_dz.LinkClicked, lnk_dz2.LinkClicked, lnkLSI.LinkClicked
         Call vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "liquefaction/4results/3result_display_settings.html")
     End Sub
 

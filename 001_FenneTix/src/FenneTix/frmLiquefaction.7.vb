@@ -268,13 +268,13 @@ Partial Public Class frmLiquefaction
         txtGWT.Select()
     End Sub
 
-    Private Sub tsbBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInput.Click
+    Private Sub tsbBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInput.Click, btnStep1.Click
         ' Any error while switching tabs is ignored.
         On Error Resume Next
         tabMain.SelectedIndex = 0
     End Sub
 
-    Private Sub tsbCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click
+    Private Sub tsbCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click, btnStep2.Click
         CreateReport(True)
     End Sub
 

@@ -277,11 +277,10 @@ Partial Public Class frmLiquefaction
             End If
         End If
 
-        VersionNum = GetSetting(AppName, "Install", "VersionNum", VERSION_STANDARD)
+        CurrentProgramLanguage = GetSetting(AppName, "Settings", "Language", cvbEnglish)
 
-        ' English is checked only when the stored version equals VERSION_STANDARD. Any other value
-        ' checks Spanish.
-        EnglishToolStripMenuItem.Checked = VersionNum = VERSION_STANDARD
+        ' English is checked only when the stored language is English. Any other value checks Spanish.
+        EnglishToolStripMenuItem.Checked = CurrentProgramLanguage = cvbEnglish
         SpanishToolStripMenuItem.Checked = Not EnglishToolStripMenuItem.Checked
 
         Me.WindowState = FormWindowState.Normal

@@ -156,12 +156,12 @@ Partial Public Class frmLiquefaction
 
     End Sub
 
-    Private Sub mnuOutput1_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuOutput1.Click
+    Private Sub mnuOutput1_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuOutput1.Click, lnkTabular.LinkClicked
         On Error Resume Next
         tabMain.SelectedIndex = 1 : tabOutputs.SelectedIndex = 3
     End Sub
 
-    Private Sub mnuOutput2_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuOutput2.Click
+    Private Sub mnuOutput2_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuOutput2.Click, lnkResults1.LinkClicked, ChartsToolStripMenuItem.Click, btnResults2.ButtonClick
         On Error Resume Next
         tabMain.SelectedIndex = 1 : tabOutputs.SelectedIndex = 0
     End Sub

@@ -66,9 +66,7 @@ Public Module modGlobals
     End Property
 
     Public Const VERSION_VIEWER As String = "Viewer"
-    Public Const VERSION_STANDARD As String = "Standard"
     Public Const PRODUCT_ID As String = "8"
-    Public VersionNum As String = VERSION_STANDARD
 
     Public ReadOnly Property IsViewerVersion As Boolean
         Get
@@ -186,7 +184,7 @@ Namespace FenneTix
 Public Module HelpFiles
     Public Sub OpenFile(ByVal owner As Form, ByVal topic As String)
         Dim path As String = IO.Path.Combine(Application.StartupPath, topic)
-        If topic <> "" AndAlso IO.File.Exists(path) Then Process.Start(path) Else JaldetiaTools.Project.Navigate2(topic)
+        If topic <> "" AndAlso IO.File.Exists(path) Then JaldetiaTools.Project.Opener(path) Else JaldetiaTools.Project.Navigate2(topic)
     End Sub
 
     Public Sub OpenHelp(ByVal owner As Form, ByVal topic As String)
