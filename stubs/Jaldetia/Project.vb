@@ -87,9 +87,10 @@ Namespace JaldetiaTools
         Public Const HomePage As String = "http://www.dallatix.com/"
 
         ''' <summary>
-        ''' The system's opener of documents and addresses; a test may put its own in its place.
+        ''' The system's opener of documents and addresses (xdg-open: Mono opens no address itself); a test
+        ''' may put its own in its place.
         ''' </summary>
-        Public Shared Opener As Action(Of String) = Sub(target) Diagnostics.Process.Start(target)
+        Public Shared Opener As Action(Of String) = Sub(target) Diagnostics.Process.Start("xdg-open", """" & target & """")
 
         ''' <summary>
         ''' Opens a page of the maker's web site (a path relative to it, or a full address) in the browser.

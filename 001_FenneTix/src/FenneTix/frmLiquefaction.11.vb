@@ -242,9 +242,9 @@ Err_ReadGridData:
                     rbBDT_Sy.Checked = True
                 End If
                 chkBDT_ApplyDepthCorrection.Checked = .BDT.ApplyDepthCorrection
-                ' NCEER maps to the first entry and every other method to its value minus 2, so a
-                ' method value of 3 selects index 1.
-                cmbBDT_Method.SelectedIndex = IIf(.BDT.BDTMethod = Liquefaction.enuBDTMethod.NCEER, 0, .BDT.BDTMethod - 2)
+                ' NCEER maps to the Harder & Seed entry (index 2, as rbSeed_CheckedChanged sets it) and
+                ' every other method to its value minus 2, so a method value of 3 selects index 1.
+                cmbBDT_Method.SelectedIndex = IIf(.BDT.BDTMethod = Liquefaction.enuBDTMethod.NCEER, 2, .BDT.BDTMethod - 2)
                 cmbBDT_DepthCorrectionMethod.SelectedIndex = .BDT.DepthCorrectionMethod - 1
 
                 ' Thin Layer Correction Method

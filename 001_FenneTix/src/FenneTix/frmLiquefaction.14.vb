@@ -291,7 +291,7 @@ Partial Public Class frmLiquefaction
         On Error Resume Next
 
         ' Opens in the default browser. Any error is ignored.
-        System.Diagnostics.Process.Start("http://www.dallatix.com/")
+        NovoTools.Project.Navigate2("http://www.dallatix.com/")
     End Sub
 
     Private Sub SlopeStabilityAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuSeismicInfo.Click, btnSeismicInfo.Click, btnSiteSpecificData.Click
