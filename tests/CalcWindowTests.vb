@@ -6,7 +6,7 @@ Public Class CalcWindowTests
 
     ' Runs a click while a timer answers each dialog it opens: message boxes are closed (No) and their
     ' texts kept; any other dialog is handed to fill.
-    Private Shared Function Answering(click As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
+    Friend Shared Function Answering(click As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
         Dim shown As New List(Of String)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
@@ -35,7 +35,7 @@ Public Class CalcWindowTests
 
     ' The profile of EngineTests, typed into the window: 3 m sand over 5 m sand over 4 m clay (a clay
     ' is never checked), water at 2 m, SPT 8 / 10 / 12 at 1.5 / 5 / 9 m, ER 60 %, Liao & Whitman CN.
-    Private Shared Sub TypeProfile(f As frmLiquefaction)
+    Friend Shared Sub TypeProfile(f As frmLiquefaction)
         f.txtGWT.Text = "2" : f.txtER.Text = "60" : f.cmbCn.SelectedIndex = 0
         Dim soil = f.dgSoil
         soil.Rows.Count = 4

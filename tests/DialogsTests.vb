@@ -34,6 +34,33 @@ Public Class DialogsTests
     End Function
 
     <Fact>
+    Public Sub OptionsSavedAndReadBackChangeWhatTheNextCalculationUses()
+        Dim f = Open()
+        CurrentProject.JobTitle = "Test"
+        CalcWindowTests.TypeProfile(f)
+        Dim sigmaAt5 = Function()
+                           Assert.Empty(CalcWindowTests.Answering(Sub() f.btnCalculate.PerformClick()))
+                           Return f.dgCRR(3, StringTable.GetText(13764))
+                       End Function
+        Try
+            Assert.Equal(92.0, sigmaAt5())
+            CalcWindowTests.Answering(Sub() f.mnuPreferences.PerformClick(),
+                                      Sub(w)
+                                          Dim d = DirectCast(w, frmOptions)
+                                          d.rbImperial.Checked = True
+                                          d.btnSave.PerformClick()
+                                      End Sub)
+            Assert.Equal("2", GetSetting(strProductName, "Settings", "Default.Units"))
+            ' 5 ft under 18 pcf: 0.09 (ksf)
+            Assert.Equal(0.09, sigmaAt5())
+        Finally
+            SaveSetting(strProductName, "Settings", "Default.Units", "1")
+            Units = UnitSystem.Metric
+        End Try
+        f.Hide()
+    End Sub
+
+    <Fact>
     Public Sub LoadingDialogValuesReachTheLoadingLabel()
         Dim f = Open()
         Answer(Function(w) TypeOf w Is frmLoading,

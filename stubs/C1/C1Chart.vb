@@ -83,11 +83,11 @@ Namespace C1.Win.C1Chart
         Public Color As Color = Color.Black, Shape As SymbolShapeEnum = SymbolShapeEnum.Circle, Size As Integer = 5
     End Class
 
-    ' A growable list of values: setting an index past the end extends it. Changes counts the edits
-    ' of every chart's data, so that a chart redraws when its data change.
+    ' A growable list of values: setting an index past the end extends it. The chart that shows it
+    ' redraws when it changes.
     Partial Public Class ChartDataArray
         Friend ReadOnly List As New List(Of Object)
-        Friend Shared Changes As Integer
+        Friend Owner As Control
         Default Public Property Item(index As Integer) As Object
             Get
                 Return List(index)
@@ -97,7 +97,7 @@ Namespace C1.Win.C1Chart
                     List.Add(Nothing)
                 End While
                 List(index) = value
-                Changes += 1
+                Changed()
             End Set
         End Property
         Public ReadOnly Property Length As Integer
@@ -107,11 +107,14 @@ Namespace C1.Win.C1Chart
         End Property
         Public Sub Add(value As Object)
             List.Add(value)
-            Changes += 1
+            Changed()
         End Sub
         Public Sub Clear()
             List.Clear()
-            Changes += 1
+            Changed()
+        End Sub
+        Private Sub Changed()
+            If Owner IsNot Nothing Then Owner.Invalidate()
         End Sub
     End Class
 
@@ -123,6 +126,7 @@ Namespace C1.Win.C1Chart
 
     Partial Public Class ChartDataSeriesCollection
         Friend ReadOnly List As New List(Of ChartDataSeries)
+        Friend Owner As Control
         Default Public ReadOnly Property Item(index As Integer) As ChartDataSeries
             Get
                 While List.Count <= index
@@ -141,6 +145,7 @@ Namespace C1.Win.C1Chart
         End Sub
         Public Function AddNewSeries() As ChartDataSeries
             Dim s As New ChartDataSeries
+            s.X.Owner = Owner : s.Y.Owner = Owner : s.Y1.Owner = Owner
             s.LineStyle.Color = Palette(List.Count Mod Palette.Length) : s.SymbolStyle.Color = s.LineStyle.Color
             List.Add(s)
             Return s
@@ -164,7 +169,7 @@ Namespace C1.Win.C1Chart
     End Class
 
     Partial Public Class ChartGroupsCollection
-        Private ReadOnly List As New List(Of ChartGroup) From {New ChartGroup, New ChartGroup}
+        Friend ReadOnly List As New List(Of ChartGroup) From {New ChartGroup, New ChartGroup}
         Default Public ReadOnly Property Item(index As Integer) As ChartGroup
             Get
                 Return List(index)
@@ -291,6 +296,9 @@ Namespace C1.Win.C1Chart
 
         Public Sub New()
             ChartArea = New Area(Me)
+            For Each g In ChartGroups.List
+                g.ChartData.SeriesList.Owner = Me
+            Next
             SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
         End Sub
 
@@ -334,22 +342,7 @@ Namespace C1.Win.C1Chart
             Return Tuple.Create(lo, hi)
         End Function
 
-        ' Data set after the chart was drawn show once the program is idle.
-        Private drawn As Integer = -1
-        Protected Overrides Sub OnHandleCreated(e As EventArgs)
-            MyBase.OnHandleCreated(e)
-            AddHandler Application.Idle, AddressOf RedrawChangedData
-        End Sub
-        Protected Overrides Sub OnHandleDestroyed(e As EventArgs)
-            RemoveHandler Application.Idle, AddressOf RedrawChangedData
-            MyBase.OnHandleDestroyed(e)
-        End Sub
-        Private Sub RedrawChangedData(sender As Object, e As EventArgs)
-            If drawn <> ChartDataArray.Changes Then Invalidate()
-        End Sub
-
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            drawn = ChartDataArray.Changes
             MyBase.OnPaint(e)
             Dim g = e.Graphics
             If UseAntiAliasedGraphics Then g.SmoothingMode = SmoothingMode.AntiAlias
