@@ -345,6 +345,9 @@ Partial Public Class frmLiquefaction
 
     Private Sub ShowOptions(sender As Object, e As EventArgs) Handles mnuPreferences.Click
         ShowOptions()
+        ' The unit system the dialog saved reaches the calculation (LoadDesignPreferences): the
+        ' captions follow it.
+        initializeCommonAnalysisVARs()
     End Sub
 
     Private Sub ShowOptions(Optional ChooseDefaults As Boolean = False)
