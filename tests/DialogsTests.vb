@@ -4,13 +4,6 @@ Imports FenneTix
 
 Public Class DialogsTests
 
-    Private Shared Function Open() As frmLiquefaction
-        Dim f As New frmLiquefaction
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
     ''' <summary>
     ''' Runs a command of the window; the first window that <paramref name="isDialog"/> picks while it runs is handed
     ''' to <paramref name="answer"/>, which sets and clicks its controls or closes it.
@@ -35,7 +28,7 @@ Public Class DialogsTests
 
     <Fact>
     Public Sub OptionsSavedAndReadBackChangeWhatTheNextCalculationUses()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         CurrentProject.JobTitle = "Test"
         CalcWindowTests.TypeProfile(f)
         Dim sigmaAt5 = Function()
@@ -62,7 +55,7 @@ Public Class DialogsTests
 
     <Fact>
     Public Sub LoadingDialogValuesReachTheLoadingLabel()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Answer(Function(w) TypeOf w Is frmLoading,
                Sub(w)
                    Dim d = DirectCast(w, frmLoading)
@@ -77,7 +70,7 @@ Public Class DialogsTests
 
     <Fact>
     Public Sub CorrectionsDialogHostsTheGroupOfTheTestType()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         f.rbBPT.Checked = True
         Dim hosted As Control() = Nothing
         Answer(Function(w) TypeOf w Is frmCorrections,
@@ -92,7 +85,7 @@ Public Class DialogsTests
 
     <Fact>
     Public Sub ChartClickOpensTheChartInItsOwnWindow()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Dim chart As C1Chart = f.chSafetyFactor, shown As Boolean
         Dim place = chart.Parent
         Answer(Function(w) w IsNot f AndAlso w.Contains(chart),
@@ -109,10 +102,10 @@ Public Class DialogsTests
     <Fact>
     Public Sub LanguageChoicePersistsAcrossANewWindow()
         JaldetiaTools.Project.Opener = Sub(target) Return
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         f.SpanishToolStripMenuItem.PerformClick()
         f.Hide()
-        Dim g = Open()
+        Dim g = WindowTests.Open()
         Assert.True(g.SpanishToolStripMenuItem.Checked)
         Assert.False(g.EnglishToolStripMenuItem.Checked)
         g.EnglishToolStripMenuItem.PerformClick()
@@ -123,7 +116,7 @@ Public Class DialogsTests
     Public Sub HelpOpensItsPageWithTheSystemOpener()
         Dim opened As String = Nothing
         JaldetiaTools.Project.Opener = Sub(target) opened = target
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         f.tlbHelp.PerformClick()
         Assert.Equal("http://www.dallatix.com/LiqInputData", opened)
         f.Hide()
@@ -131,7 +124,7 @@ Public Class DialogsTests
 
     <Fact>
     Public Sub LicenceManagerReportsNotLicensed()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Dim shown As String = Nothing
         Answer(Function(w) MessageText(w) IsNot Nothing,
                Sub(w)
