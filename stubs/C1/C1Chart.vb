@@ -83,9 +83,11 @@ Namespace C1.Win.C1Chart
         Public Color As Color = Color.Black, Shape As SymbolShapeEnum = SymbolShapeEnum.Circle, Size As Integer = 5
     End Class
 
-    ' A growable list of values: setting an index past the end extends it.
+    ' A growable list of values: setting an index past the end extends it. The chart that shows it
+    ' redraws when it changes.
     Partial Public Class ChartDataArray
         Friend ReadOnly List As New List(Of Object)
+        Friend Owner As Control
         Default Public Property Item(index As Integer) As Object
             Get
                 Return List(index)
@@ -95,6 +97,7 @@ Namespace C1.Win.C1Chart
                     List.Add(Nothing)
                 End While
                 List(index) = value
+                Changed()
             End Set
         End Property
         Public ReadOnly Property Length As Integer
@@ -104,9 +107,14 @@ Namespace C1.Win.C1Chart
         End Property
         Public Sub Add(value As Object)
             List.Add(value)
+            Changed()
         End Sub
         Public Sub Clear()
             List.Clear()
+            Changed()
+        End Sub
+        Private Sub Changed()
+            If Owner IsNot Nothing Then Owner.Invalidate()
         End Sub
     End Class
 
@@ -118,6 +126,7 @@ Namespace C1.Win.C1Chart
 
     Partial Public Class ChartDataSeriesCollection
         Friend ReadOnly List As New List(Of ChartDataSeries)
+        Friend Owner As Control
         Default Public ReadOnly Property Item(index As Integer) As ChartDataSeries
             Get
                 While List.Count <= index
@@ -136,6 +145,7 @@ Namespace C1.Win.C1Chart
         End Sub
         Public Function AddNewSeries() As ChartDataSeries
             Dim s As New ChartDataSeries
+            s.X.Owner = Owner : s.Y.Owner = Owner : s.Y1.Owner = Owner
             s.LineStyle.Color = Palette(List.Count Mod Palette.Length) : s.SymbolStyle.Color = s.LineStyle.Color
             List.Add(s)
             Return s
@@ -159,7 +169,7 @@ Namespace C1.Win.C1Chart
     End Class
 
     Partial Public Class ChartGroupsCollection
-        Private ReadOnly List As New List(Of ChartGroup) From {New ChartGroup, New ChartGroup}
+        Friend ReadOnly List As New List(Of ChartGroup) From {New ChartGroup, New ChartGroup}
         Default Public ReadOnly Property Item(index As Integer) As ChartGroup
             Get
                 Return List(index)
@@ -286,6 +296,9 @@ Namespace C1.Win.C1Chart
 
         Public Sub New()
             ChartArea = New Area(Me)
+            For Each g In ChartGroups.List
+                g.ChartData.SeriesList.Owner = Me
+            Next
             SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
         End Sub
 
