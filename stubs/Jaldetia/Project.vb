@@ -7,7 +7,6 @@ Namespace JaldetiaTools
     Partial Public Class Project
         Public JobTitle As String = "", JobCode As String = "", Client As String = "", Address As String = "", CalculatedBy As String = "", CheckedBy As String = "", Testhole As String = ""
         Public CompanyName, CompanyDescr, CompanyLogoPath As String
-        Public ProjectNumber, Location, Area As String
         Public Boreholes As New List(Of Borehole)
 
         Public Sub New()
@@ -15,12 +14,6 @@ Namespace JaldetiaTools
 
         Public Sub New(ByVal loadSettings As Boolean)
         End Sub
-
-        Public ReadOnly Property IsReady As Boolean
-            Get
-                Return ProjectNumber <> "" OrElse Location <> "" OrElse Area <> ""
-            End Get
-        End Property
 
         Public Sub AddBorehole(ByVal title As String, ByVal depth As Single, ByVal x As Single, ByVal y As Single, ByVal z As Single, ByVal index As Integer)
             Dim b As New Borehole With {.Title = title, .Depth = depth}
@@ -113,10 +106,16 @@ Namespace JaldetiaTools
         Public Const HomePage As String = "http://www.dallatix.com/"
 
         ''' <summary>
+        ''' The system's opener of documents and addresses (xdg-open: Mono opens no address itself); a test
+        ''' may put its own in its place.
+        ''' </summary>
+        Public Shared Opener As Action(Of String) = Sub(target) Diagnostics.Process.Start("xdg-open", """" & target & """")
+
+        ''' <summary>
         ''' Opens a page of the maker's web site (a path relative to it, or a full address) in the browser.
         ''' </summary>
         Public Shared Sub Navigate2(ByVal page As String)
-            Diagnostics.Process.Start(If(page.StartsWith("http"), page, HomePage & page))
+            Opener(If(page.StartsWith("http"), page, HomePage & page))
         End Sub
 
         ''' <summary>
