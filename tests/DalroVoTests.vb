@@ -14,7 +14,7 @@ Public Class DalroVoTests
         "create table SAMPLE (POINTID text, DEPTH double, BLOW1 double, BLOW2 double, BLOW3 double, N60 double, SCAR_DNSTY text);" &
         "insert into SAMPLE values ('B-1', 15, 6, 8, 9, 17, 'dense'), ('B-1', 5, 3, 4, 5, 9, 'loose'), ('B-2', 12, 2, 2, 3, 5, 'loose'), ('B-2', 4, 1, 1, 2, 3, 'soft');"
 
-    Private Shared Function MakeProject() As String
+    Friend Shared Function MakeProject() As String
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".gpj")
         Using cn As New SqliteConnection("Data Source=" & file)
             cn.Open()
@@ -42,7 +42,7 @@ Public Class DalroVoTests
         tm.Start()
     End Sub
 
-    Private Shared Sub Map(f As frmSmartSync)
+    Friend Shared Sub Map(f As frmSmartSync)
         f.chkSaveSettings.Checked = False
         f.cmbProj_DepthUnit.Text = "ft"
         f.cmbProj_Table.Text = "PROJECT"
@@ -147,14 +147,20 @@ Public Class DalroVoTests
         Assert.Equal(3.658, bh.SoilLayers(0).ToDepth, 3)
     End Sub
 
-    <Fact>
-    Public Sub LogPlotExportIsParsedAndImported()
+    ' A LogPlot 7 export (in feet): two layers and two SPT curve blocks.
+    Friend Shared Function MakeLogPlot() As String
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
         IO.File.WriteAllLines(file, {"LogPlot 7 data", "SOIL LAYERS INFORMATION:",
             "0" & vbTab & "2.5" & vbTab & "Silty clay", "Top" & vbTab & "Sand Grain Size (mm)",
             "2.5" & vbTab & "6" & vbTab & "Fine sand", "Top" & vbTab & "Fines Content (Pct)",
             "CURVE BLOCK SPT DATA: B1", "100" & vbTab & "12", "98.5" & vbTab & "15", "Elev" & vbTab & "Fines Content (Pct)",
             "CURVE BLOCK SPT DATA: B2", "50" & vbTab & "40", "Elev" & vbTab & "Fines Content (Pct)"})
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub LogPlotExportIsParsedAndImported()
+        Dim file = MakeLogPlot()
         Dim s As New SmartSync
         Dim blocks As String = ""
         WhenShown(Of frmLogPlot)(Sub(f)

@@ -49,8 +49,8 @@ Public Class frmLogPlot
 
     Private Sub LoadLogPlot()
 
-        dgLayers.Rows.Count = 2
-        dgTests.Rows.Count = 2
+        dgLayers.Rows.Count = 1
+        dgTests.Rows.Count = 1
 
         Dim cnt As Integer
         cmbCurveBlocks.Items.Clear()
@@ -162,7 +162,7 @@ Public Class frmLogPlot
     Private Sub cmbCurveBlocks_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCurveBlocks.SelectedIndexChanged
 
         Dim cnt As Integer
-        dgTests.Rows.Count = 2
+        dgTests.Rows.Count = 1
         Dim readFile As New StreamReader(General.dataFilename)
         Dim data As String
         While Not readFile.EndOfStream

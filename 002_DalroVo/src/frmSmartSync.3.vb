@@ -182,17 +182,16 @@ Partial Public Class frmSmartSync
     ''' Loads the Mapping Information from a text file
     ''' </summary>
     Private Sub LoadMySettings(Optional ByVal strMappingFile As String = "")
-        ' The default source is in the application folder, not AppData.
         Dim AppdataPath As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
         Dim AppdataPath_File As String
         If DatabaseType = enDatabaseType.gINT Then
-            If strMappingFile = "" Then strMappingFile = Application.StartupPath & "\gINT.bmp"
+            If strMappingFile = "" Then strMappingFile = AppdataPath & "\gINT.bmp"
             AppdataPath_File = AppdataPath & "\gINT.bmp"
         ElseIf DatabaseType = enDatabaseType.GAEA Then
-            If strMappingFile = "" Then strMappingFile = Application.StartupPath & "\Gaea.bmp"
+            If strMappingFile = "" Then strMappingFile = AppdataPath & "\Gaea.bmp"
             AppdataPath_File = AppdataPath & "\Gaea.bmp"
         Else
-            If strMappingFile = "" Then strMappingFile = Application.StartupPath & "\gINT.bmp"
+            If strMappingFile = "" Then strMappingFile = AppdataPath & "\gINT.bmp"
             AppdataPath_File = AppdataPath & "\gINT.bmp"
         End If
 
@@ -202,7 +201,7 @@ Partial Public Class frmSmartSync
         End If
         ' The source is copied over the per-user AppData file and read from there, so that copy
         ' always matches the last loaded mapping.
-        System.IO.File.Copy(strMappingFile, AppdataPath_File, True)
+        If strMappingFile <> AppdataPath_File Then System.IO.File.Copy(strMappingFile, AppdataPath_File, True)
         strMappingFile = AppdataPath_File
 
 

@@ -131,6 +131,8 @@ Partial Public Class frmLiquefaction
                     ' The requested depth unit follows the form's unit system, so imported depths
                     ' arrive in the units already shown.
                     .Import_LogPLot7(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
+                ElseIf d = SmartSync.enDatabaseType.GeoSystems Then
+                    .Import_GeoSystem(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 Else
                     .Import_SmartSync(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
                 End If
