@@ -147,7 +147,7 @@ Public Class DalroVoTests
         Assert.Equal(3.658, bh.SoilLayers(0).ToDepth, 3)
     End Sub
 
-    ' A LogPlot 7 export (in feet): two layers and two SPT curve blocks.
+    ' A LogPlot 7 export: two layers and two SPT curve blocks.
     Friend Shared Function MakeLogPlot() As String
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
         IO.File.WriteAllLines(file, {"LogPlot 7 data", "SOIL LAYERS INFORMATION:",

@@ -50,13 +50,6 @@ Public Class ImportWindowTests
         Assert.Null(failure)
     End Sub
 
-    Private Shared Function Open() As frmLiquefaction
-        Dim f As New frmLiquefaction
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
     Private Shared Function Rows(grid As C1.Win.C1FlexGrid.C1FlexGrid, cols As Integer) As String
         Return String.Join("|", Enumerable.Range(1, grid.Rows.Count - 2).Select(Function(r) String.Join(";", Enumerable.Range(0, cols).Select(Function(c) grid.GetDataDisplay(r, grid.Cols(c).Name)))))
     End Function
@@ -65,7 +58,7 @@ Public Class ImportWindowTests
     Public Sub GintImportFillsTheInputPageAndACancelledImportLeavesIt()
         Dim mapping = Path.Combine(Application.UserAppDataPath, "gINT.bmp")
         File.Delete(mapping)
-        Dim f = Open(), project = DalroVoTests.MakeProject()
+        Dim f = WindowTests.Open(), project = DalroVoTests.MakeProject()
         Click(f.mnuImportgINT, FileName(project),
               Sub(w As frmSmartSync)
                   DalroVoTests.Map(w)
@@ -107,7 +100,7 @@ Public Class ImportWindowTests
 
     <Fact>
     Public Sub GeoSystemItemImportsALocationThroughTheGintServerDialog()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Click(f.mnuImportGeoSystem,
               Sub(w As frmGeoSystem)
                   w.btnBrowse.PerformClick()
@@ -122,7 +115,7 @@ Public Class ImportWindowTests
 
     <Fact>
     Public Sub LogPlotImportTakesTheLastFileChosenOnly()
-        Dim f = Open(), first = DalroVoTests.MakeLogPlot(), layersOnly = first & ".txt"
+        Dim f = WindowTests.Open(), first = DalroVoTests.MakeLogPlot(), layersOnly = first & ".txt"
         File.WriteAllLines(layersOnly, File.ReadAllLines(first).TakeWhile(Function(l) Not l.StartsWith("CURVE BLOCK")))
         Click(f.btnImportLogPlot,
               Sub(w As frmLogPlot)

@@ -8,7 +8,7 @@ Imports FenneTix
 
 Public Class WindowTests
 
-    Private Shared Function Open() As frmLiquefaction
+    Friend Shared Function Open() As frmLiquefaction
         Dim f As New frmLiquefaction
         f.Show()
         Application.DoEvents()
