@@ -110,6 +110,11 @@ Public Class ImportWindowTests
         Assert.Equal(CSng(6 * 0.3048).ToString(), f.txtGWT.Text)
         Assert.Equal("1.22;3|3.66;5", Rows(f.dgFieldTest, 2))
         Assert.Equal(2.44, CDbl(f.dgSoil(1, 0)))
+        ' The location brings no project title: Calculate asks for one.
+        Click(f.btnCalculate, Sub(w)
+                                  Assert.NotEmpty(w.Controls.Find("Job title", True))
+                                  w.Close()
+                              End Sub)
         f.Hide()
     End Sub
 

@@ -138,7 +138,8 @@ Partial Public Class frmLiquefaction
                 End If
                 ' If the user does not confirm, the project and grids are left untouched.
                 If .blnConfirmed = True Then
-                    myProject.JobTitle = .Data.ProjectTitle
+                    ' LogPlot and GeoSystem bring no title: it is left blank, for the calculation to ask.
+                    myProject.JobTitle = If(.Data.ProjectTitle, "")
                     ' An empty borehole list throws here, and the Catch below shows the message.
                     myProject.Testhole = .Data.Boreholes(0).Title
                     myProject.Boreholes.Clear()
