@@ -131,12 +131,15 @@ Partial Public Class frmLiquefaction
                     ' The requested depth unit follows the form's unit system, so imported depths
                     ' arrive in the units already shown.
                     .Import_LogPLot7(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
+                ElseIf d = SmartSync.enDatabaseType.GeoSystems Then
+                    .Import_GeoSystem(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 Else
                     .Import_SmartSync(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
                 End If
                 ' If the user does not confirm, the project and grids are left untouched.
                 If .blnConfirmed = True Then
-                    myProject.JobTitle = .Data.ProjectTitle
+                    ' LogPlot and GeoSystem bring no title: it is left blank, for the calculation to ask.
+                    myProject.JobTitle = If(.Data.ProjectTitle, "")
                     ' An empty borehole list throws here, and the Catch below shows the message.
                     myProject.Testhole = .Data.Boreholes(0).Title
                     myProject.Boreholes.Clear()
