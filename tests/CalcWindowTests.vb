@@ -4,27 +4,6 @@ Imports FenneTix
 
 Public Class CalcWindowTests
 
-    ' Runs a click while a timer answers each dialog it opens: message boxes are closed (No) and their
-    ' texts kept; any other dialog is handed to fill.
-    Friend Shared Function Answering(click As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
-        Dim shown As New List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each w As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   Dim text = w.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   If text IsNot Nothing Then
-                                       shown.Add(text.GetValue(w)) : w.Close()
-                                   ElseIf w.Modal AndAlso fill IsNot Nothing Then
-                                       fill(w)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        click()
-        t.Stop()
-        Return shown
-    End Function
-
     Private Shared Function Open() As frmLiquefaction
         Dim f As New frmLiquefaction
         f.Show()
@@ -59,7 +38,7 @@ Public Class CalcWindowTests
     Public Sub SeismicInputAndCalculateFillTheResultTablesAndCharts()
         Dim f = Open()
         TypeProfile(f)
-        Dim asked = Answering(Sub() f.btnSeismicInfo.PerformClick(),
+        Dim asked = FilesTests.Answering(Sub() f.btnSeismicInfo.PerformClick(), "No", other:=
                               Sub(d)
                                   d.Controls.Find("Magnitude M", True)(0).Text = "7.5"
                                   d.Controls.Find("PGA (g)", True)(0).Text = "0.3"
@@ -68,7 +47,7 @@ Public Class CalcWindowTests
                                   DirectCast(d.AcceptButton, Button).PerformClick()
                               End Sub)
         Assert.Single(asked)
-        Assert.Empty(Answering(Sub() f.btnCalculate.PerformClick()))
+        Assert.Empty(FilesTests.Answering(Sub() f.btnCalculate.PerformClick(), "No"))
         Assert.Equal(1, f.tabMain.SelectedIndex)
 
         ' Row 3 is 5 m (rows 0-1 are headers); the hand-checked values are in EngineTests.
@@ -98,10 +77,10 @@ Public Class CalcWindowTests
         Dim f = Open()
         TypeProfile(f)
         f.txtER.Text = "100"
-        Assert.Equal({cCommon.RM.GetString("msg_CheckEmbankmentRatio")}, Answering(Sub() f.btnCalculate.PerformClick()))
+        Assert.Equal({cCommon.RM.GetString("msg_CheckEmbankmentRatio")}, FilesTests.Answering(Sub() f.btnCalculate.PerformClick(), "No"))
         f.txtER.Text = "60"
         f.dgFieldTest.Rows.Count = 1
-        Assert.Equal({cCommon.RM.GetString("msg_NoFieldTest")}, Answering(Sub() f.btnCalculate.PerformClick()))
+        Assert.Equal({cCommon.RM.GetString("msg_NoFieldTest")}, FilesTests.Answering(Sub() f.btnCalculate.PerformClick(), "No"))
         Assert.Equal(0, f.tabMain.SelectedIndex)
         Assert.Equal(2, f.dgCRR.Rows.Count)
         Assert.False(f.btnResults2.Enabled)

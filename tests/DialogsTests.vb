@@ -32,12 +32,12 @@ Public Class DialogsTests
         CurrentProject.JobTitle = "Test"
         CalcWindowTests.TypeProfile(f)
         Dim sigmaAt5 = Function()
-                           Assert.Empty(CalcWindowTests.Answering(Sub() f.btnCalculate.PerformClick()))
+                           Assert.Empty(FilesTests.Answering(Sub() f.btnCalculate.PerformClick(), "No"))
                            Return f.dgCRR(3, StringTable.GetText(13764))
                        End Function
         Try
             Assert.Equal(92.0, sigmaAt5())
-            CalcWindowTests.Answering(Sub() f.mnuPreferences.PerformClick(),
+            FilesTests.Answering(Sub() f.mnuPreferences.PerformClick(), "No", other:=
                                       Sub(w)
                                           Dim d = DirectCast(w, frmOptions)
                                           d.rbImperial.Checked = True

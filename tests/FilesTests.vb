@@ -14,7 +14,7 @@ Public Class FilesTests
 
     ' Runs act: each message box it shows is answered with the button named answer, each file dialog
     ' with fileName, and any other window it opens is handed once to other. Returns the messages shown.
-    Private Shared Function Answering(act As Action, Optional answer As String = "OK", Optional fileName As String = "", Optional other As Action(Of Form) = Nothing) As List(Of String)
+    Friend Shared Function Answering(act As Action, Optional answer As String = "OK", Optional fileName As String = "", Optional other As Action(Of Form) = Nothing) As List(Of String)
         Dim shown As New List(Of String), seen As New HashSet(Of Form), t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each w As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -34,13 +34,6 @@ Public Class FilesTests
         act()
         t.Stop()
         Return shown
-    End Function
-
-    Private Shared Function Open() As frmLiquefaction
-        Dim f As New frmLiquefaction
-        f.Show()
-        Application.DoEvents()
-        Return f
     End Function
 
     ' The data rows of a grid (the first columns of each), as text.
@@ -63,7 +56,7 @@ Public Class FilesTests
 
     <Fact>
     Public Sub ASavedProjectComesBackAfterNewAndOpen()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Fill(f)
         f.chkCorrections.Checked = False : f.txtER.Text = "70" : f.cmbCn.SelectedIndex = 0
         f.rbBPT.Checked = True : f.rbBDT_Sy.Checked = True : f.cmbBDT_Method.SelectedIndex = 1
@@ -100,7 +93,7 @@ Public Class FilesTests
         doc.UserProjectInfo.JobTitle = "Recent"
         doc.Save()
         CurrentProject.AddToHistory(AppName, file)
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Dim entry = f.mnuFileHistory.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.ToolTipText = file)
         Answering(Sub() entry.PerformClick())
         Assert.Equal("3;" & StringTable.GetText(15276) & ";18", Cells(f.dgSoil, 3))
@@ -112,7 +105,7 @@ Public Class FilesTests
     Public Sub ATextTableIsImportedIntoTheSoilGrid()
         Dim file = Path.Combine(Dir, "soil.txt")
         IO.File.WriteAllLines(file, {"Soil layers", "Thickness;Type;Unit weight", "2.5;sand;18", "4;clay;17.5", "", "9;ignored;1"})
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Run(f, "ImportTableAsCSV", f.dgSoil, file)
         Assert.Equal("2.5;" & StringTable.GetText(15276) & ";18|4;" & StringTable.GetText(15252) & ";17.5", Cells(f.dgSoil, 3))
         f.Hide()
@@ -120,7 +113,7 @@ Public Class FilesTests
 
     <Fact>
     Public Sub SelectedRowsAreDeletedAndATableIsCleared()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Fill(f)
         f.dgSoil.Rows(1).Selected = True
         Answering(Sub() f.btnDelRowSoil.PerformClick(), "Yes")
@@ -132,7 +125,7 @@ Public Class FilesTests
 
     <Fact>
     Public Sub ATableIsSavedAsText()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Fill(f)
         Dim file = Path.Combine(Dir, "tests.xls")
         IO.File.Delete(file)
@@ -152,7 +145,7 @@ Public Class FilesTests
             sheet.Cell(3, 1).Value = 3 : sheet.Cell(3, 2).Value = 12.4
             book.SaveAs(file)
         End Using
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Answering(Sub() f.btnImportExcel.PerformClick(), fileName:=file)
         Assert.Equal("1.5;8|3;12", Cells(f.dgFieldTest))
         f.Hide()
@@ -160,7 +153,7 @@ Public Class FilesTests
 
     <Fact>
     Public Sub TheReportIsBuiltWithItsPagesAndSavedAsPDF()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Fill(f)
         Dim file = Path.Combine(Dir, "report.pdf")
         IO.File.Delete(file)
@@ -175,7 +168,7 @@ Public Class FilesTests
 
     <Fact>
     Public Sub TheSoilProfileIsSavedAsABitmap()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         f.txtGWT.Text = "9"
         f.dgSoil.Rows.Count = 2
         f.dgSoil(1, 0) = 10 : f.dgSoil(1, 1) = "sand"
@@ -189,7 +182,7 @@ Public Class FilesTests
 
     <Fact>
     Public Sub OpeningAMissingFileShowsTheMessageAndChangesNothing()
-        Dim f = Open()
+        Dim f = WindowTests.Open()
         Fill(f)
         Dim soil = Cells(f.dgSoil), file = Path.Combine(Dir, "missing.sle")
         Dim shown = Answering(Sub() Run(f, "mnuOpenAll_Click", file, -1S))

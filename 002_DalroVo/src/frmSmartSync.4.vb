@@ -38,7 +38,7 @@ Partial Public Class frmSmartSync
         Shell(strIDgBoreholes, AppWinStyle.MaximizedFocus)
     End Sub
 
-    Private Sub btnImportGAEA_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnImportGAEA.Click
+    Private Sub btnImportGAEA_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnImportGAEA.Click, btnT_Access.Click
 
         Try
 
@@ -47,7 +47,8 @@ Partial Public Class frmSmartSync
                 .Title = strBrowse4datF
                 .Filter = strGaeaWellFilter
                 .FileName = "" 'not important what it is - what is important is the Folder to start browsing from.
-                .FilterIndex = 1
+                ' The Access button opens the dialog on the Access entry of the filter.
+                .FilterIndex = IIf(sender Is btnT_Access, 2, 1)
 
                 Select Case .ShowDialog
                     Case DialogResult.Cancel
@@ -74,25 +75,6 @@ Partial Public Class frmSmartSync
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
-    End Sub
-
-    Private Sub btnT_Access_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnT_Access.Click
-        Try
-            Dim OpenFileDialog1 As New OpenFileDialog
-            With OpenFileDialog1
-                .Title = strBrowse4datF
-                .Filter = "MS Access Database (*.mdb;*.accdb)|*.mdb;*.accdb"
-                .FileName = ""
-                If .ShowDialog = DialogResult.Cancel Then Return
-
-                General.dataFilename = .FileName
-                General.DatabaseType = SmartSync.enDatabaseType.Access
-                LoadGINT(MetricOutputUnits)
-                LoadMySettings("")
-            End With
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
-        End Try
     End Sub
 
     ''' <summary>

@@ -556,6 +556,13 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
+        ''' <summary>
+        ''' Ends the cell edit in progress, keeping what was typed.
+        ''' </summary>
+        Public Function FinishEditing() As Boolean
+            Return EndEdit()
+        End Function
+
         ' Sorts the data rows (fixed rows and the template stay), numbers by value, other values as text.
         Public Overloads Sub Sort(flags As SortFlags, col As Integer)
             Dim f = Rows.Fixed, n = DataEnd - f
