@@ -92,7 +92,7 @@ Public Class FilesTests
         Dim doc As New Liquefaction With {.ProjectFilename = file, .Boreholes = "3" & vbTab & StringTable.GetText(15276) & vbTab & "18", .FieldTests = "2" & vbTab & "12"}
         doc.UserProjectInfo.JobTitle = "Recent"
         doc.Save()
-        CurrentProject.AddToHistory(AppName, file)
+        CurrentProject.AddToHistory(strProductName, file)
         Dim f = WindowTests.Open()
         Dim entry = f.mnuFileHistory.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.ToolTipText = file)
         Answering(Sub() entry.PerformClick())

@@ -75,18 +75,6 @@ Public Class Liquefaction
     Public Loading As New Cls_Loading
 
     ''' <summary>
-    ''' The loading data of the project (frmLoading), under the name the main window uses.
-    ''' </summary>
-    <XmlIgnore> Public Property myProject As Cls_Loading
-        Get
-            Return Loading
-        End Get
-        Set(ByVal value As Cls_Loading)
-            Loading = value
-        End Set
-    End Property
-
-    ''' <summary>
     ''' Writes the project file, asking for its name when it has none; False when nothing was written.
     ''' </summary>
     Public Function Save() As Boolean
@@ -123,10 +111,6 @@ Public Class Liquefaction
         ProjectFilename = fileName
         Return True
     End Function
-
-    Public Function LoadProjectFile(ByVal fileName As String) As Boolean
-        Return LoadFromFile(fileName)
-    End Function
 End Class
 
 ''' <summary>
@@ -143,24 +127,6 @@ Public Class Cls_Loading
     Public ReadOnly Property IsReady As Boolean
         Get
             Return sngShield > 0 And sngAcTime > 0
-        End Get
-    End Property
-
-    Public ReadOnly Property ProjectNumber As Single
-        Get
-            Return sngShield
-        End Get
-    End Property
-
-    Public ReadOnly Property Location As Single
-        Get
-            Return sngAcTime
-        End Get
-    End Property
-
-    Public ReadOnly Property Area As Single
-        Get
-            Return sngDisAhr
         End Get
     End Property
 

@@ -16,11 +16,11 @@ Public NotInheritable Class StringTable
 End Class
 
 ''' <summary>
-''' The same hidden string table as the report and help routines reach it.
+''' Stand-in for the hidden string table as the report and help routines reach it: the id itself.
 ''' </summary>
 Public Module r
     Public Function GetString(ByVal id As Integer) As String
-        Return StringTable.GetText(id)
+        Return id.ToString()
     End Function
 End Module
 End Namespace

@@ -128,7 +128,7 @@ Partial Public Class frmLiquefaction
             If Not Me.dgSoil.Rows(i).Item(0) Is Nothing Then
                 intCurrentLayerWidth = Val(Me.dgSoil.Rows(i).Item(0).ToString)
                 If Not Me.dgSoil.Rows(i).Item(1) Is Nothing Then
-                    graph.DrawString((Me.dgSoil.Rows(i).Item(1)).ToString.ToUpper & ": " & intCurrentLayerWidth & "" & IIf(intUnit = unit.english, " ft", " m") & "", New Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, intX + 120, (intGraphStartyAt + intCurrentDepth * intScale))
+                    graph.DrawString((Me.dgSoil.Rows(i).Item(1)).ToString.ToUpper & ": " & intCurrentLayerWidth & "" & IIf(Units = unit.english, " ft", " m") & "", New Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, intX + 120, (intGraphStartyAt + intCurrentDepth * intScale))
                 End If
                 intCurrentDepth = intCurrentDepth + intCurrentLayerWidth
             End If
@@ -140,7 +140,7 @@ Partial Public Class frmLiquefaction
             ' Tick length is 3 * (2 - i Mod 2): 6 px at even depths and 3 px at odd depths.
             d.DrawLine(Pens.Gray, intLayerWidth + 5, intGraphStartyAt + i * intScale, intLayerWidth + 5 + 3 * (2 - i Mod 2), intGraphStartyAt + i * intScale)
             ' English units label every tick; metric units label every fifth.
-            If i Mod IIf(intUnit = unit.english, 1, 5) = 0 Then
+            If i Mod IIf(Units = unit.english, 1, 5) = 0 Then
                 d.DrawString(i, Me.Font, Brushes.Gray, intLayerWidth + 12, intGraphStartyAt + i * intScale - 5)
             End If
         Next
@@ -169,7 +169,7 @@ Partial Public Class frmLiquefaction
             d.DrawLine(New Pen(Color.Purple, 2), intX1 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY1 * intScale, intX2 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY2 * intScale)
             d.FillEllipse(New SolidBrush(Color.LightGray), intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
             d.DrawEllipse(New Pen(Color.Black), intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(intUnit = unit.metric, "", ""), "N@1atm ~" & intX1), New Font("Tahoma", 8, FontStyle.Bold), Brushes.Black, intX1 / FTmaxDepth * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
+            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = unit.metric, "", ""), "N@1atm ~" & intX1), New Font("Tahoma", 8, FontStyle.Bold), Brushes.Black, intX1 / FTmaxDepth * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
             intX1 = intX2
             intY1 = intY2
         Next
@@ -241,19 +241,19 @@ Partial Public Class frmLiquefaction
 
     'Handles the event of pressing the Import Button on Soil Profile Tab
     Private Sub ImportSoilTable(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportSoil.Click
-        ImportTable(Me.dgSoil, "")
+        ImportTableAsCSV(Me.dgSoil, "")
     End Sub
 
     'Handles the event of pressing the Import Button on Field Tests Tab
     Private Sub btnimportSPT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImportSPT.Click
-        ImportTable(Me.dgFieldTest, "")
+        ImportTableAsCSV(Me.dgFieldTest, "")
         RefreshCharts()
     End Sub
 
     'handles the clear table button
     Private Sub mnuTclear_Click(sender As Object, e As EventArgs) Handles mnuTclear.Click
         ' These table menu actions act on ActiveControl, which must be one of the grids.
-        ClearTable(Me.ActiveControl)
+        DeleteAllRows(Me.ActiveControl)
     End Sub
 
     'handles deleting the selected row from the table
@@ -282,7 +282,7 @@ Partial Public Class frmLiquefaction
     End Sub
 
     Private Sub mnuTimport_Click(sender As Object, e As EventArgs) Handles mnuTimport.Click
-        ImportTable(Me.ActiveControl, "")
+        ImportTableAsCSV(Me.ActiveControl, "")
     End Sub
 
     Private Sub SaveAsMSExcelFormat(sender As Object, e As EventArgs) Handles SaveAsMSExcelToolStripMenuItem.Click
@@ -347,7 +347,7 @@ Partial Public Class frmLiquefaction
         ShowOptions()
         ' The unit system the dialog saved reaches the calculation (LoadDesignPreferences): the
         ' captions follow it.
-        initializeCommonAnalysisVARs()
+        InitializeUnits(False)
     End Sub
 
     Private Sub ShowOptions(Optional ChooseDefaults As Boolean = False)
@@ -357,7 +357,7 @@ Partial Public Class frmLiquefaction
             If ChooseDefaults Then MyOptions.tabMain.SelectedIndex = 1
             MyOptions.ShowDialog()
             ' The seismic module is reinitialised only when the dialog asks for seismic info.
-            If MyOptions.blnShowSeismicInfo Then InitializeSeismicHazardModule()
+            If MyOptions.blnShowSeismicInfo Then ShowSeismicInfo()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
@@ -369,8 +369,8 @@ Partial Public Class frmLiquefaction
         ' before both initialisers, which pick up any changed options.
         AppAndProjectVARS.LoadAppVARS()
 
-        initializeCommonAnalysisVARs()
-        initializeLiquefactionSpecificVars()
+        InitializeUnits(False)
+        AppAndProjectVARS.LoadAppVARS()
     End Sub
 
 #End Region

@@ -27,8 +27,8 @@ Partial Public Class frmLiquefaction
     ''' </summary>
     Private Sub mnuProjectInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjectInfo.Click, mnuJobInfo.Click, btnProjectInfo.Click
         Try
-            If BoreholeMaster.EditProjectInfo(True, False, IIf(CurrentProgramLanguage = cvbEnglish, True, False), True, True) Then
-                thisLiquefactionAssessment.UserProjectInfo = BoreholeMaster
+            If CurrentProject.EditProjectInfo(True, False, IIf(CurrentProgramLanguage = cvbEnglish, True, False), True, True) Then
+                thisLiquefactionAssessment.UserProjectInfo = CurrentProject
             End If
 
         Catch ex As Exception
@@ -50,9 +50,9 @@ Partial Public Class frmLiquefaction
             ' Make sure user info has been entered
             ' Otherwise, ask him to specify them
             ' -----------------------------------------
-            If BoreholeMaster.JobTitle = "" Then
+            If CurrentProject.JobTitle = "" Then
                 ' If the user cancels this dialog, the save is abandoned below.
-                res = BoreholeMaster.EditProjectInfo(True, False, True, False, True)
+                res = CurrentProject.EditProjectInfo(True, False, True, False, True)
             End If
 
             If Not res Then Exit Sub
@@ -64,10 +64,10 @@ Partial Public Class frmLiquefaction
             If pInfos Then
                 thisLiquefactionAssessment.Boreholes = ReadGridData(dgSoil)
                 thisLiquefactionAssessment.FieldTests = ReadGridData(dgFieldTest)
-                thisLiquefactionAssessment.UserProjectInfo = BoreholeMaster
+                thisLiquefactionAssessment.UserProjectInfo = CurrentProject
 
                 ' Label text without the project extension is not taken as a file path.
-                If lblFilename.Text.Contains(CPILiquefaction.MY_FILE_EXTENSION) Then
+                If lblFilename.Text.Contains(EXT_LIQ) Then
                     thisLiquefactionAssessment.ProjectFilename = lblFilename.Text
                 End If
 
@@ -93,9 +93,9 @@ Partial Public Class frmLiquefaction
             End If
 
             ' Add to history
-            BoreholeMaster.AddToHistory(WorkflowManager.ProjectState, thisLiquefactionAssessment.ProjectFilename)
+            CurrentProject.AddToHistory(strProductName, thisLiquefactionAssessment.ProjectFilename)
             ' Rebuild the list
-            RebuildFileHistory()
+            FillHistoryMenuItems()
 
             Me.Cursor = Cursors.Default
 
@@ -178,9 +178,9 @@ Err_ReadGridData:
             If Not File.Exists(filename) Then
                 MsgBox(ERRMSG_CANT_OPEN_FILE & filename, MsgBoxStyle.Critical)
                 ' fileHistoryIndex points at the history entry for this filename; -1 (no entry) removes none.
-                If fileHistoryIndex >= 0 Then BoreholeMaster.RemoveFromHistory(WorkflowManager.ProjectState, mnuFileHistory.DropDownItems(fileHistoryIndex).ToolTipText)
+                If fileHistoryIndex >= 0 Then CurrentProject.RemoveFromHistory(strProductName, mnuFileHistory.DropDownItems(fileHistoryIndex).ToolTipText)
                 ' Otherwise, rebuild the list (deleting the non-existent file from it)
-                RebuildFileHistory()
+                FillHistoryMenuItems()
                 Exit Sub
             End If
         End If
@@ -210,9 +210,9 @@ Err_ReadGridData:
             mvarSuspendScreenUpdate = True
 
             With thisLiquefactionAssessment
-                BoreholeMaster = .UserProjectInfo
+                CurrentProject = .UserProjectInfo
                 ' The calculation takes the seismic input of the project, as the seismic dialog hands it on.
-                m_LiqParams.SeismicInfo = BoreholeMaster.SeismicInfo
+                m_LiqParams.SeismicInfo = CurrentProject.SeismicInfo
 
                 ' Which Corrections to apply
                 chkCorrections.Checked = .Corrections.ApplyCorrections
@@ -259,34 +259,34 @@ Err_ReadGridData:
                 ' handler rewrites all ten CRR buttons whenever it fires, and would otherwise
                 ' override the stored choices.
                 btnCRR1.Checked = .CRRcurves.deterministicCurve_NCEER1997
-                InitializeCRRButtonAppearance(btnCRR1)
+                btnCRRtypeClicked(btnCRR1)
 
                 btnCRR2.Checked = .CRRcurves.deterministicCurve_Youd2001
-                InitializeCRRButtonAppearance(btnCRR2)
+                btnCRRtypeClicked(btnCRR2)
 
                 btnCRR3.Checked = .CRRcurves.deterministicCurve_Idriss2003
-                InitializeCRRButtonAppearance(btnCRR3)
+                btnCRRtypeClicked(btnCRR3)
 
                 btnCRR4.Checked = .CRRcurves.deterministicCurve_Moss2006
-                InitializeCRRButtonAppearance(btnCRR4)
+                btnCRRtypeClicked(btnCRR4)
 
                 btnCRR5.Checked = .CRRcurves.deterministicCurve_Kayen2010
-                InitializeCRRButtonAppearance(btnCRR5)
+                btnCRRtypeClicked(btnCRR5)
 
                 btnCRR6.Checked = .CRRcurves.deterministicCurve_Cetin2004
-                InitializeCRRButtonAppearance(btnCRR6)
+                btnCRRtypeClicked(btnCRR6)
 
                 btnCRR7.Checked = .CRRcurves.empiricalCurve_Seed1983
-                InitializeCRRButtonAppearance(btnCRR7)
+                btnCRRtypeClicked(btnCRR7)
 
                 btnCRR8.Checked = .CRRcurves.empiricalCurve_Vs_1996
-                InitializeCRRButtonAppearance(btnCRR8)
+                btnCRRtypeClicked(btnCRR8)
 
                 btnCRR9.Checked = .CRRcurves.probabilisticCurve_Moss2006
-                InitializeCRRButtonAppearance(btnCRR9)
+                btnCRRtypeClicked(btnCRR9)
 
                 btnCRR10.Checked = .CRRcurves.probabilisticCurve_Boulanger2012
-                InitializeCRRButtonAppearance(btnCRR10)
+                btnCRRtypeClicked(btnCRR10)
 
                 ' Unit Weight
                 chkGI.Checked = .UnitWeight.DoInterpolation
@@ -329,7 +329,7 @@ Err_ReadGridData:
                     Next
                 Catch ex As Exception
                 End Try
-                BoreholeMaster = .UserProjectInfo
+                CurrentProject = .UserProjectInfo
             End With
 
             mvarSuspendScreenUpdate = False
@@ -342,10 +342,10 @@ Err_ReadGridData:
             picSoil.Refresh()
 
             ' Add to history
-            BoreholeMaster.AddToHistory(WorkflowManager.ProjectState, lblFilename.Text)
+            CurrentProject.AddToHistory(strProductName, lblFilename.Text)
 
             ' Rebuild the list
-            RebuildFileHistory()
+            FillHistoryMenuItems()
 
             Me.Cursor = Cursors.Default
 
@@ -362,16 +362,16 @@ Err_ReadGridData:
     ''' <param name="checked"></param>
     ''' <remarks></remarks>
     Private Sub InitializeCRRbuttons(Optional checked As Boolean = True)
-        btnCRR1.Checked = checked : InitializeCRRButtonAppearance(btnCRR1)
-        btnCRR2.Checked = checked : InitializeCRRButtonAppearance(btnCRR2)
-        btnCRR3.Checked = checked : InitializeCRRButtonAppearance(btnCRR3)
-        btnCRR4.Checked = checked : InitializeCRRButtonAppearance(btnCRR4)
-        btnCRR5.Checked = checked : InitializeCRRButtonAppearance(btnCRR5)
-        btnCRR6.Checked = checked : InitializeCRRButtonAppearance(btnCRR6)
-        btnCRR7.Checked = checked : InitializeCRRButtonAppearance(btnCRR7)
-        btnCRR8.Checked = checked : InitializeCRRButtonAppearance(btnCRR8)
-        btnCRR9.Checked = checked : InitializeCRRButtonAppearance(btnCRR9)
-        btnCRR10.Checked = checked : InitializeCRRButtonAppearance(btnCRR10)
+        btnCRR1.Checked = checked : btnCRRtypeClicked(btnCRR1)
+        btnCRR2.Checked = checked : btnCRRtypeClicked(btnCRR2)
+        btnCRR3.Checked = checked : btnCRRtypeClicked(btnCRR3)
+        btnCRR4.Checked = checked : btnCRRtypeClicked(btnCRR4)
+        btnCRR5.Checked = checked : btnCRRtypeClicked(btnCRR5)
+        btnCRR6.Checked = checked : btnCRRtypeClicked(btnCRR6)
+        btnCRR7.Checked = checked : btnCRRtypeClicked(btnCRR7)
+        btnCRR8.Checked = checked : btnCRRtypeClicked(btnCRR8)
+        btnCRR9.Checked = checked : btnCRRtypeClicked(btnCRR9)
+        btnCRR10.Checked = checked : btnCRRtypeClicked(btnCRR10)
     End Sub
 
     ''' <summary>
@@ -388,7 +388,7 @@ Err_ReadGridData:
             ' Initialize a new Liquefaction assessment object
             thisLiquefactionAssessment = New Liquefaction
             ' A new assessment starts with one default borehole at zero coordinates.
-            thisLiquefactionAssessment.UserProjectInfo.AddBorehole(CPILiquefaction.DEFAULT_BOREHOLE_NAME, 0, 0, 0, 0, -1)
+            thisLiquefactionAssessment.UserProjectInfo.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
 
             ' Display user data with default values
             RefreshUI(False)
@@ -436,7 +436,7 @@ Err_ReadGridData:
             mvarSuspendScreenUpdate = True  ' stop the screen updates
             ' Check for demo file
             If File.Exists(Application.StartupPath & "\" & DEFAULT_SPT_DEMOFILE) Then
-                LoadFromFile(dgFieldTest, Application.StartupPath & "\" & DEFAULT_SPT_DEMOFILE)
+                ImportTableAsCSV(dgFieldTest, Application.StartupPath & "\" & DEFAULT_SPT_DEMOFILE)
             End If
             mvarSuspendScreenUpdate = False
             picSoil.Refresh()
@@ -459,7 +459,7 @@ Err_ReadGridData:
             mvarSuspendScreenUpdate = True  ' stop the screen updates
             ' Check for demo file
             If File.Exists(Application.StartupPath & "\" & DEFAULT_SPT_DEMOFILE) Then
-                LoadFromFile(dgFieldTest, Application.StartupPath & "\" & DEFAULT_SPT_DEMOFILE)
+                ImportTableAsCSV(dgFieldTest, Application.StartupPath & "\" & DEFAULT_SPT_DEMOFILE)
             End If
             mvarSuspendScreenUpdate = False
             picSoil.Refresh()
@@ -519,7 +519,7 @@ Err_ReadGridData:
                 mvarSuspendScreenUpdate = True  ' stop the screen updates
                 ' Check for demo file
                 If File.Exists(Application.StartupPath & "\" & DEFAULT_VS_DEMOFILE) Then
-                    LoadFromFile(dgFieldTest, Application.StartupPath & "\" & DEFAULT_VS_DEMOFILE)
+                    ImportTableAsCSV(dgFieldTest, Application.StartupPath & "\" & DEFAULT_VS_DEMOFILE)
                 End If
                 mvarSuspendScreenUpdate = False
                 picSoil.Refresh()
@@ -538,7 +538,7 @@ Err_ReadGridData:
     ''' Shows the borehole in the designated picSoil control
     ''' </summary>
     Private Sub picSoil_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picSoil.Paint
-        DrawBorehole(e.Graphics)
+        LiquefactionChart_printPage(e.Graphics)
     End Sub
 
     ''' <summary>

@@ -29,14 +29,14 @@ Partial Public Class frmLiquefaction
             End If
             ' The second argument is True only for metric units. If the import returns False, the
             ' grid keeps its current rows.
-            If myProject.ImportFromExcel(xTestType, IIf(UnitSystem = enUnitSystem.Metric, True, False)) = False Then Exit Sub
+            If CurrentProject.ImportFromExcel(xTestType, IIf(Units = enUnitSystem.Metric, True, False)) = False Then Exit Sub
 
             Dim I As Integer = 0
             ' Cutting to one row clears old data but keeps header row 0. The next line then adds
             ' one row per record, filled from row 1.
             dgFieldTest.Rows.Count = 1
-            dgFieldTest.Rows.Count = myProject.ExcelData.SPT_BDT_Vs.Count + 1
-            For Each xData As stTestData In myProject.ExcelData.SPT_BDT_Vs
+            dgFieldTest.Rows.Count = CurrentProject.ExcelData.SPT_BDT_Vs.Count + 1
+            For Each xData As stTestData In CurrentProject.ExcelData.SPT_BDT_Vs
                 I = I + 1
 
                 dgFieldTest(I, 0) = xData.Depth
@@ -53,7 +53,7 @@ Partial Public Class frmLiquefaction
     Private Sub AdditionalOptions()
         ' A header assignment that fails is skipped, and the remaining captions are still set.
         On Error Resume Next
-        If UnitSystem = enUnitSystem.Imperial Then
+        If Units = enUnitSystem.Imperial Then
             lblUnits.Text = "ft and lb/ft3"
             lblUnits.ToolTipText = "A number of conversions has been carried out to convert the open data tyablee coordinates from degree decimal to meter,… Correlations used are applicable to the US geometrical system"
             chkGWT.Text = chkGWT.Text.Replace("m", "ft")
@@ -86,22 +86,22 @@ Partial Public Class frmLiquefaction
         End If
     End Sub
     Private Sub tabMain_SelectedIndexChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.SelectedIndexChanged
-        Call ModifyoutputBTNs()
+        Call setChart_Defaults()
     End Sub
     Private Sub tabOutputs_Resize(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.Resize
         'necessary to end an error caused by the autoscale function in some cases.
         On Error Resume Next
-        Call ModifyoutputBTNs()
+        Call setChart_Defaults()
     End Sub
     Private Sub mnuCalculate_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuCalculate.Click
-        Call mnuStartCalculation(True)
+        Call CalculateLiquefaction(True)
     End Sub
     Private Sub dgSoil_CellChanged(ByVal d As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles dgSoil.CellChanged
         On Error Resume Next
         ' Only columns 0 and 1 feed the soil profile drawing, so other edits skip the redraw.
         ' Drawing through CreateGraphics is not kept when the box repaints.
         If e.Col < 2 Then
-            Call plotCPTProfile(picSoil.CreateGraphics)
+            Call picSoil.Invalidate()
         End If
         If e.Col = 1 Then 'Soil Type
             ' Matches on the displayed text in lower case. Types other than these four leave D50
@@ -130,22 +130,22 @@ Partial Public Class frmLiquefaction
                 If d = SmartSync.enDatabaseType.LogPlot Then
                     ' The requested depth unit follows the form's unit system, so imported depths
                     ' arrive in the units already shown.
-                    .Import_LogPLot7(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
+                    .Import_LogPLot7(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 ElseIf d = SmartSync.enDatabaseType.GeoSystems Then
-                    .Import_GeoSystem(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
+                    .Import_GeoSystem(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 Else
-                    .Import_SmartSync(IIf(UnitSystem = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
+                    .Import_SmartSync(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
                 End If
                 ' If the user does not confirm, the project and grids are left untouched.
                 If .blnConfirmed = True Then
                     ' LogPlot and GeoSystem bring no title: it is left blank, for the calculation to ask.
-                    myProject.JobTitle = If(.Data.ProjectTitle, "")
+                    CurrentProject.JobTitle = If(.Data.ProjectTitle, "")
                     ' An empty borehole list throws here, and the Catch below shows the message.
-                    myProject.Testhole = .Data.Boreholes(0).Title
-                    myProject.Boreholes.Clear()
+                    CurrentProject.Testhole = .Data.Boreholes(0).Title
+                    CurrentProject.Boreholes.Clear()
                     ' Val gives 0 for text that does not start with a number, so a blank
                     ' coordinate becomes 0.
-                    myProject.AddBorehole("", 0, Val(.Data.Boreholes(0).Coords.X), Val(.Data.Boreholes(0).Coords.Y), Val(.Data.Boreholes(0).Coords.Z), -1)
+                    CurrentProject.AddBorehole("", 0, Val(.Data.Boreholes(0).Coords.X), Val(.Data.Boreholes(0).Coords.Y), Val(.Data.Boreholes(0).Coords.Z), -1)
                     If MsgBox("Do you want to add SPT data to field test(N60)", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         dgFieldTest.Rows.Count = 1
 
@@ -210,18 +210,18 @@ Partial Public Class frmLiquefaction
         On Error Resume Next
         Dim cObject As ToolStripButton = d
         If cObject.Checked Then
-            cObject.Image = My.Resources.RadioChecked
+            cObject.Image = My.Resources.check_selected
         Else
-            cObject.Image = My.Resources.RadioUnchecked
+            cObject.Image = My.Resources.check_notselected
         End If
     End Sub
     Private Sub btnCRR_CheckedChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles btnCRR1.CheckedChanged, btnCRR2.CheckedChanged, btnCRR3.CheckedChanged, btnCRR4.CheckedChanged, btnCRR5.CheckedChanged, btnCRR6.CheckedChanged, btnCRR7.CheckedChanged, btnCRR8.CheckedChanged, btnCRR9.CheckedChanged, btnCRR10.CheckedChanged
         On Error Resume Next
         Dim cObject As ToolStripButton = d
         If cObject.Checked Then
-            cObject.Image = My.Resources.RadioChecked
+            cObject.Image = My.Resources.check_selected
         Else
-            cObject.Image = My.Resources.RadioUnchecked
+            cObject.Image = My.Resources.check_notselected
         End If
     End Sub
     Private Sub TabularDataToolStripMenuItem_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles TabularDataToolStripMenuItem.Click
@@ -263,16 +263,16 @@ Partial Public Class frmLiquefaction
     Private Sub btnOpen_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuOpen.Click, btnOpen.Click
         'the easiest way to handle these issues is to implement click even methods for both the menu and the button
         'then, activate one method inside the other. This way, the code can be modified at one place
-        Call OpenProjectFile("", -1)
+        Call mnuOpenAll_Click("", -1)
         'For stoping resizing issue caused by drawing the soil profile being opened for multi layer cpt. This error will happen when more than one layer is mentioned in a cpt and the soil layer is not selected (for the last entry)
-        Call plotCPTProfile(picSoil.CreateGraphics)
+        Call picSoil.Invalidate()
     End Sub
     ''' <summary>
     ''' Save, Save As and the button share this handler; the sender is passed on so the call can
     ''' tell them apart.
     ''' </summary>
     Private Sub mnuSaveAs_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuSave.Click, btnSave.Click, mnuSaveAs.Click
-        Call SaveProjectFile(d)
+        Call mnuSaveAll_Click(d)
     End Sub
 
     ''' <summary>
@@ -285,9 +285,9 @@ Partial Public Class frmLiquefaction
         End If
     End Sub
     Private Sub lnkFieldTest_LinkClicked(ByVal d As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkFieldTest.LinkClicked, lnkCPTuData.LinkClicked
-        ' chSPT stays hidden on the form and is made visible only for the ShowChartImage call.
+        ' chSPT stays hidden on the form and is made visible only for the ShowChartWindow call.
         chSPT.Visible = True
-        Call ShowChartImage(chSPT)
+        Call ShowChartWindow(chSPT)
         chSPT.Visible = False
     End Sub
 End Class

@@ -5,11 +5,7 @@ Namespace FenneTix
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly Property myLiq As Liquefaction
-        Get
-            Return thisLiquefactionAssessment
-        End Get
-    End Property
+    Private myLiq As Liquefaction
     Private MyVisualStyler As SkinSoft.VisualStyler.VisualStyler
 
 
@@ -21,12 +17,12 @@ Partial Public Class frmLiquefaction
             Dim frm As New frmLoading
             ' The dialog edits this project; it is taken back and saved only when the user
             ' confirms, so a cancel leaves the label and data unchanged.
-            frm.myProject = Me.myLiq.myProject
+            frm.myProject = Me.thisLiquefactionAssessment.Loading
             frm.ShowDialog()
             If frm.blnConfirmed Then
-                Me.myLiq.myProject = frm.myProject
-                If Me.myLiq.myProject.IsReady Then
-                    lblLoading.Text = "Project: " & Me.myLiq.myProject.ProjectNumber & "/ Location: " & Me.myLiq.myProject.Location & "/ Area: " & Me.myLiq.myProject.Area
+                Me.thisLiquefactionAssessment.Loading = frm.myProject
+                If Me.thisLiquefactionAssessment.Loading.IsReady Then
+                    lblLoading.Text = "Project: " & Me.thisLiquefactionAssessment.Loading.sngShield & "/ Location: " & Me.thisLiquefactionAssessment.Loading.sngAcTime & "/ Area: " & Me.thisLiquefactionAssessment.Loading.sngDisAhr
                 Else
                     lblLoading.Text = "No project was loaded"
                 End If
@@ -51,7 +47,7 @@ Partial Public Class frmLiquefaction
 
         Dim myProject As New JaldetiaTools.Project(False)
 
-        myProject.ChooseSkin(APPLICATION_NAME)
+        myProject.ChooseSkin(strProductName)
 
         SetProjectSkin()
 
@@ -63,15 +59,15 @@ Partial Public Class frmLiquefaction
 
         ' Case-sensitive match. For this name skinning is turned off and both skin controls
         ' disabled.
-        If APPLICATION_NAME.Contains("GallaRa") Then
+        If strProductName.Contains("GallaRa") Then
             MyVisualStyler.Shutdown()
             mnuSkin.Enabled = False
             btnSkin.Enabled = False
         Else
             Dim myProject As New JaldetiaTools.Project(False)
             ' An empty skin file name shuts the styler down.
-            If myProject.GetSkinFile(APPLICATION_NAME) <> "" Then
-                MyVisualStyler.LoadVisualStyle(myProject.GetSkinFile(APPLICATION_NAME))
+            If myProject.GetSkinFile(strProductName) <> "" Then
+                MyVisualStyler.LoadVisualStyle(myProject.GetSkinFile(strProductName))
             Else
                 MyVisualStyler.Shutdown()
             End If
@@ -125,7 +121,7 @@ Partial Public Class frmLiquefaction
             ProductKeys = "General (" & License_NumberOfLicenses_General & ")" & vbNewLine & License_UnlockCode_General_Description
         End If
 
-        myProject.ShowLicenseManager(HardwareDetector.IsLicensed(), ActivationCode, LicenseManager().GetKeyList, DirectCast(LicenseManager().Values, System.Collections.IList), ProductKeys, APPLICATION_NAME, Application.ProductVersion.ToString)
+        myProject.ShowLicenseManager(HardwareDetector.IsLicensed(), ActivationCode, LicenseManager().GetKeyList, DirectCast(LicenseManager().Values, System.Collections.IList), ProductKeys, strProductName, Application.ProductVersion.ToString)
 
         ' The deactivation confirmation appears only when the licence manager has set this flag.
         If myProject.ForceLicenseDeactivation Then
@@ -143,12 +139,12 @@ Partial Public Class frmLiquefaction
 
             If System.IO.File.Exists(Application.StartupPath & "\" & DLLNAME) Then
                 If HardwareDetector.VerifyDllChecksum(System.IO.File.OpenRead(Application.StartupPath & "\" & DLLNAME).ToString) Then
-                    SaveSetting(APPLICATION_NAME, UNITS_SECTION, LICENSE_TYPE_KEY, LICENSE_STANDARD)
-                    MsgBox("This license key DOES NOT include " & APPLICATION_NAME & " seats. Data saving and importing will be disabled.", MsgBoxStyle.Information)
+                    SaveSetting(strProductName, UNITS_SECTION, LICENSE_TYPE_KEY, LICENSE_STANDARD)
+                    MsgBox("This license key DOES NOT include " & strProductName & " seats. Data saving and importing will be disabled.", MsgBoxStyle.Information)
                     GDI_EVALUATION = True
                     End
                 ElseIf HardwareDetector.IsLicensed() Then
-                    MsgBox("This program requires " & APPLICATION_NAME & " license key." & vbNewLine & vbNewLine & "The program will close", MsgBoxStyle.Critical)
+                    MsgBox("This program requires " & strProductName & " license key." & vbNewLine & vbNewLine & "The program will close", MsgBoxStyle.Critical)
                 Else
                     MsgBox("License error: " & HardwareDetector.IsLicensed() & vbNewLine & vbNewLine & "The program will close. Hardware ID: " & License_HardwareID, MsgBoxStyle.Critical)
                 End If
@@ -157,32 +153,32 @@ Partial Public Class frmLiquefaction
             If LicenseManager().Count > 0 Then
                 RESOURCE_MANAGER_LICENSENUMBER = LicenseManager()("code").ToString
 
-                If LicenseManager().Contains("PAG") Then APPLICATION_NAME = APPLICATION_NAME & " (" & LicenseManager()("PAG").ToString & " Users)"
-                If LicenseManager().Contains("OTHER") Then APPLICATION_NAME = APPLICATION_NAME & " (" & LicenseManager()("OTHER").ToString & " Users)"
+                If LicenseManager().Contains("PAG") Then strProductName = strProductName & " (" & LicenseManager()("PAG").ToString & " Users)"
+                If LicenseManager().Contains("OTHER") Then strProductName = strProductName & " (" & LicenseManager()("OTHER").ToString & " Users)"
 
                 ' Case-insensitive. A name with neither word loses everything from its first "(",
                 ' e.g. "Tool (5 Users)" becomes "Tool".
-                If Not (APPLICATION_NAME.ToLower.Contains("pag") Or APPLICATION_NAME.ToLower.Contains("other")) Then
-                    APPLICATION_NAME = APPLICATION_NAME.Split("("c)(0).Trim()
+                If Not (strProductName.ToLower.Contains("pag") Or strProductName.ToLower.Contains("other")) Then
+                    strProductName = strProductName.Split("("c)(0).Trim()
                 End If
 
-                ' SaveSetting keys on the current APPLICATION_NAME, so moving this above the
+                ' SaveSetting keys on the current strProductName, so moving this above the
                 ' renaming above changes where the value is stored. A number containing "standard"
                 ' is stored as empty.
-                SaveSetting(APPLICATION_NAME, UNITS_SECTION, "LicenseNumber", IIf(RESOURCE_MANAGER_LICENSENUMBER.ToLower.Contains("standard"), "", RESOURCE_MANAGER_LICENSENUMBER))
+                SaveSetting(strProductName, UNITS_SECTION, "LicenseNumber", IIf(RESOURCE_MANAGER_LICENSENUMBER.ToLower.Contains("standard"), "", RESOURCE_MANAGER_LICENSENUMBER))
 
-                MyJaldetiaProject.CheckSubscription(HardwareDetector.ActivationCode(True, True, False, False), LicenseManager().GetKeyList, DirectCast(LicenseManager().Values, System.Collections.IList), APPLICATION_NAME, Application.ProductVersion.ToString)
+                CurrentProject.CheckSubscription(HardwareDetector.ActivationCode(True, True, False, False), LicenseManager().GetKeyList, DirectCast(LicenseManager().Values, System.Collections.IList), strProductName, Application.ProductVersion.ToString)
             End If
 
             ' Names with "gallara" always end the program; the soils branch ends it when the key
             ' check fails; otherwise LOCKED follows HardwareDetector.IsLicensed.
-            If APPLICATION_NAME.ToLower.Contains("gallara") Then
+            If strProductName.ToLower.Contains("gallara") Then
                 LOCKED = True
                 MsgBox("The GallaRa suite does not include this program." & vbNewLine & vbNewLine & "Contact sales@vendor.example" & vbNewLine & vbNewLine & "The program will close", MsgBoxStyle.Information)
                 End
-            ElseIf APPLICATION_NAME.ToLower.Contains("granular and cohesive soils") Then
-                MyJaldetiaProject.Security.LicenseRequiresDongle = True
-                GDI_EVALUATION = Not (MyJaldetiaProject.Security._StartupKey(APPLICATION_NAME, "", 30261))
+            ElseIf strProductName.ToLower.Contains("granular and cohesive soils") Then
+                CurrentProject.Security.LicenseRequiresDongle = True
+                GDI_EVALUATION = Not (CurrentProject.Security._StartupKey(strProductName, "", 30261))
                 LOCKED = GDI_EVALUATION
                 If GDI_EVALUATION Then End
             Else
@@ -190,12 +186,12 @@ Partial Public Class frmLiquefaction
                 LOCKED = Not HardwareDetector.IsLicensed()
             End If
 
-            MyJaldetiaProject.ShowSplash(APPLICATION_NAME, My.Application.Info.Description, My.Application.Info.Version.ToString, IIf(LOCKED, "No valid activation key found. Hardware ID: " & License_NumberOfLicenses_NFR & ", " & License_UnlockCode_NFR_Description, RESOURCE_MANAGER_LICENSENUMBER))
+            CurrentProject.ShowSplash(strProductName, My.Application.Info.Description, My.Application.Info.Version.ToString, IIf(LOCKED, "No valid activation key found. Hardware ID: " & License_NumberOfLicenses_NFR & ", " & License_UnlockCode_NFR_Description, RESOURCE_MANAGER_LICENSENUMBER))
 
             ' Has its own handler so a failed setting write is only reported; errors reaching the
             ' outer handler end the program.
             Try
-                SaveSetting(APPLICATION_NAME, APPLICATION_SECTION, DONGLE_KEY, HardwareDetector.ActivationCode(True, True, False, False))
+                SaveSetting(strProductName, APPLICATION_SECTION, DONGLE_KEY, HardwareDetector.ActivationCode(True, True, False, False))
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Error")
             End Try
@@ -334,7 +330,7 @@ Partial Public Class frmLiquefaction
     Private Sub NumericTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGWT.TextChanged
         On Error Resume Next
         ' Redraws on every keystroke; errors from partial input are ignored.
-        PlotLiquefactionClassification(picSoil.CreateGraphics)
+        picSoil.Invalidate()
     End Sub
 
     ''' <summary>

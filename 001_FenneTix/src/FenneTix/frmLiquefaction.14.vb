@@ -6,20 +6,17 @@ Namespace FenneTix
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly Property LiqSSProv As clsLiqCalculationParameters
-        Get
-            Return m_LiqParams
-        End Get
-    End Property
+    Dim LiqSSProv As New clsLiqCalculationParameters
 
     Public Sub New()
         InitializeComponent()
     End Sub
 
     Private Sub ss_AxisAdd(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnAddSettings.Click
-        w5c4EcueeJ(True)
-        vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.PJn52P03UJ()
-        Call s81ojZdfv3()
+        ShowOptions(True)
+        AppAndProjectVARS.LoadAppVARS()
+        Call InitializeUnits(False)
+        Call AppAndProjectVARS.LoadAppVARS()
     End Sub
 
 
@@ -67,17 +64,17 @@ Partial Public Class frmLiquefaction
         ' Errors while opening the page are ignored, so a failed help link does nothing.
         On Error Resume Next
 
-        Call vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "hidden/LiquefactionNotes.htm")
+        Call OpenFile(Me, "hidden/LiquefactionNotes.htm")
     End Sub
 
     Private Sub AutoSliceUpgradeLink_Clicked(ByVal d As System.Object, ByVal e As System.EventArgs) Handles lnkNewVersion.Click
         ' The check ignores case. A value containing "example" goes to the start page and skips
         ' the expiry check.
-        If vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.eFK5VGOwVS.ToLower.Contains("example") Then
+        If strProductName.ToLower.Contains("example") Then
             NovoTools.Project.Navigate2("home/startpage.htm")
         Else
             ' A count of zero or below is treated as expired.
-            If vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV.Subscription_DatesLeft <= 0 Then
+            If CurrentProject.Subscription_DatesLeft <= 0 Then
                 MsgBox("Your product version has expired. Please update your security code using the Project Properties page, or contact Dallatix.", MsgBoxStyle.Information)
                 NovoTools.Project.Navigate2("home/ProductVersion.htm")
             Else
@@ -87,25 +84,25 @@ Partial Public Class frmLiquefaction
     End Sub
 
     Private Sub liqAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click, btnStart.Click
-        Call zLI4NjyL8n()
+        Call ResetBoard()
     End Sub
 
     Private Sub liqEditProperty_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
-        Call zLI4NjyL8n()
+        Call ResetBoard()
     End Sub
 
     Private Sub liqEditData_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnCorrections.Click
-        Call YcWUUToXk6()
+        Call DetailsClick(Nothing, Nothing)
     End Sub
 
     Private Sub liqeditGraphs_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuCorrections.Click
-        Call YcWUUToXk6()
+        Call DetailsClick(Nothing, Nothing)
     End Sub
 
     Private Sub mnuFileConfigureM_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles Label8.Click
 
         On Error Resume Next
-        Call vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "liquefaction/3analysis/configure_a_liquefaction_analysis.html")
+        Call OpenFile(Me, "liquefaction/3analysis/configure_a_liquefaction_analysis.html")
     End Sub
 
     Private Sub cmbCorrelation_SelectedIndexChanged(ByVal d As System.Object, ByVal e As System.EventArgs) Handles cmbBDT_Method.SelectedIndexChanged
@@ -132,35 +129,35 @@ Partial Public Class frmLiquefaction
     End Sub
 
     Private Sub mnuLanguageEnglish_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles EnglishToolStripMenuItem.Click
-        vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.cdj5rI9DSb = "English"
+        CurrentProgramLanguage = "English"
         ' SaveSetting writes to the user's registry under this name, so the language choice
         ' persists across runs.
-        SaveSetting(vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.eFK5VGOwVS, "Settings", "Language", vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.cdj5rI9DSb)
+        SaveSetting(strProductName, "Settings", "Language", CurrentProgramLanguage)
         ' The two language items are kept mutually exclusive here by hand.
         EnglishToolStripMenuItem.Checked = True
         SpanishToolStripMenuItem.Checked = False
 
-        vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "")
+        OpenFile(Me, "")
     End Sub
 
     Private Sub mnuLanguageSpanish_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles SpanishToolStripMenuItem.Click
-        vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.cdj5rI9DSb = "Spanish"
-        SaveSetting(vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.eFK5VGOwVS, "Settings", "Language", vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.cdj5rI9DSb)
+        CurrentProgramLanguage = "Spanish"
+        SaveSetting(strProductName, "Settings", "Language", CurrentProgramLanguage)
         EnglishToolStripMenuItem.Checked = False
         SpanishToolStripMenuItem.Checked = True
 
-        vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "")
+        OpenFile(Me, "")
     End Sub
 
     Private Sub mnuInputOnlyGoFromStart_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuGettingStarted.Click, UserManualToolStripMenuItem.Click
-        Call vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "")
+        Call OpenFile(Me, "")
     End Sub
 
     Private Sub AskRecalculate()
         ' now recalculate
         If MsgBox("Liquefaction parameters have been modified. Recalculate Factor of Safety?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = vbYes Then
             ' Only Yes recalculates; No leaves the current results as they are.
-            Call POFJmZGJ2(True)
+            Call CalculateLiquefaction(True)
         End If
     End Sub
 
@@ -171,26 +168,26 @@ Partial Public Class frmLiquefaction
     Private Sub ShowSeismicInfo()
         Try
 
-            With vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV
+            With CurrentProject
 
                 Dim tmp As String = ""
-                If LiqSSProv.SeismicInfo.Custom_CSR = "" Then
+                If m_LiqParams.SeismicInfo.Custom_CSR = "" Then
                 Else
-                    tmp = LiqSSProv.SeismicInfo.Custom_CSR.Replace(",", ",")
+                    tmp = m_LiqParams.SeismicInfo.Custom_CSR.Replace(",", ",")
                 End If
 
-                If Not vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV.EditSeismicInfo(.SeismicInfo.IsGentlySloped, .SeismicInfo.Slope, .SeismicInfo.H, .SeismicInfo.L, .SeismicInfo.M, .SeismicInfo.PGA, _
+                If Not CurrentProject.EditSeismicInfo(.SeismicInfo.IsGentlySloped, .SeismicInfo.Slope, .SeismicInfo.H, .SeismicInfo.L, .SeismicInfo.M, .SeismicInfo.PGA, _
                                           .SeismicInfo.IgnoreBelow2H, .SeismicInfo.IgnoreBelowDepth_Lateral, .SeismicInfo.IgnoreBelowDepth_Settlement, _
                                           .SeismicInfo.Lateral_IgnoreDepth, .SeismicInfo.Settlement_IgnoreDepth, tmp, _
                                           .SeismicInfo.Custom_PGA, .SeismicInfo.UseConstantPGA, .SeismicInfo.UseSimplifiedCSR, _
                                           .SeismicInfo.DistanceToFault, .SeismicInfo.ResidualPhi, .SeismicInfo.IgnoreFoS, .SeismicInfo.IgnoreFoS_Limit, _
-                                          vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.sGn5fIOryb = 1) Then Exit Sub
+                                          Units = 1) Then Exit Sub
 
                 ' LiqSSProv keeps the edited settings for this form after the dialog closes.
-                LiqSSProv.SeismicInfo = vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.utN5yZktcV.SeismicInfo
+                m_LiqParams.SeismicInfo = CurrentProject.SeismicInfo
                 ' Cleared first so that each edit replaces the custom points instead of appending
                 ' to them.
-                LiqSSProv.UserCSRList.Clear()
+                m_LiqParams.UserCSRList.Clear()
 
                 Dim csr_arr As String = .SeismicInfo.Custom_CSR
 
@@ -203,7 +200,7 @@ Partial Public Class frmLiquefaction
                         ' A segment without a comma or with a non-numeric part throws. The Catch
                         ' reports it, points added before it stay in the list, and no
                         ' recalculation is offered.
-                        LiqSSProv.UserCSRList.Add(New clsLiqCalculationParameters.stUserCSR(CSng(csr_arr.Split("|")(i).ToString.Split(",")(0)), CSng(csr_arr.Split("|")(i).ToString.Split(",")(1))))
+                        m_LiqParams.UserCSRList.Add(New clsLiqCalculationParameters.stUserCSR(CSng(csr_arr.Split("|")(i).ToString.Split(",")(0)), CSng(csr_arr.Split("|")(i).ToString.Split(",")(1))))
 
                     End If
                 Next i
@@ -268,7 +265,7 @@ Partial Public Class frmLiquefaction
     End Sub
 
     Private Sub mnuHelpAbout_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles GiveUsFeedbackToolStripMenuItem.Click
-        MsgBox("Problem Name: " + vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.eFK5VGOwVS + vbCrLf + _
+        MsgBox("Problem Name: " + strProductName + vbCrLf + _
                "Used Data Directory to determine Dates Left." + vbCrLf + _
                "SEED1: Soils with F.C between 5 and 20% used modified lower soil bound for estimation of corrected blowcounts." + vbCrLf + _
                "SEED2: No F.C correction based on Cetin 2003 was used for estimated corrected blowcounts." + vbCrLf + _
@@ -305,12 +302,12 @@ Partial Public Class frmLiquefaction
 
         ' Drawing through CreateGraphics is not kept, so the next Paint of picSoil can overwrite
         ' it.
-        TfB4vy7f0M(picSoil.CreateGraphics())
+        picSoil.Invalidate()
 
     End Sub
 
     Private Sub lblGotoResultsPage1_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnk_dz.LinkClicked, lnk_dz2.LinkClicked, lnkLSI.LinkClicked
-        Call vTYK0bvQkZbSArSWAw.c7K3eFgfxEtTJrYUhw.Kju5j65aIE(Me, "liquefaction/4results/3result_display_settings.html")
+        Call OpenFile(Me, "liquefaction/4results/3result_display_settings.html")
     End Sub
 
     Private Sub mnuHelpFeedback_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuForums.Click
@@ -324,7 +321,7 @@ Partial Public Class frmLiquefaction
             If MsgBox("Are you sure you want to reset the parameters of this analysis?" + vbCrLf + "This step cannot be undone.", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = vbNo Then Exit Sub
 
             ' A missing or unreadable file is reported by the Catch below.
-            Call u6D4sKPbSw(Application.StartupPath + "/InitialData.sle", -1)
+            Call mnuOpenAll_Click(Application.StartupPath + "/InitialData.sle", -1)
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)

@@ -42,13 +42,10 @@ Partial Public Class frmLiquefaction
     ''' </summary>
     Private licenseValid As Boolean
     ''' <summary>
-    ''' The calculation object of the form, the one the calculation reads.
+    ''' This field holds Nothing until it is assigned, so any member call on it must come after that
+    ''' assignment.
     ''' </summary>
-    Private ReadOnly Property license As clsLiqCalculationParameters
-        Get
-            Return m_LiqParams
-        End Get
-    End Property
+    Private license As clsLiqCalculationParameters
     ''' <summary>
     ''' This field also stays Nothing until assigned, so skin calls made before then have no styler
     ''' to act on.

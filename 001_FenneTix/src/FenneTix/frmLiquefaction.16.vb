@@ -4,8 +4,8 @@ Imports JaldetiaTools
 
 Namespace FenneTix
 ''' <summary>
-''' The main window's start-up helpers, and the names under which its versions call one job: each
-''' joins the name to the routine that does the job.
+''' The members that the main window's files call and none of them holds: start-up, input, results
+''' and charts.
 ''' </summary>
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
@@ -19,77 +19,6 @@ Partial Public Class frmLiquefaction
     Private AmaxFactor As Single = 1
     Private tlcMethod, thinLayerMethod As Integer
     Private ReadOnly IMGSoniclogo As Image = New Bitmap(43, 43)
-
-    ' The unit system, under the names the versions use
-    Private Property UnitSystem As UnitSystem
-        Get
-            Return Units
-        End Get
-        Set(ByVal value As UnitSystem)
-            Units = value
-        End Set
-    End Property
-
-    Private ReadOnly Property MeasureSystem As UnitSystem
-        Get
-            Return Units
-        End Get
-    End Property
-
-    Private ReadOnly Property intUnit As UnitSystem
-        Get
-            Return Units
-        End Get
-    End Property
-
-    ' The current project, under the names the versions use
-    Private Property BoreholeMaster As Project
-        Get
-            Return CurrentProject
-        End Get
-        Set(ByVal value As Project)
-            CurrentProject = value
-        End Set
-    End Property
-
-    Private Property MostRecentFilesList As Project
-        Get
-            Return CurrentProject
-        End Get
-        Set(ByVal value As Project)
-            CurrentProject = value
-        End Set
-    End Property
-
-    Private ReadOnly Property myProject As Project
-        Get
-            Return CurrentProject
-        End Get
-    End Property
-
-    Private ReadOnly Property _current As Project
-        Get
-            Return CurrentProject
-        End Get
-    End Property
-
-    Private ReadOnly Property MyJaldetiaProject As Project
-        Get
-            Return CurrentProject
-        End Get
-    End Property
-
-    Private ReadOnly Property Project As Project
-        Get
-            Return CurrentProject
-        End Get
-    End Property
-
-    Private ReadOnly Property ProjectInfo As Project
-        Get
-            Return CurrentProject
-        End Get
-    End Property
 
 #Region "Start-up"
 
@@ -114,7 +43,7 @@ Partial Public Class frmLiquefaction
     ''' result grids' header rows.
     ''' </summary>
     Private Sub InitializeUnits(ByVal fromProject As Boolean)
-        If Not fromProject Then UnitSystem = IIf(Val(GetSetting(strProductName, "Settings", "Default.Units", "1")) = 1, UnitSystem.Metric, UnitSystem.English)
+        If Not fromProject Then Units = IIf(Val(GetSetting(strProductName, "Settings", "Default.Units", "1")) = 1, UnitSystem.Metric, UnitSystem.English)
         GridAdjustments()
     End Sub
 
@@ -240,23 +169,14 @@ Partial Public Class frmLiquefaction
     ''' <summary>
     ''' After the options dialog: the unit system of the analysis and its captions.
     ''' </summary>
-    Private Sub initializeCommonAnalysisVARs()
-        InitializeUnits(False)
-    End Sub
 
     ''' <summary>
     ''' After the options dialog: the liquefaction defaults of the next calculation.
     ''' </summary>
-    Private Sub initializeLiquefactionSpecificVars()
-        LoadDesignPreferences()
-    End Sub
 
     ''' <summary>
     ''' Gives the calculation the program-wide defaults stored by the options dialog.
     ''' </summary>
-    Private Sub LoadDesignPreferences()
-        AppAndProjectVARS.LoadAppVARS()
-    End Sub
 
     ''' <summary>
     ''' Clears the header merging of the result grids before their headers are written again.
@@ -311,11 +231,7 @@ Partial Public Class frmLiquefaction
 
     ' Values of the report's assumption table
     Private Function GroundAcceleration() As Single
-        Return _current.SeismicInfo.PGA * AmaxFactor
-    End Function
-
-    Private Function Ra() As Single
-        Return AmaxFactor
+        Return CurrentProject.SeismicInfo.PGA * AmaxFactor
     End Function
 
     Private Function Rd() As Single
@@ -325,19 +241,7 @@ Partial Public Class frmLiquefaction
 
 #End Region
 
-#Region "One job, several names"
-
-    Private Sub HandleChartMouseDown(ByVal chart As Object)
-        ShowChartWindow(chart)
-    End Sub
-
-    Private Sub ShowGraph(ByVal chart As C1Chart)
-        ShowChartWindow(chart)
-    End Sub
-
-    Private Sub ShowChartImage(ByVal chart As C1Chart)
-        ShowChartWindow(chart)
-    End Sub
+#Region "Charts, calculation and the examples"
 
     Private Sub FillChart(ByVal chart As C1Chart)
         UpdateChartSPT()
@@ -349,144 +253,14 @@ Partial Public Class frmLiquefaction
         picSoil.Invalidate()
     End Sub
 
-    Private Function ValidateInput(Optional ByVal showMessages As Boolean = True) As Boolean
-        Return ViewInput()
-    End Function
-
-    Private Function Validate_InputData() As Boolean
-        Return ViewInput()
-    End Function
-
-    Private Function ValidateInputTables(ByVal showMessages As Boolean) As Boolean
-        Return ViewInput()
-    End Function
-
-    Private Sub CreateReport(ByVal showResults As Boolean)
-        CalculateLiquefaction(showResults)
-    End Sub
-
-    Private Sub mnuStartCalculation(ByVal showResults As Boolean)
-        CalculateLiquefaction(showResults)
-    End Sub
-
-    Private Sub POFJmZGJ2(ByVal showResults As Boolean)
-        CalculateLiquefaction(showResults)
-    End Sub
-
-    Private Sub UpdateOutputs()
-        CalculateLiquefaction(False)
-    End Sub
-
     Private Function ComputeLS(ByVal showResults As Boolean) As Boolean
         SaveAllData()
         Return CalculateLiquefaction(showResults)
     End Function
 
-    ' The soil profile is drawn by LiquefactionChart_printPage when picSoil paints.
-    Private Sub DrawBorehole(ByVal g As Graphics)
-        LiquefactionChart_printPage(g)
-    End Sub
-
-    Private Sub RefreshSoilChart(ByVal g As Graphics)
-        picSoil.Invalidate()
-    End Sub
-
-    Private Sub plotCPTProfile(ByVal g As Graphics)
-        picSoil.Invalidate()
-    End Sub
-
-    Private Sub PlotLiquefactionClassification(ByVal g As Graphics)
-        picSoil.Invalidate()
-    End Sub
-
-    Private Sub updateSoilPlot(ByVal g As Graphics)
-        picSoil.Invalidate()
-    End Sub
-
-    Private Sub TfB4vy7f0M(ByVal g As Graphics)
-        picSoil.Invalidate()
-    End Sub
-
-    Private Sub SaveProject(ByVal sender As Object)
-        mnuSaveAll_Click(sender)
-    End Sub
-
-    Private Sub SaveProjectFile(ByVal sender As Object)
-        mnuSaveAll_Click(sender)
-    End Sub
-
-    Private Sub LoadSelectedProject(ByVal fileName As String, ByVal historyIndex As Short)
-        mnuOpenAll_Click(fileName, historyIndex)
-    End Sub
-
-    Private Sub OpenProjectFile(ByVal fileName As String, ByVal historyIndex As Short)
-        mnuOpenAll_Click(fileName, historyIndex)
-    End Sub
-
-    Private Sub u6D4sKPbSw(ByVal fileName As String, ByVal historyIndex As Short)
-        mnuOpenAll_Click(fileName, historyIndex)
-    End Sub
-
-    Private Sub zLI4NjyL8n()
-        ResetBoard()
-    End Sub
-
-    Private Sub YcWUUToXk6()
-        DetailsClick(Nothing, Nothing)
-    End Sub
-
-    Private Sub RebuildFileHistory()
-        FillHistoryMenuItems()
-    End Sub
-
-    Private Sub w5c4EcueeJ(ByVal chooseDefaults As Boolean)
-        ShowOptions(chooseDefaults)
-    End Sub
-
-    Private Sub s81ojZdfv3()
-        initializeCommonAnalysisVARs()
-        initializeLiquefactionSpecificVars()
-    End Sub
-
-    Private Function GetLineColor(ByVal index As Integer) As Color
-        Return GetSeriesColor(index)
-    End Function
-
-    Private Sub AddZoneToGraph(ByVal chart As C1Chart, ByVal c As Color, ByVal min As Single, ByVal max As Single)
-        AddAlarmZone(chart, c, min, max)
-    End Sub
-
-    Private Sub ImportTable(ByVal grid As C1FlexGrid, ByVal fileName As String)
-        ImportTableAsCSV(grid, fileName)
-    End Sub
-
-    Private Sub LoadFromFile(ByVal grid As C1FlexGrid, ByVal fileName As String)
-        ImportTableAsCSV(grid, fileName)
-    End Sub
-
-    Private Sub ClearTable(ByVal grid As C1FlexGrid)
-        DeleteAllRows(grid)
-    End Sub
-
-    Private Sub InitializeCRRButtonAppearance(ByVal button As ToolStripButton)
-        btnCRRtypeClicked(button)
-    End Sub
-
-    Private Sub ModifyoutputBTNs()
-        setChart_Defaults()
-    End Sub
-
-    Private Sub InitializeSeismicHazardModule()
-        ShowSeismicInfo()
-    End Sub
-
     Private Sub GridAdjustments()
         AdditionalOptions()
         FormatResultGridHeaders()
-    End Sub
-
-    Private Sub ShowHelp(ByVal owner As Form, ByVal topic As String)
-        OpenFile(owner, topic)
     End Sub
 
     ''' <summary>
@@ -495,9 +269,9 @@ Partial Public Class frmLiquefaction
     ''' </summary>
     Private Sub ExampleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MetricExampleToolStripMenuItem.Click, USCustomaryExampleToolStripMenuItem.Click
         Dim metric As Boolean = sender Is MetricExampleToolStripMenuItem
-        UnitSystem = IIf(metric, UnitSystem.Metric, UnitSystem.English)
+        Units = IIf(metric, UnitSystem.Metric, UnitSystem.English)
         InitializeUnits(True)
-        u6D4sKPbSw(Application.StartupPath & IIf(metric, "/InitialData.sle", "/InitialDataUS.sle"), -1)
+        mnuOpenAll_Click(Application.StartupPath & IIf(metric, "/InitialData.sle", "/InitialDataUS.sle"), -1)
     End Sub
 
 #End Region

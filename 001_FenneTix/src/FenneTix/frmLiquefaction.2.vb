@@ -24,7 +24,7 @@ Partial Class frmLiquefaction
     Private Sub Chart_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles chSPT.MouseDown, chSigmaV.MouseDown, chSafetyFactor.MouseDown, chCRR.MouseDown, chFieldTests.MouseDown, chGammaMax.MouseDown, chVD.MouseDown, chSr.MouseDown, chLDI.MouseDown, chPL.MouseDown, chVerticalStrain.MouseDown, chRd.MouseDown, chKsigma.MouseDown, chDr.MouseDown, chCompare.MouseDown, chDrySand.MouseDown
         ' Only sender is passed on. The button and position in e are dropped here, so code that
         ' needs them must widen this call.
-        HandleChartMouseDown(sender)
+        ShowChartWindow(sender)
     End Sub
 End Class
 End Namespace

@@ -112,8 +112,8 @@ Partial Public Class frmLiquefaction
 
         chSr.ChartArea.AxisY.AutoMax = True
         ' US units show inches. Every other unit system shows centimetres.
-        chSr.ChartArea.AxisX.Text = "Cumulative Settlement" & IIf(UnitSystem = enUnitSystem.US, " (in.)", " (cm.)")
-        chSr.ChartArea.AxisY.Text = "Cumulative Liquefaction-" & IIf(UnitSystem = enUnitSystem.US, " (in.)", " (cm.)")
+        chSr.ChartArea.AxisX.Text = "Cumulative Settlement" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
+        chSr.ChartArea.AxisY.Text = "Cumulative Liquefaction-" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
 
         chSr.ChartGroups(0).ChartData(0).SymbolStyle.Shape = C1.Win.C1Chart.SymbolShapeEnum.InvertedTri
         chSr.ChartGroups(0).ChartData(0).SymbolStyle.Size = 2
@@ -122,14 +122,14 @@ Partial Public Class frmLiquefaction
         ' The axis title is taken from the dgDrySand column caption, so that column must exist.
         ' The series label then reuses the same text.
         chDrySand.ChartArea.AxisX.Text = dgDrySand.Cols("Dry Sand Settlement").Caption
-        chDrySand.ChartArea.AxisY.Text = "Cumulative Settlement" & IIf(UnitSystem = enUnitSystem.US, " (in.)", " (cm.)")
+        chDrySand.ChartArea.AxisY.Text = "Cumulative Settlement" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
         chDrySand.ChartGroups(0).ChartData(0).LineStyle.Thickness = 2
         chDrySand.ChartGroups(0).ChartData(0).Label = chDrySand.ChartArea.AxisX.Text
 
         chVD.ChartGroups(0).ChartData(0).LineStyle.Thickness = 2
 
         chLDI.ChartGroups(0).ChartData(0).LineStyle.Thickness = 2
-        chLDI.ChartArea.AxisX.Text = "Liquefaction Potential, LDI" & IIf(UnitSystem = enUnitSystem.US, " (in.)", " (cm.)")
+        chLDI.ChartArea.AxisX.Text = "Liquefaction Potential, LDI" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
 
         chGammaMax.ChartArea.AxisX.Text = "Cyclic Shear Strain, %"
         chVerticalStrain.ChartArea.AxisX.Text = "Vertical Residual Strain, %"
@@ -275,11 +275,11 @@ Partial Public Class frmLiquefaction
     End Sub
 
     Private Sub tsbCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click, btnStep2.Click
-        CreateReport(True)
+        CalculateLiquefaction(True)
     End Sub
 
     Private Sub tsbExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click, ExportToolStripMenuItem.Click
-        With Project.Export
+        With CurrentProject.Export
             ' Clearing first stops repeated exports from piling up duplicate options.
             .Clear()
             .AddExportOption(dgSoil, "Soil", JaldetiaTools.Project.enExportObject.Table)
@@ -305,7 +305,7 @@ Partial Public Class frmLiquefaction
             .AddExportOption(chSr, "Sr_Post_Liq", JaldetiaTools.Project.enExportObject.Chart)
 
             .AddExportOption(chCompare, "Sr_Sv_Compare", JaldetiaTools.Project.enExportObject.Chart)
-            .ShowExportDialog(Me.BackColor, ProjectInfo)
+            .ShowExportDialog(Me.BackColor, CurrentProject)
         End With
     End Sub
 

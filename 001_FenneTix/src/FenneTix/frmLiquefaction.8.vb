@@ -8,11 +8,7 @@ Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
     Private pbStopUpdateSPTChart As Boolean
-    Private ReadOnly Property pcProj As Liquefaction
-        Get
-            Return thisLiquefactionAssessment
-        End Get
-    End Property
+    Private pcProj As Liquefaction
 
     ''' <summary>
     ''' Fills the grid from a delimited text file, asking for the file when no name is given. Any
@@ -84,7 +80,7 @@ Partial Public Class frmLiquefaction
         End Try
 
         ' The flag is set while the form loads, so no chart is drawn during startup imports.
-        If Not pbStopUpdateSPTChart Then RefreshSoilChart(picSoil.CreateGraphics)
+        If Not pbStopUpdateSPTChart Then picSoil.Invalidate()
 
         Cursor = System.Windows.Forms.Cursors.Default
     End Sub
@@ -123,7 +119,7 @@ Partial Public Class frmLiquefaction
         If answer = vbCancel Then
             e.Cancel = True
         ElseIf answer = MsgBoxResult.Yes Then
-            SaveProject(mnuSave)
+            mnuSaveAll_Click(mnuSave)
         End If
     End Sub
 
@@ -132,7 +128,7 @@ Partial Public Class frmLiquefaction
     Private Sub mnuFileHistoryItem_Click(ByVal sender As Object, ByVal e As EventArgs)
 
         ' Tag holds the item's index into the history list, as set in FillHistoryMenuItems.
-        LoadSelectedProject(MostRecentFilesList.GetHistory(AppName)(sender.Tag), sender.Tag)
+        mnuOpenAll_Click(CurrentProject.GetHistory(strProductName)(sender.Tag), sender.Tag)
 
     End Sub
 
@@ -148,13 +144,13 @@ Partial Public Class frmLiquefaction
 
         mnuFileHistory.DropDownItems.Clear()
 
-        For Each s In MostRecentFilesList.GetHistoryCaptions(AppName)
+        For Each s In CurrentProject.GetHistoryCaptions(strProductName)
             i += 1
             mnuFileHistory.DropDownItems.Add(s)
             mnuFileHistory.DropDownItems(i).Visible = True
             mnuFileHistory.DropDownItems(i).Tag = i
             mnuFileHistory.DropDownItems(i).ForeColor = System.Drawing.Color.Black
-            mnuFileHistory.DropDownItems(i).ToolTipText = MostRecentFilesList.GetHistory(AppName)(i)
+            mnuFileHistory.DropDownItems(i).ToolTipText = CurrentProject.GetHistory(strProductName)(i)
             AddHandler mnuFileHistory.DropDownItems(i).Click, AddressOf mnuFileHistoryItem_Click
         Next
 
@@ -174,7 +170,7 @@ Partial Public Class frmLiquefaction
         SaveSetting("FenneTix", "StartingDirectory", "Dir", Application.ExecutablePath)
         gbLoadDefaults = True
 
-        MostRecentFilesList = New Project(False)
+        CurrentProject = New Project(False)
 
         LoadIniStrings()
 
@@ -182,8 +178,8 @@ Partial Public Class frmLiquefaction
         FillCatalogoDropDowns()
         InitializeUnits(False)
 
-        lnkNewVersion.Text = NEW_VERSION_IS_AVAILABLE & MostRecentFilesList.LatestVersion & MSG_AT_FENNETIX_WEB_SITE
-        lnkNewVersion.Visible = MostRecentFilesList.NewerVersionAvailable
+        lnkNewVersion.Text = NEW_VERSION_IS_AVAILABLE & CurrentProject.LatestVersion & MSG_AT_FENNETIX_WEB_SITE
+        lnkNewVersion.Visible = CurrentProject.NewerVersionAvailable
 
         SetProperties_ChartSPT()
 
@@ -194,7 +190,7 @@ Partial Public Class frmLiquefaction
         FillCatalogoDropDowns()
 
         FillHistoryMenuItems()
-        Text = Text & _PROGRAM_TITLE & AppName & " " & My.Application.Info.Version.ToString
+        Text = Text & _PROGRAM_TITLE & strProductName & " " & My.Application.Info.Version.ToString
         ' Suppresses chart redraws from grid CellChanged events until setup ends below.
         pbStopUpdateSPTChart = True
 
@@ -217,7 +213,7 @@ Partial Public Class frmLiquefaction
         btnSmartSync.Visible = True
         mnuSmartSync.Visible = True
 
-        If AppName.Contains(VERSION_VIEWER) Then
+        If strProductName.Contains(VERSION_VIEWER) Then
             lblTrial.Text = TEXT_LIQ_VIEWER
             lblTrial.Image = My.Resources.ViewerIcon
             lblTrial.ImageScaling = ToolStripItemImageScaling.None
@@ -252,7 +248,7 @@ Partial Public Class frmLiquefaction
             If ln.EndsWith(EXT_LIQ) Then
                 ' If a project named on the command line fails to load, Load ends here. The
                 ' defaults, language menu and window state below are then skipped.
-                If Not pcProj.LoadProjectFile(ln.Trim) Then
+                If Not thisLiquefactionAssessment.LoadFromFile(ln.Trim) Then
                     Exit Sub
                 Else
                     PrjOpenSuccessfully(True)
@@ -263,21 +259,21 @@ Partial Public Class frmLiquefaction
         ' The default project is loaded only if the flag set at the top is still set at this
         ' point.
         If gbLoadDefaults Then
-            pcProj.LoadProjectFile(Application.StartupPath & ALL_DRIVERSLIQDEFINITIONS_LIQ)
+            thisLiquefactionAssessment.LoadFromFile(Application.StartupPath & ALL_DRIVERSLIQDEFINITIONS_LIQ)
             PrjOpenSuccessfully(True)
             tabMain.SelectedIndex = 0
         Else
-            MostRecentFilesList.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
-            pcProj.UserProjectInfo.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
+            CurrentProject.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
+            thisLiquefactionAssessment.UserProjectInfo.AddBorehole(DEFAULT_BH_NAME, 0, 0, 0, 0, -1)
 
             lblTrial.ForeColor = Color.DarkBlue
 
-            If Not AppName.Contains(VERSION_VIEWER) Then
+            If Not strProductName.Contains(VERSION_VIEWER) Then
                 lblTrial.Text = LicenseStatus
             End If
         End If
 
-        CurrentProgramLanguage = GetSetting(AppName, "Settings", "Language", cvbEnglish)
+        CurrentProgramLanguage = GetSetting(strProductName, "Settings", "Language", cvbEnglish)
 
         ' English is checked only when the stored language is English. Any other value checks Spanish.
         EnglishToolStripMenuItem.Checked = CurrentProgramLanguage = cvbEnglish
@@ -347,7 +343,7 @@ Partial Public Class frmLiquefaction
 
             .ChartGroups(0).ChartData.SeriesList.Clear()
             .ChartGroups(0).ChartData.SeriesList.AddNewSeries()
-            .ChartArea.AxisY.Text = IIf(MeasureSystem = UnitSystem.English, TEXT_DEPTH_IN_FT, TEXT_DEPTH_IN_M)
+            .ChartArea.AxisY.Text = IIf(Units = UnitSystem.English, TEXT_DEPTH_IN_FT, TEXT_DEPTH_IN_M)
 
             With .ChartGroups(0).ChartData.SeriesList(0)
                 .Label = dgFieldTest.Rows(0).Item(1).ToString.Trim

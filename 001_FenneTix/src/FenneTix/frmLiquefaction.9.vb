@@ -9,12 +9,12 @@ Partial Public Class frmLiquefaction
         With New frmPreview()
             Dim assume As New C1.Win.C1FlexGrid.C1FlexGrid, seis As New C1.Win.C1FlexGrid.C1FlexGrid
             ' The report is not built at all when validation fails.
-            If Not ValidateInput(True) Then Exit Sub
+            If Not ViewInput() Then Exit Sub
             ' Outputs are recalculated before the charts are captured, so the images match the
             ' current input.
-            tabMain.SelectedIndex = 3 : UpdateOutputs()
+            tabMain.SelectedIndex = 3 : CalculateLiquefaction(False)
             ' L is the length-unit label used in the groundwater and interval rows.
-            Dim L As String = IIf(UnitSystem = UnitSystems.Metric, r.GetString(14154), r.GetString(14160))
+            Dim L As String = IIf(Units = UnitSystems.Metric, r.GetString(14154), r.GetString(14160))
             With assume
                 .Rows.Count = 0 : .Cols.Count = 0 : .Rows.Add(14) : .Cols.Add(2)
                 .Rows(0).Item(0) = r.GetString(19236) : .Rows(0).Item(1) = r.GetString(19272)
@@ -25,16 +25,16 @@ Partial Public Class frmLiquefaction
                     .Rows(2).Item(0) = r.GetString(19390) : .Rows(2).Item(1) = IIf(rbBDT_HarderSeed.Checked, rbBDT_HarderSeed.Text, rbBDT_Sy.Text & r.GetString(19440) & cmbBDT_Method.Text & r.GetString(19464))
                 End If
                 .Rows(4).Item(0) = r.GetString(19474) & L & r.GetString(19516) : .Rows(4).Item(1) = txtGWT.Text
-                .Rows(5).Item(0) = r.GetString(19526) : .Rows(5).Item(1) = _current.SeismicInfo.M
+                .Rows(5).Item(0) = r.GetString(19526) : .Rows(5).Item(1) = CurrentProject.SeismicInfo.M
                 .Rows(6).Item(0) = r.GetString(19578) : .Rows(6).Item(1) = GroundAcceleration()
                 .Rows(7).Item(0) = r.GetString(19646) : .Rows(7).Item(1) = r.GetString(19702)
-                .Rows(8).Item(0) = r.GetString(19762) : .Rows(8).Item(1) = Ra()
+                .Rows(8).Item(0) = r.GetString(19762) : .Rows(8).Item(1) = AmaxFactor
                 .Rows(9).Item(0) = r.GetString(19824) : .Rows(9).Item(1) = Rd()
                 ' IIf evaluates both branches, so H / L is computed even when the slope text is
                 ' chosen.
-                .Rows(10).Item(0) = r.GetString(19896) : .Rows(10).Item(1) = IIf(_current.SeismicInfo.IsGentlySloped, r.GetString(19934) & _current.SeismicInfo.Slope & r.GetString(19970), r.GetString(19978) & _current.SeismicInfo.H / _current.SeismicInfo.L)
+                .Rows(10).Item(0) = r.GetString(19896) : .Rows(10).Item(1) = IIf(CurrentProject.SeismicInfo.IsGentlySloped, r.GetString(19934) & CurrentProject.SeismicInfo.Slope & r.GetString(19970), r.GetString(19978) & CurrentProject.SeismicInfo.H / CurrentProject.SeismicInfo.L)
                 .Rows(11).Item(0) = r.GetString(20014) : .Rows(11).Item(1) = IIf(chkGI.Checked, r.GetString(20074) & txtGIfrom.Text & r.GetString(18360) & L & r.GetString(20088) & txtGIto.Text & r.GetString(18360) & L, r.GetString(20100))
-                .Rows(12).Item(0) = r.GetString(20112) : .Rows(12).Item(1) = _current.SeismicInfo.PGA
+                .Rows(12).Item(0) = r.GetString(20112) : .Rows(12).Item(1) = CurrentProject.SeismicInfo.PGA
             End With
             With seis
                 ' Row 0 is the header and each tlbCRR button takes the row after it, so this table
@@ -79,7 +79,7 @@ Partial Public Class frmLiquefaction
             .Assumptions.Add(seis)
             .Assumptions.Add(dgSoil)
             .Assumptions.Add(dgFieldTest)
-            UpdateOutputs()
+            CalculateLiquefaction(False)
             .prev1.Show()
             .ShowDialog()
         End With
@@ -90,7 +90,7 @@ Partial Public Class frmLiquefaction
         ' The legend is moved south and not restored, so the on-screen CRR chart keeps this
         ' position after printing.
         If chart Is chCRR Then chart.Legend.Compass = CompassEnum.South
-        Return _current.GenerateImageFromChart(chart, 2, True)
+        Return CurrentProject.GenerateImageFromChart(chart, 2, True)
     End Function
 
     Private Sub ShowChartWindow(ByVal d As Object)
@@ -193,10 +193,10 @@ Partial Public Class frmLiquefaction
 
         ' When no subscription days are left, the message and page are shown instead of the update
         ' check.
-        If _current.Subscription_DatesLeft <= 0 Then
+        If CurrentProject.Subscription_DatesLeft <= 0 Then
             MsgBox(r.GetString(20510), MsgBoxStyle.Information) : JaldetiaTools.Project.Navigate2(r.GetString(20642))
         Else
-            _current.CheckForUpdates(PRODUCT_ID, My.Application.Info.Version.ToString)
+            CurrentProject.CheckForUpdates(PRODUCT_ID, My.Application.Info.Version.ToString)
         End If
     End Sub
 

@@ -106,7 +106,7 @@ Partial Public Class frmLiquefaction
                 series = group.ChartData.SeriesList(i)
                 series.Label = grid.Rows(1)(columns.Split("|")(i)).ToString.Trim
 
-                series.LineStyle.Color = GetLineColor(i + colorOffset)
+                series.LineStyle.Color = GetSeriesColor(i + colorOffset)
                 ' The line pattern repeats every five series, so series 0 and 5 share a dash style
                 ' but get different colours.
                 series.LineStyle.Pattern = CType(i Mod 5, LinePatternEnum)
@@ -214,7 +214,7 @@ Partial Public Class frmLiquefaction
         series = group.ChartData.SeriesList(0)
         series.Label = dgPost.Rows(1)(columns.Split("|")(0)).ToString.Trim
         ' seriesIndex is never assigned and stays 0, so the colour depends only on colorOffset.
-        series.LineStyle.Color = GetLineColor(seriesIndex + colorOffset)
+        series.LineStyle.Color = GetSeriesColor(seriesIndex + colorOffset)
         series.LineStyle.Pattern = LinePatternEnum.Solid
         series.LineStyle.Thickness = 3
         series = Nothing
@@ -294,16 +294,16 @@ Partial Public Class frmLiquefaction
         chSafetyFactor.ChartArea.PlotArea.AlarmZones.Clear()
         ' Below 0.9 is red, 0.9 to 1.1 is yellow, and above 1.1 is green, up to 1000 to cover any
         ' plotted value.
-        AddZoneToGraph(chSafetyFactor, Color.DarkRed, 0, 0.9)
-        AddZoneToGraph(chSafetyFactor, Color.Yellow, 0.9, 1.1)
-        AddZoneToGraph(chSafetyFactor, Color.DarkGreen, 1.1, 1000)
+        AddAlarmZone(chSafetyFactor, Color.DarkRed, 0, 0.9)
+        AddAlarmZone(chSafetyFactor, Color.Yellow, 0.9, 1.1)
+        AddAlarmZone(chSafetyFactor, Color.DarkGreen, 1.1, 1000)
 
 
         chPL.ChartArea.PlotArea.AlarmZones.Clear()
-        AddZoneToGraph(chPL, Color.Green, 0, 20)
-        AddZoneToGraph(chPL, Color.Yellow, 20, 32)
-        AddZoneToGraph(chPL, Color.Orange, 32, 50)
-        AddZoneToGraph(chPL, Color.Red, 50, 100)
+        AddAlarmZone(chPL, Color.Green, 0, 20)
+        AddAlarmZone(chPL, Color.Yellow, 20, 32)
+        AddAlarmZone(chPL, Color.Orange, 32, 50)
+        AddAlarmZone(chPL, Color.Red, 50, 100)
 
 
         If chCRR.ChartGroups(0).ChartData.SeriesList.Count > 2 Then
@@ -352,7 +352,7 @@ Partial Public Class frmLiquefaction
             txtGIto.Enabled = chkGI.Checked
             ' Focus moves to the start field so the range can be typed right after enabling it.
             txtGIfrom.Select()
-            updateSoilPlot(picSoil.CreateGraphics)
+            picSoil.Invalidate()
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation)
 
@@ -384,62 +384,62 @@ Partial Public Class frmLiquefaction
 
 
     Private Sub mnuGraph_Test_Click(sender As Object, e As EventArgs) Handles mnuGraph_Test.Click
-        ShowGraph(chFieldTests)
+        ShowChartWindow(chFieldTests)
     End Sub
 
     Private Sub mnuGraph_Dr_Click(sender As Object, e As EventArgs) Handles mnuGraph_Dr.Click
-        ShowGraph(chDr)
+        ShowChartWindow(chDr)
 
     End Sub
 
     Private Sub MaximumCyclicShearStrainToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles MaximumCyclicShearStrainToolStripMenuItem.Click
-        ShowGraph(chGammaMax)
+        ShowChartWindow(chGammaMax)
 
     End Sub
 
     Private Sub OverburdenPressureToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles OverburdenPressureToolStripMenuItem.Click
 
-        ShowGraph(chSigmaV)
+        ShowChartWindow(chSigmaV)
     End Sub
 
     Private Sub CyclicResistanceRatioallSelectedToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles CyclicResistanceRatioallSelectedToolStripMenuItem.Click
 
-        ShowGraph(chCRR)
+        ShowChartWindow(chCRR)
     End Sub
 
     Private Sub SafetyFactorToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles SafetyFactorToolStripMenuItem.Click
 
-        ShowGraph(chSafetyFactor)
+        ShowChartWindow(chSafetyFactor)
     End Sub
 
     Private Sub VerticalSettlementToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles VerticalSettlementToolStripMenuItem.Click
 
-        ShowGraph(chVD)
+        ShowChartWindow(chVD)
 
     End Sub
 
     Private Sub LateralDisplacementToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles LateralDisplacementToolStripMenuItem.Click
 
-        ShowGraph(chLDI)
+        ShowChartWindow(chLDI)
 
     End Sub
 
     Private Sub ResidualShearStrengthToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles ResidualShearStrengthToolStripMenuItem.Click
 
-        ShowGraph(chSr)
+        ShowChartWindow(chSr)
 
     End Sub
 
     Private Sub tabInput_Leave(sender As Object, e As EventArgs) Handles tabInput.Leave
         ' Invalid input sends the user back to the input tab instead of letting them leave it.
-        If Not Validate_InputData() Then
+        If Not ViewInput() Then
             tabMain.SelectedIndex = 0
         Else
             btnInput.Checked = False
@@ -450,14 +450,14 @@ Partial Public Class frmLiquefaction
     Private Sub ProbabilityOfLiquefactionToolStripMenuItem_Click(sender As Object, e As EventArgs) _
         Handles ProbabilityOfLiquefactionToolStripMenuItem.Click
 
-        ShowGraph(chPL)
+        ShowChartWindow(chPL)
 
 
     End Sub
 
     Private Sub tabPlot_Enter(sender As Object, e As EventArgs) Handles tabPlot.Enter
         ' Plots need valid input tables, so an invalid set returns to the first tab.
-        If Not ValidateInputTables(True) Then
+        If Not ViewInput() Then
             tabMain.SelectedIndex = 0
         End If
     End Sub
@@ -468,31 +468,31 @@ Partial Public Class frmLiquefaction
         ' The help topic follows the current tab: input help on tab 0, output help on every other
         ' tab.
         If tabMain.SelectedIndex = 0 Then
-            Call ShowHelp(Me, "LiqInputData")
+            Call OpenFile(Me, "LiqInputData")
 
         Else
-            Call ShowHelp(Me, "LiqOutput")
+            Call OpenFile(Me, "LiqOutput")
 
         End If
 
     End Sub
 
     Private Sub txtGIfrom_Leave(sender As Object, e As EventArgs) Handles txtGIfrom.Leave, txtGIto.Leave
-        updateSoilPlot(picSoil.CreateGraphics)
+        picSoil.Invalidate()
     End Sub
 
     Private Sub LinedoubleClick(sender As Object, e As EventArgs)
 
         On Error Resume Next
 
-        ShowHelp(Me, "LiqOutput")
+        OpenFile(Me, "LiqOutput")
     End Sub
 
     Private Sub lnkHelp_LinkClicked(sender As Object, e As EventArgs) Handles lnkHelp5.Click
 
         On Error Resume Next
 
-        ShowHelp(Me, "LiqOutput")
+        OpenFile(Me, "LiqOutput")
 
     End Sub
 

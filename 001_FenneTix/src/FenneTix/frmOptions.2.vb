@@ -36,7 +36,7 @@ Public Class frmOptions
         ' 1 means metric and 2 means imperial, matching the check against 1 on load.
         SaveSetting(strProductName, "Settings", "Default.Units", IIf(rbMetric.Checked, 1, 2))
 
-        InfoSettings()
+        AppAndProjectVARS.LoadAppVARS()
 
         Me.Close()
     End Sub
@@ -76,9 +76,9 @@ Public Class frmOptions
 
         ' The program-wide report units take priority; the stored value is read only when they
         ' match neither constant.
-        If REPORTS_UNITS = METRIC_UNITS Then
+        If Units = UnitSystem.Metric Then
             rbMetric.Checked = True
-        ElseIf REPORTS_UNITS = IMPERIAL_UNITS Then
+        ElseIf Units = UnitSystem.English Then
             rbImperial.Checked = True
         Else
             If CDbl(GetSetting(strProductName, "Settings", "Default.Units", "1")) = 1 Then
@@ -92,7 +92,7 @@ Public Class frmOptions
     Private Sub frmOptions_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         On Error Resume Next
 
-        NVL_OpenHelpFile(Me, "frmOptions.htm")
+        OpenFile(Me, "frmOptions.htm")
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
@@ -102,13 +102,13 @@ Public Class frmOptions
     Private Sub lnkHelp1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lnkHelp1.Click
         On Error Resume Next
 
-        NVL_OpenHelpFile(Me, "Settings")
+        OpenFile(Me, "Settings")
     End Sub
 
     Private Sub lnkHelp2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lnkHelp2.Click
         On Error Resume Next
 
-        NVL_OpenHelpFile(Me, "Settings")
+        OpenFile(Me, "Settings")
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click

@@ -325,7 +325,7 @@ Public Class frmPreview
     Private Sub Me_HelpButtonClicked(ByVal sender As System.Object, _
         ByVal e As System.ComponentModel.CancelEventArgs) _
         Handles Me.HelpButtonClicked
-        Call ShowHelpForm(Me, "")
+        Call OpenFile(Me, "")
     End Sub
 
     Private Sub btnExit_Click(d As Object, e As System.EventArgs) Handles btnExit.Click

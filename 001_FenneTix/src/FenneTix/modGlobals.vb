@@ -2,8 +2,7 @@ Imports JaldetiaTools
 
 Namespace FenneTix
 ''' <summary>
-''' The program-wide values of the main window and its dialogs. The versions of the form read each of
-''' them under several names; those names are joined to the one value here.
+''' The program-wide values of the main window and its dialogs.
 ''' </summary>
 Public Module modGlobals
 
@@ -20,27 +19,9 @@ Public Module modGlobals
     End Enum
 
     Public Units As UnitSystem = UnitSystem.Metric
-    Public Const METRIC_UNITS As UnitSystem = UnitSystem.Metric
-    Public Const IMPERIAL_UNITS As UnitSystem = UnitSystem.English
-
-    Public Property REPORTS_UNITS As UnitSystem
-        Get
-            Return Units
-        End Get
-        Set(ByVal value As UnitSystem)
-            Units = value
-        End Set
-    End Property
-
-    Public ReadOnly Property gb_sUntType As UnitSystem
-        Get
-            Return Units
-        End Get
-    End Property
 
     ''' <summary>
-    ''' The current project (project information, boreholes, seismic input, recent files). The form
-    ''' also reaches it as BoreholeMaster, myProject, _current, MyJaldetiaProject and MostRecentFilesList.
+    ''' The current project (project information, boreholes, seismic input, recent files).
     ''' </summary>
     Public CurrentProject As New Project(False)
 
@@ -48,29 +29,14 @@ Public Module modGlobals
     ''' Product name, also the registry section of the settings; the licence start-up may append
     ''' the number of users to it.
     ''' </summary>
-    Public AppName As String = "FenneTix"
-
-    Public Property APPLICATION_NAME As String
-        Get
-            Return AppName
-        End Get
-        Set(ByVal value As String)
-            AppName = value
-        End Set
-    End Property
-
-    Public ReadOnly Property strProductName As String
-        Get
-            Return AppName
-        End Get
-    End Property
+    Public strProductName As String = "FenneTix"
 
     Public Const VERSION_VIEWER As String = "Viewer"
     Public Const PRODUCT_ID As String = "8"
 
     Public ReadOnly Property IsViewerVersion As Boolean
         Get
-            Return AppName.Contains(VERSION_VIEWER)
+            Return strProductName.Contains(VERSION_VIEWER)
         End Get
     End Property
 
@@ -157,46 +123,20 @@ Public Module IniStrings
 End Module
 
 Friend NotInheritable Class CPILiquefaction
-    Public Const MY_FILE_EXTENSION As String = EXT_LIQ
-    Public Const DEFAULT_BOREHOLE_NAME As String = DEFAULT_BH_NAME
     Public Const DEFAULT_PROJECT_FILENAME As String = "Untitled" & EXT_LIQ
     Public Const SURE_CAPTION As String = "Clear all the data of the current project?"
     Public Const ERRMSG_NOBOREHOLES_ENTERED As String = "The input is not complete."
-End Class
-
-Friend NotInheritable Class WorkflowManager
-    ''' <summary>
-    ''' The recent-files list of the project files.
-    ''' </summary>
-    Public Shared ReadOnly Property ProjectState As String
-        Get
-            Return AppName
-        End Get
-    End Property
 End Class
 End Namespace
 
 Namespace FenneTix
 ''' <summary>
-''' Help: opens a document of the program folder, or else that page of the maker's web site. The
-''' screens call it as OpenFile, OpenHelp, NVL_OpenHelpFile and ShowHelpForm.
+''' Help: opens a document of the program folder, or else that page of the maker's web site.
 ''' </summary>
 Public Module HelpFiles
     Public Sub OpenFile(ByVal owner As Form, ByVal topic As String)
         Dim path As String = IO.Path.Combine(Application.StartupPath, topic)
         If topic <> "" AndAlso IO.File.Exists(path) Then JaldetiaTools.Project.Opener(path) Else JaldetiaTools.Project.Navigate2(topic)
-    End Sub
-
-    Public Sub OpenHelp(ByVal owner As Form, ByVal topic As String)
-        OpenFile(owner, topic)
-    End Sub
-
-    Public Sub NVL_OpenHelpFile(ByVal owner As Form, ByVal topic As String)
-        OpenFile(owner, topic)
-    End Sub
-
-    Public Sub ShowHelpForm(ByVal owner As Form, ByVal topic As String)
-        OpenFile(owner, topic)
     End Sub
 End Module
 
@@ -209,15 +149,6 @@ Public NotInheritable Class AppAndProjectVARS
         MSF_STATIC = Val(GetSetting(strProductName, "Settings", "Default.MSF", MSF_STATIC))
         LATERAL_SPREADING_STATIC = Val(GetSetting(strProductName, "Settings", "Default.LateralSpreading", LATERAL_SPREADING_STATIC))
         Units = IIf(Val(GetSetting(strProductName, "Settings", "Default.Units", CInt(Units))) = 1, UnitSystem.Metric, UnitSystem.English)
-    End Sub
-End Class
-
-Partial Public Class frmOptions
-    ''' <summary>
-    ''' The settings just saved become the program's defaults.
-    ''' </summary>
-    Private Sub InfoSettings()
-        AppAndProjectVARS.LoadAppVARS()
     End Sub
 End Class
 
@@ -259,47 +190,5 @@ Public Module LsiTexts
     Public Function Level70() As String
         Return "LSI 70: very high severity; severe ground failure is expected."
     End Function
-End Module
-End Namespace
-
-Namespace vTYK0bvQkZbSArSWAw
-''' <summary>
-''' The program-wide values under the names of the obfuscated build (frmLiquefaction.14.vb).
-''' </summary>
-Public Module c7K3eFgfxEtTJrYUhw
-    Public ReadOnly Property utN5yZktcV As JaldetiaTools.Project
-        Get
-            Return FenneTix.CurrentProject
-        End Get
-    End Property
-
-    Public ReadOnly Property eFK5VGOwVS As String
-        Get
-            Return FenneTix.AppName
-        End Get
-    End Property
-
-    Public Property cdj5rI9DSb As String
-        Get
-            Return FenneTix.CurrentProgramLanguage
-        End Get
-        Set(ByVal value As String)
-            FenneTix.CurrentProgramLanguage = value
-        End Set
-    End Property
-
-    Public ReadOnly Property sGn5fIOryb As Integer
-        Get
-            Return FenneTix.Units
-        End Get
-    End Property
-
-    Public Sub PJn52P03UJ()
-        FenneTix.AppAndProjectVARS.LoadAppVARS()
-    End Sub
-
-    Public Sub Kju5j65aIE(ByVal owner As Form, ByVal topic As String)
-        FenneTix.OpenFile(owner, topic)
-    End Sub
 End Module
 End Namespace

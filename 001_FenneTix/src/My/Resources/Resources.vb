@@ -1,21 +1,8 @@
 Namespace My.Resources
     ''' <summary>
-    ''' Images that the windows name and the resource file lacks: the radio images are the check images,
-    ''' the others blank placeholders.
+    ''' Images that the windows name and the resource file lacks: blank placeholders.
     ''' </summary>
     Partial Friend Module Resources
-        Friend ReadOnly Property RadioChecked() As System.Drawing.Bitmap
-            Get
-                Return check_selected
-            End Get
-        End Property
-
-        Friend ReadOnly Property RadioUnchecked() As System.Drawing.Bitmap
-            Get
-                Return check_notselected
-            End Get
-        End Property
-
         Friend ReadOnly Property ViewerIcon As System.Drawing.Bitmap = New System.Drawing.Bitmap(16, 16)
         Friend ReadOnly Property info As System.Drawing.Bitmap = New System.Drawing.Bitmap(16, 16)
         Friend ReadOnly Property bypass_on As System.Drawing.Bitmap = New System.Drawing.Bitmap(16, 16)
