@@ -87,4 +87,22 @@ Public Class CalcWindowTests
         f.Hide()
     End Sub
 
+    ' Metric saved in the preferences; the US customary example, opened as Tools > Example opens it
+    ' (its unit system, then the file, which is calculated as it opens), is calculated again.
+    <Fact>
+    Public Sub AnExampleInTheOtherUnitSystemCalculatesTheSameTwice()
+        Dim f = Open()
+        FilesTests.Answering(Sub() f.mnuPreferences.PerformClick(), other:=Sub(d)
+                                                                             DirectCast(d, frmOptions).rbMetric.Checked = True
+                                                                             DirectCast(d, frmOptions).btnSave.PerformClick()
+                                                                         End Sub)
+        Units = UnitSystem.English
+        FilesTests.Run(f, "mnuOpenAll_Click", Path.Combine(Path.GetDirectoryName(GetType(frmLiquefaction).Assembly.Location), "InitialDataUS.sle"), -1S)
+        Dim sigmaV = Function() Enumerable.Range(2, f.dgCRR.Rows.Count - 2).Select(Function(r) f.dgCRR(r, Key(13764))).ToList()
+        Dim first = sigmaV()
+        Assert.NotEmpty(first)
+        FilesTests.Answering(Sub() f.btnCalculate.PerformClick(), "No")
+        Assert.Equal(first, sigmaV())
+        f.Hide()
+    End Sub
 End Class

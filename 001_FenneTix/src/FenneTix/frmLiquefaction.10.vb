@@ -345,8 +345,8 @@ Partial Public Class frmLiquefaction
 
     Private Sub ShowOptions(sender As Object, e As EventArgs) Handles mnuPreferences.Click
         ShowOptions()
-        ' The unit system the dialog saved reaches the calculation (LoadDesignPreferences): the
-        ' captions follow it.
+        ' The unit system the dialog saved becomes the program's (InitializeUnits): the captions
+        ' follow it.
         initializeCommonAnalysisVARs()
     End Sub
 

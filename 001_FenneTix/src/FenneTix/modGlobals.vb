@@ -208,7 +208,6 @@ Public NotInheritable Class AppAndProjectVARS
         STIDR_TEMP_FOR_OPTIONS = Val(GetSetting(strProductName, "Settings", "Default.Dr", STIDR_TEMP_FOR_OPTIONS))
         MSF_STATIC = Val(GetSetting(strProductName, "Settings", "Default.MSF", MSF_STATIC))
         LATERAL_SPREADING_STATIC = Val(GetSetting(strProductName, "Settings", "Default.LateralSpreading", LATERAL_SPREADING_STATIC))
-        Units = IIf(Val(GetSetting(strProductName, "Settings", "Default.Units", CInt(Units))) = 1, UnitSystem.Metric, UnitSystem.English)
     End Sub
 End Class
 
