@@ -180,11 +180,13 @@ Public Class FilesTests
         f.Hide()
     End Sub
 
-    <Fact>
-    Public Sub OpeningAMissingFileShowsTheMessageAndChangesNothing()
+    ' A missing file, and a text file named as a project.
+    <Theory, InlineData(Nothing), InlineData("not a project")>
+    Public Sub OpeningAMissingOrUnreadableFileShowsTheMessageAndChangesNothing(text As String)
         Dim f = WindowTests.Open()
         Fill(f)
-        Dim soil = Cells(f.dgSoil), file = Path.Combine(Dir, "missing.sle")
+        Dim soil = Cells(f.dgSoil), file = Path.Combine(Dir, If(text Is Nothing, "missing.sle", "x.sle"))
+        If text IsNot Nothing Then IO.File.WriteAllText(file, text)
         Dim shown = Answering(Sub() Run(f, "mnuOpenAll_Click", file, -1S))
         Assert.Equal({ERRMSG_CANT_OPEN_FILE & file}, shown)
         Assert.Equal(soil, Cells(f.dgSoil))

@@ -114,9 +114,14 @@ Public Class Liquefaction
         End If
         If Not File.Exists(fileName) Then Return False
         Dim loaded As Liquefaction
-        Using r As New StreamReader(fileName)
-            loaded = New XmlSerializer(GetType(Liquefaction)).Deserialize(r)
-        End Using
+        Try
+            Using r As New StreamReader(fileName)
+                loaded = New XmlSerializer(GetType(Liquefaction)).Deserialize(r)
+            End Using
+        Catch ex As InvalidOperationException
+            MsgBox(ERRMSG_CANT_OPEN_FILE & fileName, MsgBoxStyle.Critical)
+            Return False
+        End Try
         For Each f As Reflection.FieldInfo In GetType(Liquefaction).GetFields()
             f.SetValue(Me, f.GetValue(loaded))
         Next
