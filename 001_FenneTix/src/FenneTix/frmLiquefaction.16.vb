@@ -341,7 +341,9 @@ Partial Public Class frmLiquefaction
 
     Private Sub FillChart(ByVal chart As C1Chart)
         UpdateChartSPT()
+        chart.Visible = True
         ShowChartWindow(chart)
+        chart.Visible = False
     End Sub
 
     Private Sub RefreshCharts()
