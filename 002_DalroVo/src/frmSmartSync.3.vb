@@ -399,7 +399,7 @@ Partial Public Class frmSmartSync
         Me.Close()
     End Sub
 
-    Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
+    Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click, lnkHelp1.LinkClicked, lnkHelp2.LinkClicked, Me.HelpButtonClicked
         On Error Resume Next
         Help.ShowHelp(Me, Application.StartupPath & "\SmartSync.chm")
     End Sub
