@@ -6,7 +6,7 @@ dotnet build Tests.vbproj -v q -nologo || exit 1
 runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3" -name xunit.console.exe -path '*net48*' | head -1)
 export MONO_IOMAP=all
 out=$(mktemp)
-xvfb-run -a mono "$runner" bin/Debug/net48/Tests.dll -noshadow "$@" | tee "$out"
+HOME=$(mktemp -d) xvfb-run -a mono "$runner" bin/Debug/net48/Tests.dll -noshadow "$@" | tee "$out"
 code=${PIPESTATUS[0]}
 awk -F'[:,] *' '/Tests +Total/ {print $2-$4-$6-$8 " passed, " $4+$6 " failed"}' "$out"
 exit $code
