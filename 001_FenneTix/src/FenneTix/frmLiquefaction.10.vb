@@ -345,8 +345,7 @@ Partial Public Class frmLiquefaction
 
     Private Sub ShowOptions(sender As Object, e As EventArgs) Handles mnuPreferences.Click
         ShowOptions()
-        ' The unit system the dialog saved reaches the calculation (LoadDesignPreferences): the
-        ' captions follow it.
+        ' The unit system the dialog saved becomes the program's: the captions follow it.
         InitializeUnits(False)
     End Sub
 
