@@ -369,7 +369,6 @@ Partial Public Class frmLiquefaction
         AppAndProjectVARS.LoadAppVARS()
 
         InitializeUnits(False)
-        AppAndProjectVARS.LoadAppVARS()
     End Sub
 
 #End Region

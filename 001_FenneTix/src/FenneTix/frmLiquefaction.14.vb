@@ -16,7 +16,6 @@ Partial Public Class frmLiquefaction
         ShowOptions(True)
         AppAndProjectVARS.LoadAppVARS()
         Call InitializeUnits(False)
-        Call AppAndProjectVARS.LoadAppVARS()
     End Sub
 
 

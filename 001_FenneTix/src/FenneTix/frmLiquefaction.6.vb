@@ -463,8 +463,8 @@ Namespace FenneTix
 
                     ' LSI is a string. Val reads the part after the first "=", so "LSI=30" gives
                     ' 30. A value that is not listed leaves txtLSI unchanged, and a string with no
-                    ' "=" throws into the Catch below. -1 (the method does not apply) shows as an
-                    ' estimate that does not apply.
+                    ' "=" throws into the Catch below.
+                    ' -1 (the method does not apply) shows as an estimate that does not apply.
                     Select Case Val(m_LiqParams.Movements.Estimates.LSI.Split("="c)(1))
                         Case -1
                             .SetData(6, StringTable.GetText(14862), StringTable.GetText(16174))
