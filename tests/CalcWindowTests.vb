@@ -87,17 +87,18 @@ Public Class CalcWindowTests
         f.Hide()
     End Sub
 
-    ' Metric saved in the preferences; the US customary example, opened as Tools > Example opens it
-    ' (its unit system, then the file, which is calculated as it opens), is calculated again.
+    ' Imperial saved in the preferences; the metric example, opened from Tools > Example (its unit system,
+    ' then the file, which is calculated as it opens), then Options cancelled, is calculated again.
+    ' The example leaves metric stored, as the other tests expect.
     <Fact>
     Public Sub AnExampleInTheOtherUnitSystemCalculatesTheSameTwice()
         Dim f = Open()
         FilesTests.Answering(Sub() f.mnuPreferences.PerformClick(), other:=Sub(d)
-                                                                             DirectCast(d, frmOptions).rbMetric.Checked = True
+                                                                             DirectCast(d, frmOptions).rbImperial.Checked = True
                                                                              DirectCast(d, frmOptions).btnSave.PerformClick()
                                                                          End Sub)
-        Units = UnitSystem.English
-        FilesTests.Run(f, "mnuOpenAll_Click", Path.Combine(Path.GetDirectoryName(GetType(frmLiquefaction).Assembly.Location), "InitialDataUS.sle"), -1S)
+        f.MetricExampleToolStripMenuItem.PerformClick()
+        FilesTests.Answering(Sub() f.mnuPreferences.PerformClick(), other:=Sub(d) DirectCast(d, frmOptions).btnCancel.PerformClick())
         Dim sigmaV = Function() Enumerable.Range(2, f.dgCRR.Rows.Count - 2).Select(Function(r) f.dgCRR(r, Key(13764))).ToList()
         Dim first = sigmaV()
         Assert.NotEmpty(first)

@@ -75,4 +75,16 @@ Public Class EngineTests
         Assert.Equal(sf.Average(), r.SafetyFactor, 4)
     End Sub
 
+    ' Youd & Perkins at M 7.5: no distance gives no level, a far site (LSI about 1.4) the lowest, a near one the highest.
+    <Theory>
+    <InlineData(0, "LSI=-1")>
+    <InlineData(100, "LSI=5")>
+    <InlineData(5, "LSI=70")>
+    Public Sub TheLSIIsShownAsItsLevel(distance As Double, level As String)
+        Dim p = Profile(False)
+        p.SeismicInfo.DistanceToFault = distance
+        p.Calculate()
+        Assert.Equal(level, p.Movements.Estimates.LSI)
+    End Sub
+
 End Class

@@ -290,9 +290,9 @@ Public Class clsLiqCalculationParameters
             Else
                 .Estimate4 = -1
             End If
-            ' Youd & Perkins (1987): log LSI = -3.49 - 1.86 log R + 0.98 M, at most 100; shown as its level (-1 with no distance R)
+            ' Youd & Perkins (1987): log LSI = -3.49 - 1.86 log R + 0.98 M, at most 100; shown as its level (5 below the lowest, -1 with no distance R)
             Dim lsi As Double = Min(100, 10 ^ (-3.49 - 1.86 * Log10(R) + 0.98 * M))
-            .LSI = "LSI=" & If(R > 0, {70, 50, 30, 10, 5}.FirstOrDefault(Function(b) lsi >= b), -1)
+            .LSI = "LSI=" & If(R > 0, Max(5, {70, 50, 30, 10}.FirstOrDefault(Function(b) lsi >= b)), -1)
             Movements.Combined = vd + ds
         End With
     End Sub

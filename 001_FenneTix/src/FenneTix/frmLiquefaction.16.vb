@@ -65,12 +65,13 @@ Partial Public Class frmLiquefaction
     End Sub
 
     ''' <summary>
-    ''' The rest of the start-up set-up: the licence check, the skin engine, the first input rows,
-    ''' the result charts laid out.
+    ''' The rest of the start-up set-up: the licence check, the skin engine, the analysis defaults, the
+    ''' first input rows, the result charts laid out.
     ''' </summary>
     Private Sub SetupFormOnLoad()
         Start_SmartSyncLicense()
         Start_VisualStyler()
+        AppAndProjectVARS.LoadAppVARS()
         mnuResults.Enabled = False
         mnuAllGraphs.Enabled = False
         btnResults2.Enabled = False
@@ -167,18 +168,6 @@ Partial Public Class frmLiquefaction
     End Sub
 
     ''' <summary>
-    ''' After the options dialog: the unit system of the analysis and its captions.
-    ''' </summary>
-
-    ''' <summary>
-    ''' After the options dialog: the liquefaction defaults of the next calculation.
-    ''' </summary>
-
-    ''' <summary>
-    ''' Gives the calculation the program-wide defaults stored by the options dialog.
-    ''' </summary>
-
-    ''' <summary>
     ''' Clears the header merging of the result grids before their headers are written again.
     ''' </summary>
     Private Sub ResetGridProperties()
@@ -266,13 +255,13 @@ Partial Public Class frmLiquefaction
     End Sub
 
     ''' <summary>
-    ''' The example projects of the Example menu, each in its own unit system, opened as mnuExample opens
-    ''' InitialData.sle.
+    ''' The example projects of the Example menu, each in its own unit system, which becomes the stored one,
+    ''' opened as mnuExample opens InitialData.sle.
     ''' </summary>
     Private Sub ExampleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MetricExampleToolStripMenuItem.Click, USCustomaryExampleToolStripMenuItem.Click
         Dim metric As Boolean = sender Is MetricExampleToolStripMenuItem
-        Units = IIf(metric, UnitSystem.Metric, UnitSystem.English)
-        InitializeUnits(True)
+        SaveSetting(strProductName, "Settings", "Default.Units", IIf(metric, 1, 2))
+        InitializeUnits(False)
         mnuOpenAll_Click(Application.StartupPath & IIf(metric, "/InitialData.sle", "/InitialDataUS.sle"), -1)
     End Sub
 

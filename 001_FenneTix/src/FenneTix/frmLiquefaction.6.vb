@@ -71,7 +71,7 @@ Namespace FenneTix
                 '*get preferences from active design
                 AppAndProjectVARS.LoadAppVARS()
 
-                ' These are restored after LoadDesignPreferences, so the values from the previous
+                ' These are restored after LoadAppVARS, so the values from the previous
                 ' run override anything the preferences set for these three members.
                 m_LiqParams.Options = savedOptions
                 m_LiqParams.SeismicInfo = savedSeismicInfo
