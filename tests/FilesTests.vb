@@ -8,7 +8,7 @@ Public Class FilesTests
 
     Private Shared ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "files-tests")).FullName
 
-    Friend Shared Sub Run(f As frmLiquefaction, name As String, ParamArray args() As Object)
+    Private Shared Sub Run(f As frmLiquefaction, name As String, ParamArray args() As Object)
         GetType(frmLiquefaction).GetMethods(BindingFlags.NonPublic Or BindingFlags.Instance).First(Function(m) m.Name = name AndAlso m.GetParameters().Length = args.Length).Invoke(f, args)
     End Sub
 
