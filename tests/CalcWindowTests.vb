@@ -43,6 +43,8 @@ Public Class CalcWindowTests
                                   d.Controls.Find("Magnitude M", True)(0).Text = "7.5"
                                   d.Controls.Find("PGA (g)", True)(0).Text = "0.3"
                                   d.Controls.Find("Distance to fault R (km)", True)(0).Text = "20"
+                                  DirectCast(d.Controls.Find("Gently sloping ground", True)(0), CheckBox).Checked = True
+                                  d.Controls.Find("Ground slope S (%)", True)(0).Text = "1"
                                   DirectCast(d.Controls.Find("Simplified CSR (else the user CSR)", True)(0), CheckBox).Checked = True
                                   DirectCast(d.AcceptButton, Button).PerformClick()
                               End Sub)
@@ -69,6 +71,18 @@ Public Class CalcWindowTests
             Assert.True(ch.ChartGroups(0).ChartData(0).X.Length > 0, ch.Name)
         Next
         Assert.Equal(13.0, f.chCompare.ChartGroups(0).ChartData(0).X(0))
+        Dim slopeBar = f.chCompare.ChartGroups(0).ChartData(2)
+        Assert.Equal(f.dgMovements(3, Key(14862)), slopeBar.X(0))
+
+        ' At a 5 % slope the slope estimate does not apply: the table says so and its bar is gone.
+        FilesTests.Answering(Sub() f.btnSeismicInfo.PerformClick(), "No", other:=
+                              Sub(d)
+                                  d.Controls.Find("Ground slope S (%)", True)(0).Text = "5"
+                                  DirectCast(d.AcceptButton, Button).PerformClick()
+                              End Sub)
+        FilesTests.Answering(Sub() f.btnCalculate.PerformClick(), "No")
+        Assert.Equal(Key(16174), f.dgMovements(3, Key(14862)))
+        Assert.Equal(0.0, CDbl(slopeBar.X(0)))
         f.Hide()
     End Sub
 

@@ -52,6 +52,14 @@ Public Class WindowTests
         Dim row = Function(depth As Single) Enumerable.Range(10, 60).Select(Function(x) bmp.GetPixel(x, CInt(40 + depth * scale))).ToList()
         Assert.Contains(row(2), Function(c) c.R > 240 AndAlso c.G > 240 AndAlso c.B < 180)
         Assert.Contains(row(7), Function(c) c.R > 240 AndAlso c.G > 200 AndAlso c.G < 235 AndAlso c.B < 180)
+
+        ' A fines content typed and then cleared again, as a user does in the cell.
+        Dim view As DataGridView = soil
+        For Each typed In {"60", ""}
+            view.CurrentCell = view.Rows(1).Cells(3)
+            view.BeginEdit(True) : view.EditingControl.Text = typed : view.EndEdit()
+        Next
+        Assert.Null(soil(1, 3))
         f.Hide()
     End Sub
 End Class

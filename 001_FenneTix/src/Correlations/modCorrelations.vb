@@ -61,7 +61,7 @@ Partial Module modCorrelations
         End Select
         ' Example: Imai and Tonouchi with N60 = 10 gives 198.87, returned as "199". Math.Round
         ' rounds halves to even.
-        If IsNumeric(getVs) Then getVs = Math.Round(Val(getVs))
+        If IsNumeric(getVs) Then getVs = Math.Round(CDbl(getVs))
     End Function
 
 

@@ -161,20 +161,22 @@ Partial Public Class frmLiquefaction
         ' Each pass draws the segment from the previous point to the current one, plus the marker
         ' and label at the previous point. The last marker is drawn after the loop. A row with an
         ' empty depth cell repeats the previous point.
+        Dim TestPen As New Pen(Color.Purple, 2), LabelFont As New Font("Tahoma", 8, FontStyle.Bold)
         For i = 2 To Me.dgFieldTest.Rows.Count - 1
             If Not Me.dgFieldTest.Rows(i).Item(0) Is Nothing Then
                 intX2 = Val(Me.dgFieldTest.Rows(i).Item(1).ToString)
                 intY2 = Val(Me.dgFieldTest.Rows(i).Item(0).ToString)
             End If
-            d.DrawLine(New Pen(Color.Purple, 2), intX1 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY1 * intScale, intX2 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY2 * intScale)
-            d.FillEllipse(New SolidBrush(Color.LightGray), intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-            d.DrawEllipse(New Pen(Color.Black), intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = unit.metric, "", ""), "N@1atm ~" & intX1), New Font("Tahoma", 8, FontStyle.Bold), Brushes.Black, intX1 / FTmaxDepth * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
+            d.DrawLine(TestPen, intX1 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY1 * intScale, intX2 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY2 * intScale)
+            d.FillEllipse(Brushes.LightGray, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+            d.DrawEllipse(Pens.Black, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = unit.metric, "", ""), "N@1atm ~" & intX1), LabelFont, Brushes.Black, intX1 / FTmaxDepth * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
             intX1 = intX2
             intY1 = intY2
         Next
-        d.FillEllipse(New SolidBrush(Color.LightGray), intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-        d.DrawEllipse(New Pen(Color.Black), intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+        d.FillEllipse(Brushes.LightGray, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+        d.DrawEllipse(Pens.Black, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+        TestPen.Dispose() : LabelFont.Dispose()
         graph = Nothing
     End Sub
 
@@ -233,7 +235,7 @@ Partial Public Class frmLiquefaction
 
         ElseIf e.Col = 3 Then
             ' At 50 or more passing the No. 200 sieve, the bearing flag is cleared.
-            If Val(dgSoil.Rows(e.Row).Item(CSL_SOIL_P200).ToString) >= 50 Then
+            If Val(CStr(dgSoil.Rows(e.Row).Item(CSL_SOIL_P200))) >= 50 Then
                 dgSoil.Rows(e.Row).Item(CSL_SOIL_ConsiderBearing) = (False)
             End If
         End If

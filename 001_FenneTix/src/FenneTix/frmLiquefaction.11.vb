@@ -351,6 +351,7 @@ Err_ReadGridData:
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            mvarSuspendScreenUpdate = False
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
@@ -551,10 +552,10 @@ Err_ReadGridData:
         ' Matching is done on the lower-cased text, so the unit constants must be lower case to
         ' match.
         Select Case strValue.ToLower
-            Case INCH_SING_UNIT : Return 0.001F
-            Case INCH_PLUR_UNIT : Return 0.025F
+            Case INCH_SING_UNIT : Return 0.0254F
+            Case INCH_PLUR_UNIT : Return 0.0254F
             Case METER_UNIT : Return 1.0F
-            Case CENTIMETER_UNIT : Return 4.0F
+            Case CENTIMETER_UNIT : Return 0.01F
         End Select
 
         ' An unrecognised unit gets the same factor as meters.

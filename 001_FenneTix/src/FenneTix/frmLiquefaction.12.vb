@@ -65,9 +65,9 @@ Partial Public Class frmLiquefaction
             lblGIto.Text = lblGIto.Text.Replace("m", "ft")
             dgCRR(0, "Depth") = "Depth (Ft)"
             dgCRR(0, "TotalStress") = "Total Stress (psf)"
-            dgCRR(0, "EffectiveStress") = "Total Stress (psf)"
+            dgCRR(0, "EffectiveStress") = "Effective Stress (psf)"
             dgPost(0, "EffectiveStress") = "Effective Stress (psf)"
-            dgPost(0, "VerticalSettlement") = "Effective Stress (psf)"
+            dgPost(0, "VerticalSettlement") = "Vertical Settlement (in)"
         Else
             lblUnits.Text = "m and kN/m3"
             lblUnits.ToolTipText = "A number of conversions has been carried out to convert the open data tyablee coordinates from degree decimal to meter,…"
@@ -80,9 +80,9 @@ Partial Public Class frmLiquefaction
             lblGIto.Text = lblGIto.Text.Replace("ft", "m")
             dgCRR(0, "Depth") = "Depth (m)"
             dgCRR(0, "TotalStress") = "Total Stress (kPa)"
-            dgCRR(0, "EffectiveStress") = "Total Stress (kPa)"
+            dgCRR(0, "EffectiveStress") = "Effective Stress (kPa)"
             dgPost(0, "EffectiveStress") = "Effective Stress (kPa)"
-            dgPost(0, "VerticalSettlement") = "Effective Stress (kPa)"
+            dgPost(0, "VerticalSettlement") = "Vertical Settlement (cm)"
         End If
     End Sub
     Private Sub tabMain_SelectedIndexChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.SelectedIndexChanged

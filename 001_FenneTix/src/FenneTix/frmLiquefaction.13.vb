@@ -254,6 +254,7 @@ Partial Public Class frmLiquefaction
 
             myMap = CreateBitMap()
             myMap.Save(FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+            myMap.Dispose()
 
             lnkSaveLayering.Visible = True
             lblCopyRight.Visible = False
@@ -288,6 +289,8 @@ Partial Public Class frmLiquefaction
         mg.ReleaseHdc(dc1)
         ' Where there is no window DC to copy from (Mono has no user32), the profile draws itself into the bitmap.
         If dc2 = IntPtr.Zero Then picSoil.DrawToBitmap(map, New Rectangle(1, 1, picSoil.Width, picSoil.Height))
+        If dc2 <> IntPtr.Zero Then ReleaseDC(Handle, dc2)
+        mg.Dispose() : g.Dispose()
         Return map
     End Function
 

@@ -43,6 +43,8 @@ Partial Public Class frmLiquefaction
 
             ' ShowDialog blocks, so the grid is hidden only after the user closes the dialog.
             grCorrectionDetails.Visible = False
+            ' The grid is taken off the dialog first, so disposing the dialog leaves it alive.
+            grDetails.Controls.Remove(grCorrectionDetails) : grDetails.Dispose()
 
         Catch ex As Exception
             ' Hidden on failure as well, so the grid is never left showing.
@@ -236,6 +238,7 @@ Partial Public Class frmLiquefaction
             grpForm.ShowDialog()
 
             grpGroundImprovement.Visible = False
+            grpForm.Controls.Remove(grpGroundImprovement) : grpForm.Dispose()
 
             ' Offered every time the dialog closes, whether or not anything was changed.
             Call AskRecalculate()

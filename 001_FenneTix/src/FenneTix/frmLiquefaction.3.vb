@@ -75,7 +75,7 @@ Partial Public Class frmLiquefaction
 
         For i = 1 To dgFieldTest.Rows.Count - 2
             If dgFieldTest.Rows(i)(0) Is Nothing Or dgFieldTest.Rows(i)(1) Is Nothing Then
-                MsgBox(cCommon.RM.GetString("msg_NoFieldTestValue") & i + 1, MsgBoxStyle.Exclamation)
+                MsgBox(cCommon.RM.GetString("msg_NoFieldTestValue") & i, MsgBoxStyle.Exclamation)
                 Return False
             End If
             If Val(dgFieldTest.Rows(i)(0)) <= 0 Then

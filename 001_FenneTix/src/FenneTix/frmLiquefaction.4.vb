@@ -84,8 +84,8 @@ Partial Public Class frmLiquefaction
                 .Rows(1).Item("Blows/30cm (err)") = "Err (-)"
 
             End If
-            ' This is set after the test-type branch, so it applies whichever test type is chosen.
-            .Rows(1).Item("Blows/30cm") = "(m/s)"
+            ' The velocity unit fits the Vs test type only.
+            If rbVs.Checked Then .Rows(1).Item("Blows/30cm") = "(m/s)"
 
             .Rows(1).Item("Blows/30cm (final)") = "Final"
             .Rows(1).Item("Blows/30cm (pp)") = "PP"

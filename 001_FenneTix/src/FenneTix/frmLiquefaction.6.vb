@@ -436,8 +436,7 @@ Namespace FenneTix
                     .SetData(2, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate2 * 100.0F / in2butFactor)))
                     chCompare.ChartGroups(0).ChartData(1).X(0) = .GetData(2, StringTable.GetText(14862))
 
-                    ' A negative estimate is shown as text, and its chart point is left as it was
-                    ' from the previous run.
+                    ' A negative estimate is shown as text, and its chart bar is cleared.
                     If m_LiqParams.Movements.Estimates.Estimate3 >= 0 Then
                         .SetData(3, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate3 * 100.0F / in2butFactor)))
                         chCompare.ChartGroups(0).ChartData(2).X(0) = .GetData(3, StringTable.GetText(14862))
@@ -448,6 +447,7 @@ Namespace FenneTix
 
                     Else
                         .SetData(3, StringTable.GetText(14862), StringTable.GetText(16174))
+                        chCompare.ChartGroups(0).ChartData(2).X(0) = 0
                     End If
                     If m_LiqParams.Movements.Estimates.Estimate4 >= 0 Then
                         .SetData(4, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate4 * 100.0F / in2butFactor)))
@@ -456,6 +456,7 @@ Namespace FenneTix
                         If .GetData(4, StringTable.GetText(14862)) = StringTable.GetText(16150) Then .SetData(4, StringTable.GetText(14862), StringTable.GetText(16156))
                     Else
                         .SetData(4, StringTable.GetText(14862), StringTable.GetText(16174))
+                        chCompare.ChartGroups(0).ChartData(3).X(0) = 0
                     End If
                     .SetData(5, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate5 * 100.0F / in2butFactor)))
                     chCompare.ChartGroups(0).ChartData(4).X(0) = .GetData(5, StringTable.GetText(14862))

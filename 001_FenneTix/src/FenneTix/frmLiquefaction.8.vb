@@ -61,6 +61,7 @@ Partial Public Class frmLiquefaction
             Else
                 Cursor = System.Windows.Forms.Cursors.Default
                 MsgBox(MSG_COULD_NOT_IDENTIFY_DELIMETER, MsgBoxStyle.Critical)
+                Exit Try
             End If
 
             ImportLineASCII(dg, ln, Delimeter)
@@ -77,6 +78,8 @@ Partial Public Class frmLiquefaction
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If sr IsNot Nothing Then sr.Close()
         End Try
 
         ' The flag is set while the form loads, so no chart is drawn during startup imports.

@@ -9,7 +9,7 @@ Partial Public Class frmLiquefaction
         With New frmPreview()
             Dim assume As New C1.Win.C1FlexGrid.C1FlexGrid, seis As New C1.Win.C1FlexGrid.C1FlexGrid
             ' The report is not built at all when validation fails.
-            If Not ViewInput() Then Exit Sub
+            If Not ViewInput() Then .Dispose() : assume.Dispose() : seis.Dispose() : Exit Sub
             ' Outputs are recalculated before the charts are captured, so the images match the
             ' current input.
             tabMain.SelectedIndex = 3 : CalculateLiquefaction(False)
@@ -82,6 +82,7 @@ Partial Public Class frmLiquefaction
             CalculateLiquefaction(False)
             .prev1.Show()
             .ShowDialog()
+            .Dispose() : assume.Dispose() : seis.Dispose()
         End With
 
     End Sub

@@ -19,6 +19,7 @@ Partial Public Class frmLiquefaction
     ''' the process runs out of device contexts over time.
     ''' </summary>
     Declare Function GetWindowDC Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
+    Private Declare Function ReleaseDC Lib "user32" (ByVal hwnd As IntPtr, ByVal hdc As IntPtr) As Integer
     ''' <summary>
     ''' Parameter order and widths must match the native BitBlt exactly. Handles stay IntPtr so they
     ''' are pointer-sized in both 32- and 64-bit processes, and the coordinates stay Int32 to match

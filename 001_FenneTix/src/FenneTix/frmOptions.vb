@@ -119,8 +119,9 @@ Partial Public Class frmOptions
 
             Catch ex As Exception
 
-                ' If writing the language file fails, the error goes to a log named by tick count
-                ' and Save still hides the dialog.
+                ' If writing the language file fails, the error is shown, goes to a log named by
+                ' tick count, and Save still hides the dialog.
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                 Dim tmr As Double = My.Computer.Clock.TickCount
                 Dim path As String = My.Computer.FileSystem.GetParentPath(appPath)
                 My.Computer.FileSystem.WriteAllText(path & "\errorlog_" & tmr & ".txt", ex.Message & ex.StackTrace, True)

@@ -44,10 +44,11 @@ Public Class frmPreview
         EvenBrush = New System.Drawing.SolidBrush(Color.FromArgb(50, 235, 235, 230))
         ForeHead = New System.Drawing.SolidBrush(Color.FromArgb(255, 30, 30, 30))
         PartialHead = New System.Drawing.SolidBrush(Color.FromArgb(255, 45, 90, 175))
+        Dim HeadPen As New Pen(Color.DarkGray, 3)
 
-        e.Graphics.DrawLine(New Pen(Color.DarkGray, 3), New PointF(locPoint.X, locPoint.Y), New PointF(locPoint.X + w, locPoint.Y))
+        e.Graphics.DrawLine(HeadPen, New PointF(locPoint.X, locPoint.Y), New PointF(locPoint.X + w, locPoint.Y))
         e.Graphics.FillRectangle(obBrush, New RectangleF(locPoint.X, locPoint.Y, w, HeadH))
-        e.Graphics.DrawLine(New Pen(Color.DarkGray, 3), New PointF(locPoint.X, locPoint.Y + HeadH), New PointF(locPoint.X + w, locPoint.Y + HeadH))
+        e.Graphics.DrawLine(HeadPen, New PointF(locPoint.X, locPoint.Y + HeadH), New PointF(locPoint.X + w, locPoint.Y + HeadH))
         ' Print data
         Dim start As Short = IIf(showTitle, 0, 1)
         For r As Integer = 0 To grid.Rows.Count - 1
@@ -55,7 +56,7 @@ Public Class frmPreview
             If r Mod 2 = 0 Then
                 e.Graphics.FillRectangle(EvenBrush, locPoint.X, locPoint.Y + r * HeadH, w, HeadH)
             End If
-            e.Graphics.DrawLine(New Pen(Color.LightGray, 1), New PointF(locPoint.X, locPoint.Y + r * HeadH), New PointF(locPoint.X + w, locPoint.Y + r * HeadH))
+            e.Graphics.DrawLine(Pens.LightGray, New PointF(locPoint.X, locPoint.Y + r * HeadH), New PointF(locPoint.X + w, locPoint.Y + r * HeadH))
             RC = New RectangleF(locPoint.X, locPoint.Y + r * HeadH, 0, HeadH)
             ' A row that would cross the bottom margin is replaced by a notice, and the remaining
             ' rows are dropped.
@@ -74,6 +75,7 @@ Public Class frmPreview
                 RC.X = RC.X + RC.Width
             Next
         Next
+        obBrush.Dispose() : EvenBrush.Dispose() : ForeHead.Dispose() : PartialHead.Dispose() : HeadPen.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 #End Region
@@ -110,11 +112,13 @@ Public Class frmPreview
             Dim w As Single = bitm.Width / Math.Max(rx, ry)
             Dim h As Single = bitm.Height / Math.Max(rx, ry)
             e.Graphics.DrawImage(bitm, e.MarginBounds.Left, e.MarginBounds.Top, w, h)
+            bitm.Dispose()
         End If
         e.Graphics.DrawString(CurrentProject.CompanyName & vbCrLf & CurrentProject.CompanyDescr, gFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top + 76)
 
-        ' This changes CurrentProject.Testhole each time a page header is drawn.
-        If CurrentProject.Boreholes.Count > 0 Then CurrentProject.Testhole = CurrentProject.Boreholes(0).Title
+        ' The header names the first borehole, whose coordinates it shows; the project's own test hole stays.
+        Dim Testhole As String = CurrentProject.Testhole
+        If CurrentProject.Boreholes.Count > 0 Then Testhole = CurrentProject.Boreholes(0).Title
 
         Dim ProjInfo As String
         ProjInfo = "Project title: " & CurrentProject.JobTitle & vbCrLf
@@ -130,7 +134,7 @@ Public Class frmPreview
         'header project info
         If CurrentProject.Boreholes.Count > 0 Then
             Dim HoleProjInfo As String
-            HoleProjInfo = "Hole: " & CurrentProject.Testhole & vbCrLf & _
+            HoleProjInfo = "Hole: " & Testhole & vbCrLf & _
                "X: " & CurrentProject.Boreholes(0).Coordinates.X & vbCrLf & "Y: " & _
             CurrentProject.Boreholes(0).Coordinates.Y & vbCrLf & "Z: " & CurrentProject.Boreholes(0).Coordinates.Z
             e.Graphics.DrawString(HoleProjInfo, gFont, Brushes.Black, e.MarginBounds.Width - 200, e.MarginBounds.Top + 50)
@@ -139,10 +143,12 @@ Public Class frmPreview
 
         'Draw footer
         ft = e.MarginBounds.Top + e.MarginBounds.Height * 0.16
-        e.Graphics.DrawLine(New Pen(Drawing.Color.DarkGray, 2), e.MarginBounds.Left, ft, e.MarginBounds.Width + e.MarginBounds.Left, ft)
+        Using RulePen As New Pen(Drawing.Color.DarkGray, 2)
+            e.Graphics.DrawLine(RulePen, e.MarginBounds.Left, ft, e.MarginBounds.Width + e.MarginBounds.Left, ft)
+        End Using
         ft = e.MarginBounds.Height + e.MarginBounds.Top - 10
 
-        e.Graphics.DrawLine(New Pen(Drawing.Color.DarkGray, 1), e.MarginBounds.Left, ft, e.MarginBounds.Width + e.MarginBounds.Left, ft)
+        e.Graphics.DrawLine(Pens.DarkGray, e.MarginBounds.Left, ft, e.MarginBounds.Width + e.MarginBounds.Left, ft)
 
         Dim FtInfo As String
         FtInfo = "Fennetix  " & My.Application.Info.Version.ToString _
@@ -152,6 +158,7 @@ Public Class frmPreview
         e.Graphics.DrawString(FtInfo, ynFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Height + e.MarginBounds.Top)
 
         e.Graphics.DrawString("Page " & pIndex + 1, ynFont, Brushes.Black, e.MarginBounds.Right - 50, e.MarginBounds.Height + e.MarginBounds.Top)
+        xFont.Dispose() : gFont.Dispose() : ynFont.Dispose() : PenHdr.Dispose()
 
     End Sub
 #End Region
@@ -276,11 +283,11 @@ Public Class frmPreview
     Private Sub mnuPrint_Click(d As Object, e As System.EventArgs) Handles btnPrint.Click
         'Prints a page
         Try
-            pIndex = 0
             ' When LaserForceEnabled is set, printing is refused. PDF export has no such check.
             If LaserForceEnabled Then
                 MsgBox("Print on dials forbidden" & vbCr & "The number of printouts is limited" & vbCr & "Visualize charts ", MsgBoxStyle.Information)
             Else
+                pIndex = 0
                 ' The pages are drawn as the preview shows them and printed as images: Mono's printer
                 ' surface lays out text in a rectangle at another scale and drops it.
                 Dim pages As New PreviewPrintController, n As Integer
@@ -375,25 +382,25 @@ Public Class frmPreview
 
     End Sub
     Private Sub btnPDF_Click(d As Object, e As System.EventArgs) Handles btnPDF.Click
+        Dim oldPC As Printing.PrintController
+        oldPC = prnDoc1.PrintController
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            Dim oldPC As Printing.PrintController
-            oldPC = prnDoc1.PrintController
             ' PreviewPrintController renders the pages to images instead of sending them to a
             ' printer. Those images are what MakePDF receives.
             Dim PrintControl As New PreviewPrintController()
             pIndex = 0
             prnDoc1.PrintController = PrintControl
             prnDoc1.Print()
-            ' The original controller is put back before MakePDF, so later prints and preview
-            ' renders behave normally.
-            prnDoc1.PrintController = oldPC
             CurrentProject.MakePDF(PrintControl.GetPreviewPageInfo, prnDoc1.DefaultPageSettings, "Liquefaction report", "", "")
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         Finally
+            ' The original controller is put back, also when printing fails, so later prints and
+            ' preview renders behave normally.
+            prnDoc1.PrintController = oldPC
             Me.Cursor = Cursors.Default
         End Try
 
