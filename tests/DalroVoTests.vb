@@ -7,18 +7,19 @@ Public Class DalroVoTests
     ' A project in feet: two boreholes with groundwater, coordinates, layers and SPT blows (3 increments).
     Private Const ProjectSql As String =
         "create table PROJECT (PROJECT_NAME text, FEET integer); insert into PROJECT values ('Levee Study', 1);" &
-        "create table POINT (POINTID text, GWT double); insert into POINT values ('B-1', 10), ('B-2', 6);" &
-        "create table COORDS (POINTID text, X double, Y double, Z double); insert into COORDS values ('B-1', 1000, 2000, 50), ('B-2', 1100, 2100, 51);" &
+        "create table POINT (POINTID text, GWT double); insert into POINT values ('B-1', 10.5), ('B-2', 6);" &
+        "create table COORDS (POINTID text, X double, Y double, Z double); insert into COORDS values ('B-1', 1000.5, 2000, 50), ('B-2', 1100, 2100, 51);" &
         "create table LITHOLOGY (POINTID text, DEPTH double, BOTTOM double, LITH_CODE text);" &
         "insert into LITHOLOGY values ('B-1', 0, 10, 'CL'), ('B-1', 10, 25, 'SP'), ('B-2', 0, 20, 'ML');" &
         "create table SAMPLE (POINTID text, DEPTH double, BLOW1 double, BLOW2 double, BLOW3 double, N60 double, SCAR_DNSTY text);" &
-        "insert into SAMPLE values ('B-1', 15, 6, 8, 9, 17, 'dense'), ('B-1', 5, 3, 4, 5, 9, 'loose'), ('B-2', 12, 2, 2, 3, 5, 'loose'), ('B-2', 4, 1, 1, 2, 3, 'soft');"
+        "insert into SAMPLE values ('B-1', 15, 6, 8, 9, 17, 'dense'), ('B-1', 5.3, 3, 4, 5, 9, 'loose'), ('B-2', 12, 2, 2, 3, 5, 'loose'), ('B-2', 4, 1, 1, 2, 3, 'soft');"
 
-    Friend Shared Function MakeProject() As String
+    ' key: the name of the borehole field.
+    Friend Shared Function MakeProject(Optional key As String = "POINTID") As String
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".gpj")
         Using cn As New SqliteConnection("Data Source=" & file)
             cn.Open()
-            Call New SqliteCommand(ProjectSql, cn).ExecuteNonQuery()
+            Call New SqliteCommand(ProjectSql.Replace("POINTID", "[" & key & "]"), cn).ExecuteNonQuery()
         End Using
         Return file
     End Function
@@ -59,14 +60,20 @@ Public Class DalroVoTests
         f.lstBoreholes.SelectedIndex = 0
     End Sub
 
+    ' The borehole field is the dialog's own default "BOREHOLE ID"; the system writes a decimal comma.
     <Fact>
     Public Sub SmartSyncImportsTheSelectedBoreholeInMetres()
-        Dim s As New SmartSync
+        Dim s As New SmartSync, culture = Threading.Thread.CurrentThread.CurrentCulture
         WhenShown(Of frmSmartSync)(Sub(f)
                                        Map(f)
                                        f.btnImport.PerformClick()
                                    End Sub)
-        s.Import_SmartSync(enDepthUnits.Meters, MakeProject())
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            s.Import_SmartSync(enDepthUnits.Meters, MakeProject("BOREHOLE ID"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Assert.Null(failure)
         Assert.True(s.blnConfirmed)
         Assert.Equal("Levee Study", s.Data.ProjectTitle)
@@ -74,12 +81,12 @@ Public Class DalroVoTests
         Dim bh = Assert.Single(s.Data.Boreholes)
         Assert.Equal("B-1", bh.Title)
         Assert.True(bh.GWT.Exists)
-        Assert.Equal(3.048, bh.GWT.Level, 3)
-        Assert.Equal({"1000", "2000", "50"}, {bh.Coords.X, bh.Coords.Y, bh.Coords.Z})
+        Assert.Equal(3.2, bh.GWT.Level, 3)
+        Assert.Equal({"1000.5", "2000", "50"}, {bh.Coords.X, bh.Coords.Y, bh.Coords.Z})
         Assert.Equal({0, 3.048, 7.62}, {bh.SoilLayers(0).FromDepth, bh.SoilLayers(0).ToDepth, bh.SoilLayers(1).ToDepth}.Select(Function(d) Math.Round(d, 3)))
         Assert.Equal("SP", bh.SoilLayers(1).Symbol)
         ' N is the sum of the last two increments, at depths in metres.
-        Assert.Equal({1.524, 4.572}, bh.SPT.Select(Function(t) Math.Round(t.Depth, 3)))
+        Assert.Equal({1.615, 4.572}, bh.SPT.Select(Function(t) Math.Round(t.Depth, 3)))
         Assert.Equal({9.0!, 17.0!}, bh.SPT.Select(Function(t) t.N60))
     End Sub
 

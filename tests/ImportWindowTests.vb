@@ -67,9 +67,9 @@ Public Class ImportWindowTests
               End Sub, Yes, Yes)
         Assert.Equal("Levee Study", CurrentProject.JobTitle)
         Assert.Equal("B-1", CurrentProject.Testhole)
-        Assert.Equal("3.048", f.txtGWT.Text)
+        Assert.Equal("3.2004", f.txtGWT.Text)
         Assert.Equal("3.05;Clay;;;" & clsSoilLayer.getDefaultD50(enSoilType.Clay) & ";True|4.57;Clay;;;" & clsSoilLayer.getDefaultD50(enSoilType.Clay) & ";True", Rows(f.dgSoil, 6))
-        Assert.Equal("1.52;9|4.57;17", Rows(f.dgFieldTest, 2))
+        Assert.Equal("1.62;9|4.57;17", Rows(f.dgFieldTest, 2))
 
         ' Completed as a user would (unit weight, fines, the lower layer sand), the input calculates.
         For r = 1 To 2
@@ -92,7 +92,7 @@ Public Class ImportWindowTests
               End Sub)
         File.Delete(mapping)
         Assert.Equal("BOTTOM;GWT", restored)
-        Assert.Equal("1.52;9|4.57;17", Rows(f.dgFieldTest, 2))
+        Assert.Equal("1.62;9|4.57;17", Rows(f.dgFieldTest, 2))
         Assert.Equal(soil, Rows(f.dgSoil, 6))
         Assert.Equal(gwt, f.txtGWT.Text)
         f.Hide()

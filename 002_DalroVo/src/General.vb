@@ -87,17 +87,18 @@ Module General
 
     Friend Function getPureText(ByVal str1 As String) As String
         On Error Resume Next
-        ' Each Replace removes every occurrence, and the order matters. For example,
-        ' "\fs14\f0Sand\par" loses "\fs14\f0" here and "\par" below, leaving "Sand".
+        ' Each Replace removes every occurrence, and the order matters: the longer codes that end
+        ' in "\par" go first, before their parts are removed. For example, "\fs14\f0Sand\par"
+        ' loses "\fs14\f0" and then "\par", leaving "Sand".
         str1 = str1.Replace("\733", "")
-        str1 = str1.Replace("\fs14\f0", "")
-        str1 = str1.Replace("\plain\f0", "")
-        str1 = str1.Replace("\fs14\f1", "")
-        str1 = str1.Replace("\par", "")
         str1 = str1.Replace("\fs2\f4\par", "")
         str1 = str1.Replace("\plain\f0\fs20\par", "")
         str1 = str1.Replace("\fs14\f0\par", "")
         str1 = str1.Replace("\fs14\f1\par", "")
+        str1 = str1.Replace("\fs14\f0", "")
+        str1 = str1.Replace("\plain\f0", "")
+        str1 = str1.Replace("\fs14\f1", "")
+        str1 = str1.Replace("\par", "")
 
         For c As Int16 = 1 To 100
             ' Any digit after "\fs14\f" is left in place, so "\fs14\f2Clay" becomes "2Clay".
@@ -112,7 +113,7 @@ Module General
         ' ToString call then fails and the function returns Nothing.
         If (strTable = "" Or strField = "") Then Return Nothing
 
-        Dim cmd As New OleDbCommand("select " & strField & " From " & strTable & " ", gINTcnn)
+        Dim cmd As New OleDbCommand("select [" & strField & "] From " & strTable & " ", gINTcnn)
         Return getPureText(cmd.ExecuteScalar.ToString)
 
     End Function
@@ -127,13 +128,13 @@ Module General
         On Error Resume Next
         If (strBoreholeTable = "" Or strTitleField = "" Or strBoreholeTitle = "" Or strGWTField = "") Then Return Nothing
 
-        Dim cmd As New OleDbCommand("select " & strGWTField & " From " & strBoreholeTable & " " & _
-                                    "where " & strTitleField & "=?", gINTcnn)
+        Dim cmd As New OleDbCommand("select [" & strGWTField & "] From " & strBoreholeTable & " " & _
+                                    "where [" & strTitleField & "]=?", gINTcnn)
         cmd.Parameters.AddWithValue("?", strBoreholeTitle)
 
-        ' Only the first matching row is read. A Null level cannot convert to String, so the error
-        ' is skipped and the function returns Nothing.
-        getGWT = cmd.ExecuteScalar
+        ' Only the first matching row is read. The level is written with a decimal point whatever
+        ' the culture, as Val reads it back; a Null level gives "".
+        getGWT = Convert.ToString(cmd.ExecuteScalar, Globalization.CultureInfo.InvariantCulture)
 
     End Function
 
@@ -145,7 +146,7 @@ Module General
         On Error Resume Next
         If (strTable = "" Or strField = "") Then Return Nothing
 
-        Dim cmd As New OleDbCommand("select " & strField & " From " & strTable & " ", gINTcnn)
+        Dim cmd As New OleDbCommand("select [" & strField & "] From " & strTable & " ", gINTcnn)
         Dim rdr As OleDbDataReader
         Dim strListOfMWsWithCoordinates As New List(Of String)
 
@@ -175,7 +176,7 @@ Module General
         Dim soilLayer As New SmartSync.stData_SoilLayer
         Dim BH As New SmartSync.stCoordinates
 
-        Dim cmd As New OleDbCommand("select * From " & strCoordsTable & " where " & strBHID_ForeignField & " = ?", gINTcnn)
+        Dim cmd As New OleDbCommand("select * From " & strCoordsTable & " where [" & strBHID_ForeignField & "] = ?", gINTcnn)
         cmd.Parameters.AddWithValue("?", strBHname)
 
         Dim rdr As OleDbDataReader
@@ -189,19 +190,19 @@ Module General
             rdr.Read()
             ' An empty field name gives "" for that axis instead of a lookup.
             If strXField <> strEMPTY Then
-                BH.X = rdr(strXField)
+                BH.X = Convert.ToString(rdr(strXField), Globalization.CultureInfo.InvariantCulture)
             Else
                 BH.X = ""
             End If
 
             If strYField <> strEMPTY Then
-                BH.Y = rdr(strYField)
+                BH.Y = Convert.ToString(rdr(strYField), Globalization.CultureInfo.InvariantCulture)
             Else
                 BH.Y = ""
             End If
 
             If strZField <> strEMPTY Then
-                BH.Z = rdr(strZField)
+                BH.Z = Convert.ToString(rdr(strZField), Globalization.CultureInfo.InvariantCulture)
             Else
                 BH.Z = ""
             End If
@@ -227,7 +228,7 @@ Module General
         Dim soilLayer As New SmartSync.stData_SoilLayer
         Dim soilLayers As New List(Of SmartSync.stData_SoilLayer)
         ' Ordering by the From field puts the shallowest layer first.
-        Dim cmd As New OleDbCommand("select * From " & strTable & " where " & strBoreholeTitleField & " = ? order by " & strFromField & " ", gINTcnn)
+        Dim cmd As New OleDbCommand("select * From " & strTable & " where [" & strBoreholeTitleField & "] = ? order by [" & strFromField & "] ", gINTcnn)
         cmd.Parameters.AddWithValue("?", If(BHname, ""))
 
 
@@ -272,7 +273,7 @@ Module General
         If (strTestTable = "" Or strDepthField = "") Then Return Nothing
 
         ' Depths come back in ascending order.
-        Dim cmd As New OleDbCommand("select " & strDepthField & " From " & strTestTable & " where " & strBoreholeField & " = ? order by " & strDepthField & " ", gINTcnn)
+        Dim cmd As New OleDbCommand("select [" & strDepthField & "] From " & strTestTable & " where [" & strBoreholeField & "] = ? order by [" & strDepthField & "] ", gINTcnn)
         cmd.Parameters.AddWithValue("?", If(strBoreholeTitle, ""))
         Dim rdr As OleDbDataReader
         Dim strTestDepths As New List(Of Single)
@@ -308,8 +309,10 @@ Module General
         If (strTestTable = "" Or strDepthField = "") Then Return Nothing
 
         ' Z is matched by exact equality, so it should be a depth read back from the same field,
-        ' such as a value from getAllDepth_Tests.
-        Dim cmd As New OleDbCommand("select * From " & strTestTable & " where " & strDepthField & " = " & Z & " and " & strBoreholeField & " = ?", gINTcnn)
+        ' such as a value from getAllDepth_Tests. It goes in as the Double of its seven digits
+        ' (CDec), so 12.3 stays 12.3 and no decimal comma reaches the SQL.
+        Dim cmd As New OleDbCommand("select * From " & strTestTable & " where [" & strDepthField & "] = ? and [" & strBoreholeField & "] = ?", gINTcnn)
+        cmd.Parameters.AddWithValue("?", CDbl(CDec(Z)))
         cmd.Parameters.AddWithValue("?", If(strBoreholeName, ""))
 
         Dim i As Integer
@@ -334,7 +337,7 @@ Module General
                         ' with its field name.
                         vals.Add("")
                     Else
-                        vals.Add(rdr.Item(spt(i)))
+                        vals.Add(Convert.ToString(rdr.Item(spt(i)), Globalization.CultureInfo.InvariantCulture))
                     End If
                 End If
             Next
