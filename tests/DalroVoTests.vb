@@ -91,7 +91,7 @@ Public Class DalroVoTests
     End Sub
 
     <Fact>
-    Public Sub SmartSyncCancelLeavesTheDataAlone()
+    Public Sub CancelledImportsLeaveTheDataAlone()
         Dim s As New SmartSync
         Dim before As New List(Of stData_Borehole)
         s.Data.Boreholes = before
@@ -101,6 +101,10 @@ Public Class DalroVoTests
                                    End Sub)
         s.Import_SmartSync(enDepthUnits.Meters, MakeProject())
         Assert.Null(failure)
+        WhenShown(Of frmLogPlot)(Sub(f) f.btnCancel.PerformClick())
+        s.Import_LogPLot7(enDepthUnits.Meters)
+        WhenShown(Of frmGeoSystem)(Sub(f) f.btnCancel.PerformClick())
+        s.Import_GeoSystem(enDepthUnits.Meters, MakeProject())
         Assert.False(s.blnConfirmed)
         Assert.Same(before, s.Data.Boreholes)
     End Sub

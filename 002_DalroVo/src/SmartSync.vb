@@ -117,29 +117,30 @@ Public Class SmartSync
 
     Public Function Import_LogPLot7(ByVal UnitSystem As enDepthUnits) As Boolean
 
-        Dim fForm As New frmLogPlot
+        Using fForm As New frmLogPlot
 
-        With fForm
-            ' Any unit other than Meters, including cm and mm, gives feet output.
-            If UnitSystem = enDepthUnits.Meters Then
-                .MetricOutputUnits = True
-                ' A new form is built on each call, so the suffix is appended to the label only
-                ' once.
-                .lblOutUnit.Text &= " (m)"
-            Else
-                .MetricOutputUnits = False
-                .lblOutUnit.Text &= " (ft)"
-            End If
+            With fForm
+                ' Any unit other than Meters, including cm and mm, gives feet output.
+                If UnitSystem = enDepthUnits.Meters Then
+                    .MetricOutputUnits = True
+                    ' A new form is built on each call, so the suffix is appended to the label only
+                    ' once.
+                    .lblOutUnit.Text &= " (m)"
+                Else
+                    .MetricOutputUnits = False
+                    .lblOutUnit.Text &= " (ft)"
+                End If
 
-            .ShowDialog()
+                .ShowDialog()
 
 
-            ' Boreholes are taken from the form whether or not the user confirmed.
-            Data.Boreholes = .tmpBoreholes
-            blnConfirmed = .blnConfirmed
+                ' Boreholes are taken from the form only when the user confirmed.
+                If .blnConfirmed Then Data.Boreholes = .tmpBoreholes
+                blnConfirmed = .blnConfirmed
 
-            Return .blnConfirmed
-        End With
+                Return .blnConfirmed
+            End With
+        End Using
 
     End Function
 
@@ -147,24 +148,25 @@ Public Class SmartSync
     ''' <returns>True for successful importation</returns>
     Public Function Import_GeoSystem(ByVal UnitSystem As enDepthUnits, Optional ByVal strFilename As String = "") As Boolean
 
-        Dim fForms As New frmGeoSystem
+        Using fForms As New frmGeoSystem
 
-        With fForms
-            If UnitSystem = enDepthUnits.Meters Then
-                .MetricOutputUnits = True
-                .lblOutUnit.Text &= " (m)"
-            Else
-                .MetricOutputUnits = False
-                .lblOutUnit.Text &= " (ft)"
-            End If
-            .PDT_Filename = strFilename
-            .ShowDialog()
+            With fForms
+                If UnitSystem = enDepthUnits.Meters Then
+                    .MetricOutputUnits = True
+                    .lblOutUnit.Text &= " (m)"
+                Else
+                    .MetricOutputUnits = False
+                    .lblOutUnit.Text &= " (ft)"
+                End If
+                .PDT_Filename = strFilename
+                .ShowDialog()
 
-            Data.Boreholes = .tmpBoreholes
-            blnConfirmed = .blnConfirmed
+                If .blnConfirmed Then Data.Boreholes = .tmpBoreholes
+                blnConfirmed = .blnConfirmed
 
-            Return .blnConfirmed
-        End With
+                Return .blnConfirmed
+            End With
+        End Using
 
     End Function
 
@@ -185,28 +187,29 @@ Optional ByVal strFilename As String = "", Optional ByVal IsVisLog As Boolean = 
         End If
 
 
-        Dim fForm As New frmSmartSync
-        With fForm
-            .IsVisLog = IsVisLog
-            .LoadGINT(UnitSystem = enDepthUnits.Meters)
-            .lblDepthOutputUnit.Text &= IIf(UnitSystem = enDepthUnits.Meters, " (m)", " (ft)")
-            .ShowDialog()
+        Using fForm As New frmSmartSync
+            With fForm
+                .IsVisLog = IsVisLog
+                .LoadGINT(UnitSystem = enDepthUnits.Meters)
+                .lblDepthOutputUnit.Text &= IIf(UnitSystem = enDepthUnits.Meters, " (m)", " (ft)")
+                .ShowDialog()
 
-            blnConfirmed = .blnConfirmed
-            Data.ProjectTitle = .lblProject.Text
+                blnConfirmed = .blnConfirmed
+                Data.ProjectTitle = .lblProject.Text
 
-            ' Only a confirmed import replaces Boreholes and DepthUnit, but ProjectTitle is
-            ' overwritten either way.
-            If blnConfirmed Then
-                Data.Boreholes = .Boreholes
-                Data.DepthUnit = .DepthUnit
+                ' Only a confirmed import replaces Boreholes and DepthUnit, but ProjectTitle is
+                ' overwritten either way.
+                If blnConfirmed Then
+                    Data.Boreholes = .Boreholes
+                    Data.DepthUnit = .DepthUnit
 
-            End If
-            ' The result is True whenever a file was chosen, even if the dialog was not confirmed;
-            ' blnConfirmed tells the two apart.
-            Return True
+                End If
+                ' The result is True whenever a file was chosen, even if the dialog was not confirmed;
+                ' blnConfirmed tells the two apart.
+                Return True
 
-        End With
+            End With
+        End Using
 
     End Function
 
@@ -215,29 +218,30 @@ Optional ByVal strFilename As String = "", Optional ByVal IsVisLog As Boolean = 
 
 
         Try
-            Dim OpenFile As New OpenFileDialog
-            OpenDATABASEdialog = True
+            Using OpenFile As New OpenFileDialog
+                OpenDATABASEdialog = True
 
-            With OpenFile
-                .Title = "Import gINT Database as..."
-                .Filter = "Smart Sync Database (*.smrt)|*.smrt;|gINT Database (*.gpj)|*.gpj;|All files|*.*"
-                .FileName = ""
-                ' The enum value becomes the dialog's 1-based filter index, so 1 preselects the
-                ' first filter pair and 2 the second.
-                .FilterIndex = smartFileType
+                With OpenFile
+                    .Title = "Import gINT Database as..."
+                    .Filter = "Smart Sync Database (*.smrt)|*.smrt;|gINT Database (*.gpj)|*.gpj;|All files|*.*"
+                    .FileName = ""
+                    ' The filters are not in the order of the enum: gINT preselects the second
+                    ' filter (*.gpj), every other type "All files".
+                    .FilterIndex = If(smartFileType = enDatabaseType.gINT, 2, 3)
 
-                If .ShowDialog() = DialogResult.Cancel Then
-                    OpenDATABASEdialog = False
-                    Exit Function
-                Else
-                    dataFilename = .FileName
-                    ' This records the filter index the user finally chose, which can differ from
-                    ' the requested type.
-                    DatabaseType = .FilterIndex
-                    OpenDATABASEdialog = True
+                    If .ShowDialog() = DialogResult.Cancel Then
+                        OpenDATABASEdialog = False
+                        Exit Function
+                    Else
+                        dataFilename = .FileName
+                        ' The gINT filter records gINT, whatever type was requested; any other
+                        ' filter keeps the requested type.
+                        DatabaseType = If(.FilterIndex = 2, enDatabaseType.gINT, smartFileType)
+                        OpenDATABASEdialog = True
 
-                End If
-            End With
+                    End If
+                End With
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, vbExclamation)
         End Try
