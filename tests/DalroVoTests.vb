@@ -158,14 +158,14 @@ Public Class DalroVoTests
         Assert.Equal(3.658, bh.SoilLayers(0).ToDepth, 3)
     End Sub
 
-    ' A LogPlot 7 export: two layers and two SPT curve blocks.
+    ' A LogPlot 7 export: two layers (elevations) and two SPT curve blocks, B12 and then B1.
     Friend Shared Function MakeLogPlot() As String
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
         IO.File.WriteAllLines(file, {"LogPlot 7 data", "SOIL LAYERS INFORMATION:",
-            "0" & vbTab & "2.5" & vbTab & "Silty clay", "Top" & vbTab & "Sand Grain Size (mm)",
-            "2.5" & vbTab & "6" & vbTab & "Fine sand", "Top" & vbTab & "Fines Content (Pct)",
-            "CURVE BLOCK SPT DATA: B1", "100" & vbTab & "12", "98.5" & vbTab & "15", "Elev" & vbTab & "Fines Content (Pct)",
-            "CURVE BLOCK SPT DATA: B2", "50" & vbTab & "40", "Elev" & vbTab & "Fines Content (Pct)"})
+            "100" & vbTab & "97.5" & vbTab & "Silty clay", "Top" & vbTab & "Sand Grain Size (mm)",
+            "97.5" & vbTab & "94" & vbTab & "Fine sand", "Top" & vbTab & "Fines Content (Pct)",
+            "CURVE BLOCK SPT DATA: B12", "100" & vbTab & "12", "98.5" & vbTab & "15", "Elev" & vbTab & "Fines Content (Pct)",
+            "CURVE BLOCK SPT DATA: B1", "50" & vbTab & "40", "48" & vbTab & "30", "Elev" & vbTab & "Fines Content (Pct)"})
         Return file
     End Function
 
@@ -178,17 +178,18 @@ Public Class DalroVoTests
                                      General.dataFilename = file
                                      GetType(frmLogPlot).GetMethod("LoadLogPlot", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
                                      blocks = String.Join(",", f.cmbCurveBlocks.Items.Cast(Of String))
+                                     f.cmbCurveBlocks.SelectedIndex = 1
                                      f.cmbDepthUnit.Text = "ft"
                                      f.btnImport.PerformClick()
                                  End Sub)
         Assert.True(s.Import_LogPLot7(enDepthUnits.Meters))
         Assert.Null(failure)
-        Assert.Equal("B1,B2", blocks)
+        Assert.Equal("B12,B1", blocks)
         Dim bh = Assert.Single(s.Data.Boreholes)
         Assert.Equal({0, 0.762, 0.762, 1.829}, bh.SoilLayers.SelectMany(Function(l) {l.FromDepth, l.ToDepth}).Select(Function(d) Math.Round(d, 3)))
         Assert.Equal("Fine sand", bh.SoilLayers(1).Lithology)
-        Assert.Equal({0, 0.457}, bh.SPT.Select(Function(t) Math.Round(t.Depth, 3)))
-        Assert.Equal({12.0!, 15.0!}, bh.SPT.Select(Function(t) t.N60))
+        Assert.Equal({0, 0.61}, bh.SPT.Select(Function(t) Math.Round(t.Depth, 3)))
+        Assert.Equal({40.0!, 30.0!}, bh.SPT.Select(Function(t) t.N60))
     End Sub
 
 End Class

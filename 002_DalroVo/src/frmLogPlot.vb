@@ -55,51 +55,49 @@ Public Class frmLogPlot
         Dim cnt As Integer
         cmbCurveBlocks.Items.Clear()
 
-        Dim readFile As New StreamReader(General.dataFilename)
-        Dim blnReadHeader As Boolean = True
+        Using readFile As New StreamReader(General.dataFilename)
+            Dim blnReadHeader As Boolean = True
 
-        Dim data As String
-        While Not readFile.EndOfStream
-            data = readFile.ReadLine
-            If data.StartsWith("SOIL LAYERS INFORMATION:") Then Exit While
-        End While
+            Dim data As String
+            While Not readFile.EndOfStream
+                data = readFile.ReadLine
+                If data.StartsWith("SOIL LAYERS INFORMATION:") Then Exit While
+            End While
 
 
-        While Not readFile.EndOfStream
-            data = readFile.ReadLine
+            While Not readFile.EndOfStream
+                data = readFile.ReadLine
 
-            If data.EndsWith("Fines Content (Pct)") Then Exit While
+                If data.EndsWith("Fines Content (Pct)") Then Exit While
 
-            If blnReadHeader Then
+                If blnReadHeader Then
 
-                blnReadHeader = False
-                cnt += 1
-                dgLayers.Rows.Count += 1
-                dgLayers.Rows(cnt).Item(0) = data.Split(vbTab)(0)
-                dgLayers.Rows(cnt).Item(1) = data.Split(vbTab)(1)
-                ' Thickness is the unsigned gap between top and base, so 100 and 97.5 give 2.5
-                ' whichever way the elevations run.
-                dgLayers.Rows(cnt).Item(2) = Math.Abs(Val(dgLayers.Rows(cnt).Item(0)) -
-                                                      Val(dgLayers.Rows(cnt).Item(1)))
-                dgLayers.Rows(cnt).Item(3) = data.Split(vbTab)(2)
+                    blnReadHeader = False
+                    cnt += 1
+                    dgLayers.Rows.Count += 1
+                    dgLayers.Rows(cnt).Item(0) = data.Split(vbTab)(0)
+                    dgLayers.Rows(cnt).Item(1) = data.Split(vbTab)(1)
+                    ' Thickness is the unsigned gap between top and base, so 100 and 97.5 give 2.5
+                    ' whichever way the elevations run.
+                    dgLayers.Rows(cnt).Item(2) = Math.Abs(Val(dgLayers.Rows(cnt).Item(0)) -
+                                                          Val(dgLayers.Rows(cnt).Item(1)))
+                    dgLayers.Rows(cnt).Item(3) = data.Split(vbTab)(2)
 
-            End If
+                End If
 
-            ' Only the line straight after a header ending "Sand Grain Size (mm)" is taken as a
-            ' layer, and so is the first line of the section, since blnReadHeader starts True.
-            If data.EndsWith("Sand Grain Size (mm)") Then blnReadHeader = True
+                ' Only the line straight after a header ending "Sand Grain Size (mm)" is taken as a
+                ' layer, and so is the first line of the section, since blnReadHeader starts True.
+                If data.EndsWith("Sand Grain Size (mm)") Then blnReadHeader = True
 
-        End While
+            End While
 
-        While Not readFile.EndOfStream
-            data = readFile.ReadLine
-            If data.StartsWith("CURVE BLOCK SPT DATA:") Then
-                cmbCurveBlocks.Items.Add(data.Split(":")(1).Trim)
-            End If
-        End While
-
-        readFile.Close()
-        readFile = Nothing
+            While Not readFile.EndOfStream
+                data = readFile.ReadLine
+                If data.StartsWith("CURVE BLOCK SPT DATA:") Then
+                    cmbCurveBlocks.Items.Add(data.Split(":")(1).Trim)
+                End If
+            End While
+        End Using
 
 
         ' Selecting the first block raises SelectedIndexChanged, which fills dgTests.
@@ -131,8 +129,10 @@ Public Class frmLogPlot
             ' Rows are read only up to the first one with an empty first cell.
             If dgLayers.Rows(i).Item(0) Is Nothing Then Exit For
             tmpSoilLayer = New stData_SoilLayer
-            tmpSoilLayer.FromDepth = Val(dgLayers.Rows(i).Item(0)) * xFactor
-            tmpSoilLayer.ToDepth = Val(dgLayers.Rows(i).Item(1)) * xFactor
+            ' Top and base are elevations: they become depths below the top of the first layer, as
+            ' the test depths are distances below the first test of the block.
+            tmpSoilLayer.FromDepth = Math.Abs(Val(dgLayers.Rows(i).Item(0)) - Val(dgLayers.Rows(1).Item(0))) * xFactor
+            tmpSoilLayer.ToDepth = Math.Abs(Val(dgLayers.Rows(i).Item(1)) - Val(dgLayers.Rows(1).Item(0))) * xFactor
             tmpSoilLayer.Lithology = dgLayers.Rows(i).Item(3)
             tmpLY.Add(tmpSoilLayer)
         Next
@@ -163,31 +163,33 @@ Public Class frmLogPlot
 
         Dim cnt As Integer
         dgTests.Rows.Count = 1
-        Dim readFile As New StreamReader(General.dataFilename)
-        Dim data As String
-        While Not readFile.EndOfStream
-            data = readFile.ReadLine
-            ' Tests are read from the first block heading that contains the chosen name.
-            If data.StartsWith("CURVE BLOCK SPT DATA:") And data.Contains(cmbCurveBlocks.Text.Trim) Then Exit While
-        End While
+        Try
+            Using readFile As New StreamReader(General.dataFilename)
+                Dim data As String
+                While Not readFile.EndOfStream
+                    data = readFile.ReadLine
+                    ' Tests are read from the first block heading that names the chosen block.
+                    If data.StartsWith("CURVE BLOCK SPT DATA:") AndAlso data.Split(":")(1).Trim = cmbCurveBlocks.Text.Trim Then Exit While
+                End While
 
-        While Not readFile.EndOfStream
+                While Not readFile.EndOfStream
 
-            data = readFile.ReadLine
-            If data.EndsWith("Fines Content (Pct)") Then Exit While
+                    data = readFile.ReadLine
+                    If data.EndsWith("Fines Content (Pct)") Then Exit While
 
-            cnt += 1
-            dgTests.Rows.Count += 1
-            dgTests.Rows(cnt).Item(0) = data.Split(vbTab)(0)
-            ' Test depth is the distance below the first test row of the block. A top value of
-            ' 98.5 under a first value of 100 gives 1.5, and row 1 itself always gives 0.
-            dgTests.Rows(cnt).Item(1) = Math.Abs(Val(dgTests.Rows(cnt).Item(0)) - Val(dgTests.Rows(1).Item(0)))
-            dgTests.Rows(cnt).Item(2) = data.Split(vbTab)(1)
+                    cnt += 1
+                    dgTests.Rows.Count += 1
+                    dgTests.Rows(cnt).Item(0) = data.Split(vbTab)(0)
+                    ' Test depth is the distance below the first test row of the block. A top value of
+                    ' 98.5 under a first value of 100 gives 1.5, and row 1 itself always gives 0.
+                    dgTests.Rows(cnt).Item(1) = Math.Abs(Val(dgTests.Rows(cnt).Item(0)) - Val(dgTests.Rows(1).Item(0)))
+                    dgTests.Rows(cnt).Item(2) = data.Split(vbTab)(1)
 
-        End While
-
-        readFile.Close()
-        readFile = Nothing
+                End While
+            End Using
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
 
     End Sub
 
