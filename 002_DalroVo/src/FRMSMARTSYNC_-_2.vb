@@ -224,10 +224,10 @@ Partial Public Class frmSmartSync
     Private Sub cmbSoilLayers_Table_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSoilLayers_Table.SelectedIndexChanged
         FillFieldsListCombo(cmbSoilLayers_Table.Text, cmbSoilLayers_From)
         Application.DoEvents()
-        If cmbSoilLayers_Symbol.Items.Contains("SYMBOL") Then cmbSoilLayers_Symbol.Text = "SYMBOL"
         FillFieldsListCombo(cmbSoilLayers_Table.Text, cmbSoilLayers_To)
 
         FillFieldsListCombo(cmbSoilLayers_Table.Text, cmbSoilLayers_Symbol)
+        If cmbSoilLayers_Symbol.Items.Contains("SYMBOL") Then cmbSoilLayers_Symbol.Text = "SYMBOL"
     End Sub
 
     Private Sub cmbTest_Table_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTest_Table.SelectedIndexChanged

@@ -49,22 +49,23 @@ Public Class frmGeoSystem
             Dim objGINT As Object
             objGINT = CreateObject("GINT.GINTApplication", "")
 
-            Dim strAR As String = Application.StartupPath + "\GINTWebSEC.ar"
-            objGINT.ActivateProject(strAR)
-
-            ' Everything up to and including the last backslash is the folder, and the rest is the
-            ' file name. With no backslash the folder is empty and the whole text is the file
-            ' name.
-            Dim strPath As String = lblFilename.Text.Substring(0, lblFilename.Text.LastIndexOf("\") + 1)
-            Dim strGPJ As String = lblFilename.Text.Substring(lblFilename.Text.LastIndexOf("\") + 1)
-            Dim objPDT As Object
-            objPDT = objGINT.OpenProject(strGPJ, strPath, 0, 0, False)
-
-            'set to feet (4) or meter (0)
-            If objPDT.FEET <> 0 Then cmbDepthUnit.SelectedIndex = 4 Else cmbDepthUnit.SelectedIndex = 0
-
-            lstBoreholes.Items.Clear()
+            Dim objPDT As Object = Nothing
+            ' The server is quit in the Finally below, also when the project cannot be opened.
             Try
+                Dim strAR As String = Application.StartupPath + "\GINTWebSEC.ar"
+                objGINT.ActivateProject(strAR)
+
+                ' Everything up to and including the last backslash is the folder, and the rest is the
+                ' file name. With no backslash the folder is empty and the whole text is the file
+                ' name.
+                Dim strPath As String = lblFilename.Text.Substring(0, lblFilename.Text.LastIndexOf("\") + 1)
+                Dim strGPJ As String = lblFilename.Text.Substring(lblFilename.Text.LastIndexOf("\") + 1)
+                objPDT = objGINT.OpenProject(strGPJ, strPath, 0, 0, False)
+
+                'set to feet (4) or meter (0)
+                If objPDT.FEET <> 0 Then cmbDepthUnit.SelectedIndex = 4 Else cmbDepthUnit.SelectedIndex = 0
+
+                lstBoreholes.Items.Clear()
                 Dim objBH As Object
                 objBH = objPDT.Locations
                 Try
@@ -81,7 +82,7 @@ Public Class frmGeoSystem
                 ' borehole's data straight away.
                 If lstBoreholes.Items.Count > 0 Then lstBoreholes.SelectedIndex = 0
             Finally
-                objGINT.CloseProject(objPDT)
+                If objPDT IsNot Nothing Then objGINT.CloseProject(objPDT)
                 objPDT = Nothing
                 objGINT.Quit()
                 objGINT = Nothing
@@ -94,13 +95,15 @@ Public Class frmGeoSystem
 
     Private Sub LoadBorehole_Data(ByVal strBH As String)
         Dim objGINT As Object = CreateObject("GINT.GINTApplication", "")
-        Dim strAR As String = Application.StartupPath + "\GINTWebSEC.ar"
-        objGINT.ActivateProject(strAR)
-        Dim strPath As String = lblFilename.Text.Substring(0, lblFilename.Text.LastIndexOf("\") + 1)
-        Dim strGPJ As String = lblFilename.Text.Substring(lblFilename.Text.LastIndexOf("\") + 1)
-        Dim objPDT As Object = objGINT.OpenProject(strGPJ, strPath, 0, 0, False)
-
+        Dim objPDT As Object = Nothing
+        ' The server is quit in the Finally below, also when the project cannot be opened.
         Try
+            Dim strAR As String = Application.StartupPath + "\GINTWebSEC.ar"
+            objGINT.ActivateProject(strAR)
+            Dim strPath As String = lblFilename.Text.Substring(0, lblFilename.Text.LastIndexOf("\") + 1)
+            Dim strGPJ As String = lblFilename.Text.Substring(lblFilename.Text.LastIndexOf("\") + 1)
+            objPDT = objGINT.OpenProject(strGPJ, strPath, 0, 0, False)
+
             Dim lstSoil As List(Of Integer) = New List(Of Integer)
             Dim objLYR As Object = objPDT.Locations
             Try
@@ -184,7 +187,7 @@ Public Class frmGeoSystem
             End Try
         Finally
             'ALWAYS WRAP UP
-            objGINT.CloseProject(objPDT)
+            If objPDT IsNot Nothing Then objGINT.CloseProject(objPDT)
             objPDT = Nothing
             objGINT.Quit()
             objGINT = Nothing
@@ -216,7 +219,9 @@ Public Class frmGeoSystem
     End Function
 
     Private Sub lstBoreholes_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstBoreholes.SelectedIndexChanged
-        ' "3) B-2" gives "3", minus 1 is 2, so the zero-based position is passed as text.
+        ' "3) B-2" gives "3", minus 1 is 2, so the zero-based position is passed as text. Clearing
+        ' the list raises this event with no selection: there is no borehole to load then.
+        If lstBoreholes.SelectedIndex < 0 Then Exit Sub
         LoadBorehole_Data(lstBoreholes.Text.Split(")")(0) - 1)
     End Sub
 

@@ -206,78 +206,78 @@ Partial Public Class frmSmartSync
 
 
         Dim FILE_NAME As String = strMappingFile
-        Dim objReader As New System.IO.StreamReader(FILE_NAME)
-        With objReader
+        Using objReader As New System.IO.StreamReader(FILE_NAME)
+            With objReader
 
-            .ReadLine() ' Continue bypass the line of asterisk
-            Dim strLine As String
-            strLine = .ReadLine
-            ' A line with too few fields throws here. With no handler in this method, the caller's
-            ' handler shows the message and earlier fields stay applied.
-            cmbProj_Table.Text = strLine.Split("|")(0)
-            cmbProj_Title.Text = strLine.Split("|")(1)
-            cmbProj_DepthUnit.Text = strLine.Split("|")(2)
+                .ReadLine() ' Continue bypass the line of asterisk
+                Dim strLine As String
+                strLine = .ReadLine
+                ' A line with too few fields throws here. With no handler in this method, the caller's
+                ' handler shows the message and earlier fields stay applied.
+                cmbProj_Table.Text = strLine.Split("|")(0)
+                cmbProj_Title.Text = strLine.Split("|")(1)
+                cmbProj_DepthUnit.Text = strLine.Split("|")(2)
 
-            .ReadLine() ' Continue bypass the line of asterisk
-            .ReadLine() ' Continue bypass the space
-            strLine = .ReadLine
-            cmbBoreholes_Table.Text = strLine.Split("|")(0)
-            cmbBorehole_Title.Text = strLine.Split("|")(1)
-            cmbBorehole_GWT.Text = strLine.Split("|")(2)
+                .ReadLine() ' Continue bypass the line of asterisk
+                .ReadLine() ' Continue bypass the space
+                strLine = .ReadLine
+                cmbBoreholes_Table.Text = strLine.Split("|")(0)
+                cmbBorehole_Title.Text = strLine.Split("|")(1)
+                cmbBorehole_GWT.Text = strLine.Split("|")(2)
 
-            strLine = .ReadLine
-            cmbCoordinatesTable.Text = strLine.Split("|")(0)
-            cmbX.Text = strLine.Split("|")(1)
-            cmbY.Text = strLine.Split("|")(2)
-            cmbZ.Text = strLine.Split("|")(3)
+                strLine = .ReadLine
+                cmbCoordinatesTable.Text = strLine.Split("|")(0)
+                cmbX.Text = strLine.Split("|")(1)
+                cmbY.Text = strLine.Split("|")(2)
+                cmbZ.Text = strLine.Split("|")(3)
 
-            .ReadLine() ' Continue bypass the line of asterisk
-            .ReadLine() ' Continue bypass the space
-            strLine = .ReadLine
-            cmbSoilLayers_Table.Text = strLine.Split("|")(0)
-            cmbSoilLayers_From.Text = strLine.Split("|")(1)
-            cmbSoilLayers_To.Text = strLine.Split("|")(2)
-            cmbSoilLayers_Symbol.Text = strLine.Split("|")(3)
+                .ReadLine() ' Continue bypass the line of asterisk
+                .ReadLine() ' Continue bypass the space
+                strLine = .ReadLine
+                cmbSoilLayers_Table.Text = strLine.Split("|")(0)
+                cmbSoilLayers_From.Text = strLine.Split("|")(1)
+                cmbSoilLayers_To.Text = strLine.Split("|")(2)
+                cmbSoilLayers_Symbol.Text = strLine.Split("|")(3)
 
-            .ReadLine() ' Continue bypass the line of asterisk
-            .ReadLine() ' Continue bypass the space
-            strLine = .ReadLine
-            cmbTest_Table.Text = strLine.Split("|")(0)
-            cmbTest_Depth.Text = strLine.Split("|")(1)
-            rbSeparate.Checked = strLine.Split("|")(2)
-            chkRefusalBlows.Checked = strLine.Split("|")(3)
-            chkRefusalPenetration.Checked = strLine.Split("|")(4)
-            chkRemoveRefusals.Checked = strLine.Split("|")(5)
+                .ReadLine() ' Continue bypass the line of asterisk
+                .ReadLine() ' Continue bypass the space
+                strLine = .ReadLine
+                cmbTest_Table.Text = strLine.Split("|")(0)
+                cmbTest_Depth.Text = strLine.Split("|")(1)
+                rbSeparate.Checked = strLine.Split("|")(2)
+                chkRefusalBlows.Checked = strLine.Split("|")(3)
+                chkRefusalPenetration.Checked = strLine.Split("|")(4)
+                chkRemoveRefusals.Checked = strLine.Split("|")(5)
 
-            strLine = .ReadLine
-            txtRefusalBlows.Text = strLine.Split("|")(0)
-            txtRefusalPenetration.Text = strLine.Split("|")(1)
+                strLine = .ReadLine
+                txtRefusalBlows.Text = strLine.Split("|")(0)
+                txtRefusalPenetration.Text = strLine.Split("|")(1)
 
-            strLine = .ReadLine.ToString()
-            ' Entries not present in the list are skipped. Items that are already checked are not
-            ' unchecked, so this adds to the current checks.
-            For x As Int16 = 0 To strLine.Split("|").Length - 1 ' From 0 to the end
-                If lstBlows.Items.Contains(strLine.Split("|")(x)) Then
-                    ' Setting Text selects the matching item, which lets SelectedIndex be checked
-                    ' on the next line.
-                    lstBlows.Text = strLine.Split("|")(x)
-                    lstBlows.SetItemChecked(lstBlows.SelectedIndex, True)
-                End If
-            Next
+                strLine = .ReadLine.ToString()
+                ' Entries not present in the list are skipped. Items that are already checked are not
+                ' unchecked, so this adds to the current checks.
+                For x As Int16 = 0 To strLine.Split("|").Length - 1 ' From 0 to the end
+                    If lstBlows.Items.Contains(strLine.Split("|")(x)) Then
+                        ' Setting Text selects the matching item, which lets SelectedIndex be checked
+                        ' on the next line.
+                        lstBlows.Text = strLine.Split("|")(x)
+                        lstBlows.SetItemChecked(lstBlows.SelectedIndex, True)
+                    End If
+                Next
 
-            strLine = .ReadLine.ToString()
-            For x As Int16 = 0 To strLine.Split("|").Length - 1 ' From 0 to the end
-                If lstPenetrations.Items.Contains(strLine.Split("|")(x)) Then
-                    lstPenetrations.Text = strLine.Split("|")(x)
-                    lstPenetrations.SetItemChecked(lstPenetrations.SelectedIndex, True)
-                End If
-            Next
+                strLine = .ReadLine.ToString()
+                For x As Int16 = 0 To strLine.Split("|").Length - 1 ' From 0 to the end
+                    If lstPenetrations.Items.Contains(strLine.Split("|")(x)) Then
+                        lstPenetrations.Text = strLine.Split("|")(x)
+                        lstPenetrations.SetItemChecked(lstPenetrations.SelectedIndex, True)
+                    End If
+                Next
 
-            .Close()
-            CalculateAllSPT(False) ' Calculate the SPT - but don't delete if there are no blows.
+                .Close()
+                CalculateAllSPT(False) ' Calculate the SPT - but don't delete if there are no blows.
 
-        End With
-        objReader = Nothing
+            End With
+        End Using
 
     End Sub
 
@@ -297,12 +297,12 @@ Partial Public Class frmSmartSync
                     Exit Sub ' If Cancel Pressed the program will be interrupted
                 End If
                 dataFilename = .FileName
-                ' FilterIndex is 1-based here: 1 is the gINT filter, and any other choice sets
-                ' Access.
+                ' FilterIndex is 1-based here: 1 is the gINT filter, and the other one the GAEA
+                ' filter.
                 If .FilterIndex = 1 Then
                     DatabaseType = enDatabaseType.gINT
                 Else
-                    DatabaseType = enDatabaseType.Access
+                    DatabaseType = enDatabaseType.GAEA
                 End If
                 LoadGINT(MetricOutputUnits)
                 ' Runs after LoadGINT because the checked lists only restore entries that are
