@@ -143,9 +143,8 @@ Public Class frmPreview
 
         'Draw footer
         ft = e.MarginBounds.Top + e.MarginBounds.Height * 0.16
-        Using RulePen As New Pen(Drawing.Color.DarkGray, 2)
-            e.Graphics.DrawLine(RulePen, e.MarginBounds.Left, ft, e.MarginBounds.Width + e.MarginBounds.Left, ft)
-        End Using
+        Dim RulePen As New Pen(Drawing.Color.DarkGray, 2)
+        e.Graphics.DrawLine(RulePen, e.MarginBounds.Left, ft, e.MarginBounds.Width + e.MarginBounds.Left, ft)
         ft = e.MarginBounds.Height + e.MarginBounds.Top - 10
 
         e.Graphics.DrawLine(Pens.DarkGray, e.MarginBounds.Left, ft, e.MarginBounds.Width + e.MarginBounds.Left, ft)
@@ -158,7 +157,7 @@ Public Class frmPreview
         e.Graphics.DrawString(FtInfo, ynFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Height + e.MarginBounds.Top)
 
         e.Graphics.DrawString("Page " & pIndex + 1, ynFont, Brushes.Black, e.MarginBounds.Right - 50, e.MarginBounds.Height + e.MarginBounds.Top)
-        xFont.Dispose() : gFont.Dispose() : ynFont.Dispose() : PenHdr.Dispose()
+        xFont.Dispose() : gFont.Dispose() : ynFont.Dispose() : PenHdr.Dispose() : RulePen.Dispose()
 
     End Sub
 #End Region
