@@ -17,9 +17,9 @@ Partial Public Class frmSmartSync
         Me.cmbProj_Table = New System.Windows.Forms.ComboBox()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
         Me.GroupBox5 = New System.Windows.Forms.GroupBox()
-        Me._lblUnit7 = New System.Windows.Forms.Label()
-        Me._lblUnit6 = New System.Windows.Forms.Label()
-        Me.DepthUnitLabel5 = New System.Windows.Forms.Label()
+        Me.lblDU7 = New System.Windows.Forms.Label()
+        Me.lblDU6 = New System.Windows.Forms.Label()
+        Me.lblDU5 = New System.Windows.Forms.Label()
         Me.Label18 = New System.Windows.Forms.Label()
         Me.cmbZ = New System.Windows.Forms.ComboBox()
         Me.Label17 = New System.Windows.Forms.Label()
@@ -195,9 +195,9 @@ Partial Public Class frmSmartSync
         '
         'GroupBox5
         '
-        Me.GroupBox5.Controls.Add(Me._lblUnit7)
-        Me.GroupBox5.Controls.Add(Me._lblUnit6)
-        Me.GroupBox5.Controls.Add(Me.DepthUnitLabel5)
+        Me.GroupBox5.Controls.Add(Me.lblDU7)
+        Me.GroupBox5.Controls.Add(Me.lblDU6)
+        Me.GroupBox5.Controls.Add(Me.lblDU5)
         Me.GroupBox5.Controls.Add(Me.Label18)
         Me.GroupBox5.Controls.Add(Me.cmbZ)
         Me.GroupBox5.Controls.Add(Me.Label17)
@@ -213,21 +213,21 @@ Partial Public Class frmSmartSync
         '
         'lblDU7
         '
-        resources.ApplyResources(Me._lblUnit7, "lblDU7")
-        Me._lblUnit7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me._lblUnit7.Name = "lblDU7"
+        resources.ApplyResources(Me.lblDU7, "lblDU7")
+        Me.lblDU7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblDU7.Name = "lblDU7"
         '
         'lblDU6
         '
-        resources.ApplyResources(Me._lblUnit6, "lblDU6")
-        Me._lblUnit6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me._lblUnit6.Name = "lblDU6"
+        resources.ApplyResources(Me.lblDU6, "lblDU6")
+        Me.lblDU6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblDU6.Name = "lblDU6"
         '
         'lblDU5
         '
-        resources.ApplyResources(Me.DepthUnitLabel5, "lblDU5")
-        Me.DepthUnitLabel5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.DepthUnitLabel5.Name = "lblDU5"
+        resources.ApplyResources(Me.lblDU5, "lblDU5")
+        Me.lblDU5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblDU5.Name = "lblDU5"
         '
         'Label18
         '

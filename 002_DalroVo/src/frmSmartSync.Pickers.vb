@@ -134,9 +134,9 @@ Partial Public Class frmSmartSync
         lblDU2.Text = lblDU1.Text
         lblDU3.Text = lblDU1.Text
         lblDU4.Text = lblDU1.Text
-        DepthUnitLabel5.Text = lblDU1.Text
-        _lblUnit6.Text = lblDU1.Text
-        _lblUnit7.Text = lblDU1.Text
+        lblDU5.Text = lblDU1.Text
+        lblDU6.Text = lblDU1.Text
+        lblDU7.Text = lblDU1.Text
         ' Cell (0,0) is the header of the tests grid, so it follows the chosen unit.
         dgTests.SetData(0, 0, "Probe Spacing " + lblDU1.Text)
 

@@ -39,7 +39,7 @@ Partial Class frmSmartSync
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents cmbZ As System.Windows.Forms.ComboBox
     Friend WithEvents Label17 As System.Windows.Forms.Label
-    Friend WithEvents _lblUnit7 As System.Windows.Forms.Label
-    Friend WithEvents _lblUnit6 As System.Windows.Forms.Label
+    Friend WithEvents lblDU7 As System.Windows.Forms.Label
+    Friend WithEvents lblDU6 As System.Windows.Forms.Label
 
 End Class

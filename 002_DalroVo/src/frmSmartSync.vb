@@ -7,7 +7,7 @@ Partial Public Class frmSmartSync
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents DepthUnitLabel5 As System.Windows.Forms.Label
+    Friend WithEvents lblDU5 As System.Windows.Forms.Label
     Friend WithEvents lblCoords As System.Windows.Forms.Label
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btnShowNames As System.Windows.Forms.ToolStripButton
