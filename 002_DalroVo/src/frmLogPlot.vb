@@ -17,7 +17,7 @@ Public Class frmLogPlot
     Public tmpLY As New List(Of stData_SoilLayer)
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
         Try
 

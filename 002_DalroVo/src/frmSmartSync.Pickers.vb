@@ -1,7 +1,7 @@
 Partial Public Class frmSmartSync
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSmartSync_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Errors are ignored so that empty combos at startup do not stop the saved settings from
         ' loading.
         On Error Resume Next
