@@ -25,7 +25,7 @@ Module General
                 ' Names are upper-cased, so callers must compare table names in upper case.
                 sTable = dt.Rows(i).Item("Table_NAME").ToString.ToUpper
 
-                Table.Add(sTable.ToUpper)
+                Table.Add(sTable)
             Next
 
             dt = Nothing
@@ -148,18 +148,18 @@ Module General
 
         Dim cmd As New OleDbCommand("select [" & strField & "] From " & strTable & " ", gINTcnn)
         Dim rdr As OleDbDataReader
-        Dim strListOfMWsWithCoordinates As New List(Of String)
+        Dim BoreholeTitles As New List(Of String)
 
         rdr = cmd.ExecuteReader
-        If rdr Is Nothing Then Return strListOfMWsWithCoordinates
+        If rdr Is Nothing Then Return BoreholeTitles
         While rdr.Read
             ' Null values become "" and duplicates are kept, in the order the provider returns
             ' them.
-            strListOfMWsWithCoordinates.Add(rdr(0).ToString)
+            BoreholeTitles.Add(rdr(0).ToString)
         End While
         rdr.Close()
 
-        Return strListOfMWsWithCoordinates
+        Return BoreholeTitles
     End Function
 
     ''' <summary>
@@ -173,7 +173,6 @@ Module General
 
         If (strCoordsTable = "" Or strBHname = "" Or strBHID_ForeignField = "") Then Return Nothing
 
-        Dim soilLayer As New SmartSync.stData_SoilLayer
         Dim BH As New SmartSync.stCoordinates
 
         Dim cmd As New OleDbCommand("select * From " & strCoordsTable & " where [" & strBHID_ForeignField & "] = ?", gINTcnn)
@@ -276,7 +275,7 @@ Module General
         Dim cmd As New OleDbCommand("select [" & strDepthField & "] From " & strTestTable & " where [" & strBoreholeField & "] = ? order by [" & strDepthField & "] ", gINTcnn)
         cmd.Parameters.AddWithValue("?", If(strBoreholeTitle, ""))
         Dim rdr As OleDbDataReader
-        Dim strTestDepths As New List(Of Single)
+        Dim TestDepths As New List(Of Single)
 
         rdr = cmd.ExecuteReader
         If rdr Is Nothing Then Return Nothing
@@ -285,13 +284,13 @@ Module General
             While rdr.Read
                 ' If a depth is Null, CSng fails and Resume Next skips this Add, so that row is
                 ' left out.
-                strTestDepths.Add(CSng(rdr(0)))
+                TestDepths.Add(CSng(rdr(0)))
             End While
         End If
 
         rdr.Close()
 
-        Return strTestDepths
+        Return TestDepths
     End Function
 
     ''' <summary>
@@ -318,7 +317,7 @@ Module General
         Dim i As Integer
         ' The field names are split on "|" and empty entries are skipped. For example, "N1|N2||N3"
         ' gives three values, in that order.
-        Dim spt As Object = strBlowsFields.Split("|")
+        Dim BlowFields As String() = strBlowsFields.Split("|")
         Dim rdr As OleDbDataReader
 
         Dim vals As New List(Of String)
@@ -330,14 +329,14 @@ Module General
             ' Only the first row at this depth and borehole is read.
             rdr.Read()
 
-            For i = 0 To UBound(spt)
-                If spt(i) <> "" Then
-                    If IsDBNull(rdr.Item(spt(i))) Then
+            For i = 0 To UBound(BlowFields)
+                If BlowFields(i) <> "" Then
+                    If IsDBNull(rdr.Item(BlowFields(i))) Then
                         ' A Null blow count is kept as "" so that each position still lines up
                         ' with its field name.
                         vals.Add("")
                     Else
-                        vals.Add(Convert.ToString(rdr.Item(spt(i)), Globalization.CultureInfo.InvariantCulture))
+                        vals.Add(Convert.ToString(rdr.Item(BlowFields(i)), Globalization.CultureInfo.InvariantCulture))
                     End If
                 End If
             Next
