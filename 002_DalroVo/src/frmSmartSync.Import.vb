@@ -67,7 +67,6 @@ Partial Public Class frmSmartSync
 
             ' Reinitialize The list
             Boreholes = New List(Of stData_Borehole)()
-            Boreholes.Clear()
             ' Must run before the loop, because the GWT level and RefreshSoilLayers scale depths
             ' by xFactor.
             CalculateXfactor()
@@ -81,9 +80,7 @@ Partial Public Class frmSmartSync
                 CalculateAllSPT(True)
                 RefreshSoilLayers()
 
-                Dim GWT As String = ""
-
-                GWT = getGWT(cmbBoreholes_Table.Text, cmbBorehole_Title.Text, lstBoreholes.Text, cmbBorehole_GWT.Text)
+                Dim GWT As String = getGWT(cmbBoreholes_Table.Text, cmbBorehole_Title.Text, lstBoreholes.Text, cmbBorehole_GWT.Text)
 
                 Dim TMP As New stData_Borehole
                 TMP.Title = lstBoreholes.Items(x).ToString ' Here we put the borehole Name.
@@ -103,8 +100,7 @@ Partial Public Class frmSmartSync
                     ' Total depth is taken from the last layer's ToDepth, so layers are expected
                     ' in depth order. With no layers TotalDepth keeps its default, and the
                     ' borehole is skipped below.
-                    Dim TMPSoil As stData_SoilLayer = TMP.SoilLayers(TMP.SoilLayers.Count - 1)
-                    TMP.TotalDepth = TMPSoil.ToDepth
+                    TMP.TotalDepth = TMP.SoilLayers(TMP.SoilLayers.Count - 1).ToDepth
                 End If
 
                 ' Only add the borehole if the total depth is greater than 0
@@ -148,8 +144,7 @@ Partial Public Class frmSmartSync
                 End If
             End If
 
-            Dim FILE_NAME As String = strFileName
-            Dim objWriter As New System.IO.StreamWriter(FILE_NAME)
+            Dim objWriter As New System.IO.StreamWriter(strFileName)
             With objWriter
 
                 .WriteLine("********************")
@@ -205,8 +200,7 @@ Partial Public Class frmSmartSync
         strMappingFile = AppdataPath_File
 
 
-        Dim FILE_NAME As String = strMappingFile
-        Using objReader As New System.IO.StreamReader(FILE_NAME)
+        Using objReader As New System.IO.StreamReader(strMappingFile)
             With objReader
 
                 .ReadLine() ' Continue bypass the line of asterisk
@@ -253,7 +247,7 @@ Partial Public Class frmSmartSync
                 txtRefusalBlows.Text = strLine.Split("|")(0)
                 txtRefusalPenetration.Text = strLine.Split("|")(1)
 
-                strLine = .ReadLine.ToString()
+                strLine = .ReadLine
                 ' Entries not present in the list are skipped. Items that are already checked are not
                 ' unchecked, so this adds to the current checks.
                 For x As Int16 = 0 To strLine.Split("|").Length - 1 ' From 0 to the end
@@ -265,7 +259,7 @@ Partial Public Class frmSmartSync
                     End If
                 Next
 
-                strLine = .ReadLine.ToString()
+                strLine = .ReadLine
                 For x As Int16 = 0 To strLine.Split("|").Length - 1 ' From 0 to the end
                     If lstPenetrations.Items.Contains(strLine.Split("|")(x)) Then
                         lstPenetrations.Text = strLine.Split("|")(x)

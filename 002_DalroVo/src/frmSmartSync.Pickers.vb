@@ -23,8 +23,7 @@ Partial Public Class frmSmartSync
             Try
                 ' Any connection still open from an earlier load is closed before the new one
                 ' replaces it.
-                Dim flag As Boolean = gINTcnn.State = ConnectionState.Open
-                If flag Then
+                If gINTcnn.State = ConnectionState.Open Then
                     gINTcnn.Close()
                 End If
                 ' The Jet 4.0 provider is tried first; if it cannot open the file, the connection
@@ -34,8 +33,7 @@ Partial Public Class frmSmartSync
                 gINTcnn.Open()
             Catch ex As Exception
                 Try
-                    Dim flag As Boolean = gINTcnn.State = ConnectionState.Open
-                    If flag Then
+                    If gINTcnn.State = ConnectionState.Open Then
                         gINTcnn.Close()
                     End If
                     gINTcnn = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0; Data Source=" + dataFilename)
@@ -167,8 +165,7 @@ Partial Public Class frmSmartSync
     ''' penetration lists. If no field list comes back, the control is left empty.
     ''' </summary>
     Private Sub FillFieldsListCombo(ByVal strTableName As String, ByVal cmb As Object, Optional ByVal IsBlowsPenetrationsList As Boolean = False)
-        Dim aryFields As New List(Of String)
-        aryFields = getFieldsList(strTableName, btnShowNames.Checked)
+        Dim aryFields As List(Of String) = getFieldsList(strTableName, btnShowNames.Checked)
         cmb.Items.Clear()
         If aryFields Is Nothing Then
             Exit Sub
@@ -269,10 +266,9 @@ Partial Public Class frmSmartSync
     End Sub
 
     Private Sub cmbBorehole_Title_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbBorehole_Title.SelectedIndexChanged
-        Dim aryBoreholes As New List(Of String)
         lstBoreholes.Items.Clear()
 
-        aryBoreholes = getBoreholesList(cmbBoreholes_Table.Text, cmbBorehole_Title.Text)
+        Dim aryBoreholes As List(Of String) = getBoreholesList(cmbBoreholes_Table.Text, cmbBorehole_Title.Text)
         For Each b As String In aryBoreholes
             lstBoreholes.Items.Add(b)
         Next
