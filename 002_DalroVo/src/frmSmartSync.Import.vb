@@ -61,7 +61,7 @@ Partial Public Class frmSmartSync
         Try
             ' The loop below moves the selection through every borehole, so the user's choice is
             ' captured first. It is -1 when nothing was selected.
-            Dim strBorehole_old As Short = lstBoreholes.SelectedIndex ' Save the Selected Index
+            Dim SelectedBorehole As Integer = lstBoreholes.SelectedIndex ' Save the Selected Index
 
             If chkSaveSettings.Checked Then SaveMySettings()
 
@@ -104,7 +104,7 @@ Partial Public Class frmSmartSync
                 End If
 
                 ' Only add the borehole if the total depth is greater than 0
-                If IsVisLog Or strBorehole_old = lstBoreholes.SelectedIndex Then
+                If IsVisLog Or SelectedBorehole = lstBoreholes.SelectedIndex Then
                     If TMP.TotalDepth > 0 Then
                         Boreholes.Add(TMP)
                     End If
