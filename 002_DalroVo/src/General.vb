@@ -119,10 +119,10 @@ Module General
     End Function
 
     ''' <summary>
-    ''' Assume Boreholes table Links with Soil_Layers table by POINTID value
+    ''' The water level of one borehole, from its row in the Boreholes table
     ''' </summary>
     ''' <param name="strBoreholeTable">Borehole table name</param>
-    ''' <param name="strTitleField">Name of field that has project title</param>
+    ''' <param name="strTitleField">Name of field that has the borehole titles</param>
     ''' <param name="strGWTField">Name of field with Water Level</param>
     Friend Function getGWT(ByVal strBoreholeTable As String, ByVal strTitleField As String, ByVal strBoreholeTitle As String, ByVal strGWTField As String) As String
         On Error Resume Next

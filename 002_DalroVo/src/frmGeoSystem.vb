@@ -159,7 +159,7 @@ Public Class frmGeoSystem
                 'Add soil layers
                 Dim LayerList As List(Of Double) = New List(Of Double)
 
-                'Add searites from Sample
+                'Add layer tops from the classified samples
                 For j As Integer = 1 To objBH.Sample_Visits
                     If objBH.PROPERTY("SCAR_DNSTY", j) <> "" Or objBH.PROPERTY("ASTM_GI_SOIL_CLASSIFICATION_TEXT", j) <> "" Then
                         Try

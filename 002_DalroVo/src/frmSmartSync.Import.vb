@@ -8,7 +8,7 @@ Partial Public Class frmSmartSync
     ''' </summary>
     Private Sub CalculateXfactor()
 
-        ' Only btnImport_Click calls this. An unmatched unit has no Case Else, so xFactor keeps
+        ' btnImport_Click and a change of depth unit call this. An unmatched unit has no Case Else, so xFactor keeps
         ' its previous value. Example: a 250 cm depth with metric output gives 250 * 0.01 = 2.5 m.
         Select Case cmbProj_DepthUnit.Text
             Case Is = enVisLogUnits.Millimeters
@@ -383,7 +383,7 @@ Partial Public Class frmSmartSync
     ''' </summary>
     Private Sub RefreshSoilLayers()
         On Error Resume Next
-        ' Depths are scaled by the current xFactor, which only btnImport_Click recomputes.
+        ' Depths are scaled by the current xFactor, which btnImport_Click and a change of depth unit recompute.
         SoilLayers = General.getSoilLayers(lstBoreholes.Text, cmbBorehole_Title.Text, cmbSoilLayers_Table.Text, cmbSoilLayers_From.Text, cmbSoilLayers_To.Text, _
                             cmbSoilLayers_Symbol.Text, xFactor)
     End Sub
