@@ -102,7 +102,7 @@ Public Class DalroVoTests
         s.Import_SmartSync(enDepthUnits.Meters, MakeProject())
         Assert.Null(failure)
         WhenShown(Of frmLogPlot)(Sub(f) f.btnCancel.PerformClick())
-        s.Import_LogPLot7(enDepthUnits.Meters)
+        s.Import_LogPlot7(enDepthUnits.Meters)
         WhenShown(Of frmGeoSystem)(Sub(f) f.btnCancel.PerformClick())
         s.Import_GeoSystem(enDepthUnits.Meters, MakeProject())
         Assert.False(s.blnConfirmed)
@@ -182,7 +182,7 @@ Public Class DalroVoTests
                                      f.cmbDepthUnit.Text = "ft"
                                      f.btnImport.PerformClick()
                                  End Sub)
-        Assert.True(s.Import_LogPLot7(enDepthUnits.Meters))
+        Assert.True(s.Import_LogPlot7(enDepthUnits.Meters))
         Assert.Null(failure)
         Assert.Equal("B12,B1", blocks)
         Dim bh = Assert.Single(s.Data.Boreholes)

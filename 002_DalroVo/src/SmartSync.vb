@@ -115,7 +115,7 @@ Public Class SmartSync
     End Structure
 
 
-    Public Function Import_LogPLot7(ByVal UnitSystem As enDepthUnits) As Boolean
+    Public Function Import_LogPlot7(ByVal UnitSystem As enDepthUnits) As Boolean
 
         Using fForm As New frmLogPlot
 

@@ -130,7 +130,7 @@ Partial Public Class frmLiquefaction
                 If d = SmartSync.enDatabaseType.LogPlot Then
                     ' The requested depth unit follows the form's unit system, so imported depths
                     ' arrive in the units already shown.
-                    .Import_LogPLot7(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
+                    .Import_LogPlot7(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 ElseIf d = SmartSync.enDatabaseType.GeoSystems Then
                     .Import_GeoSystem(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 Else
