@@ -1,4 +1,4 @@
-Imports SmartSync
+Imports DalroVo.SmartSync
 Imports System.ComponentModel
 Imports C1.Win.C1FlexGrid
 

@@ -1,7 +1,7 @@
 Option Explicit On
 Imports System.IO
 Imports System.ComponentModel
-Imports SmartSync
+Imports DalroVo.SmartSync
 Public Class frmLogPlot
 
     Public blnConfirmed As Boolean

@@ -1,4 +1,4 @@
-Imports SmartSync
+Imports DalroVo.SmartSync
 
 Partial Public Class frmSmartSync
     Inherits System.Windows.Forms.Form

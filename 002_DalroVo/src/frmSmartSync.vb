@@ -1,4 +1,4 @@
-Imports SmartSync
+Imports DalroVo.SmartSync
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmSmartSync
