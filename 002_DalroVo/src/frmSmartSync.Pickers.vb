@@ -143,11 +143,11 @@ Partial Public Class frmSmartSync
         ' Each value is about the same length: 8 ft = 96 in, which is about 2.44 m, rounded to 2.4
         ' m, 240 cm and 2400 mm. Any other unit leaves the current text unchanged.
         Select Case cmbProj_DepthUnit.Text
-            Case "in" : txtRefusalPenetration.Text = "96"
-            Case "ft" : txtRefusalPenetration.Text = "8"
-            Case "cm" : txtRefusalPenetration.Text = "240"
-            Case "m" : txtRefusalPenetration.Text = "2.4"
-            Case "mm" : txtRefusalPenetration.Text = "2400"
+            Case enVisLogUnits.Inches : txtRefusalPenetration.Text = "96"
+            Case enVisLogUnits.Feet : txtRefusalPenetration.Text = "8"
+            Case enVisLogUnits.Centimeter : txtRefusalPenetration.Text = "240"
+            Case enVisLogUnits.Meters : txtRefusalPenetration.Text = "2.4"
+            Case enVisLogUnits.Millimeters : txtRefusalPenetration.Text = "2400"
             Case "<unit 6>" : txtRefusalPenetration.Text = "<refusal 6>"
         End Select
     End Sub
