@@ -2,7 +2,7 @@ Imports FenneTix
 
 Public Class EngineTests
 
-    ' Built as frmLiquefaction.6.vb builds it: 3 m sand (18 kN/m3) over 5 m sand (19) over 4 m clay
+    ' Built as frmLiquefaction.Calculation.vb builds it: 3 m sand (18 kN/m3) over 5 m sand (19) over 4 m clay
     ' not checked, FC 5 %, water at 2 m, SPT 8 / 10 / 12 at 1.5 / 5 / 9 m, ER 60 %, M 7.5, PGA 0.3 g.
     Private Function Profile(allMethods As Boolean) As clsLiqCalculationParameters
         Dim p As New clsLiqCalculationParameters

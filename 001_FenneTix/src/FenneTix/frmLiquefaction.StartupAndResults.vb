@@ -48,8 +48,8 @@ Partial Public Class frmLiquefaction
     End Sub
 
     ''' <summary>
-    ''' The comparison chart needs one bar per movement estimate, each with one point (6.vb writes
-    ''' X(0) of series 0 to 4).
+    ''' The comparison chart needs one bar per movement estimate, each with one point
+    ''' (CalculateLiquefaction writes X(0) of series 0 to 4).
     ''' </summary>
     Private Sub InitializeChartVSeries()
         With chCompare.ChartGroups(0).ChartData
