@@ -25,15 +25,15 @@ Namespace FenneTix
                 ' These factors turn imperial input into SI and divide SI results back out. In
                 ' metric they are all 1, so the same code serves both systems. For example, 10 ft
                 ' * 0.3048 = 3.048 m.
-                Dim fFeetToMFactor As Single = IIf(Units = UnitsEn.Metric, 1, 0.3048)
+                Dim fFeetToMFactor As Single = IIf(Units = UnitSystem.Metric, 1, 0.3048)
                 ' Results in metres are multiplied by 100 and then divided by this factor. In
                 ' metric that gives centimetres (0.05 m -> 5), and in imperial it gives inches (5
                 ' / 2.54 ≈ 1.97).
-                Dim in2butFactor As Single = IIf(Units = UnitsEn.Metric, 1, 2.54)
-                Dim psf2KPaFactor As Single = IIf(Units = UnitsEn.Metric, 1, 47.8803)
-                Dim ftpsec2MsFactor As Single = IIf(Units = UnitsEn.Metric, 1, 0.3048)
+                Dim in2butFactor As Single = IIf(Units = UnitSystem.Metric, 1, 2.54)
+                Dim psf2KPaFactor As Single = IIf(Units = UnitSystem.Metric, 1, 47.8803)
+                Dim ftpsec2MsFactor As Single = IIf(Units = UnitSystem.Metric, 1, 0.3048)
                 ' This is 1/6.24, so 120 * 0.16026 ≈ 19.23 when imperial.
-                Dim pcf2KNm3Factor As Single = IIf(Units = UnitsEn.Metric, 1, 0.16025641025641027)
+                Dim pcf2KNm3Factor As Single = IIf(Units = UnitSystem.Metric, 1, 0.16025641025641027)
 
                 Me.m_blResultsSaved = False
                 'Update project info
@@ -493,7 +493,7 @@ Namespace FenneTix
 
                 ' The header of the correction grid is picked per unit system, because the values
                 ' above are in the user's units.
-                grCorrectionDetails.SetData(0, 0, IIf(Units = UnitsEn.Metric, StringTable.GetText(16184), StringTable.GetText(16206)))
+                grCorrectionDetails.SetData(0, 0, IIf(Units = UnitSystem.Metric, StringTable.GetText(16184), StringTable.GetText(16206)))
 
                 Label31.Text = StringTable.GetText(16230) + GetEarthquakeDescription() + _
                                 StringTable.GetText(16376) + _

@@ -112,8 +112,8 @@ Partial Public Class frmLiquefaction
 
         chSr.ChartArea.AxisY.AutoMax = True
         ' US units show inches. Every other unit system shows centimetres.
-        chSr.ChartArea.AxisX.Text = "Cumulative Settlement" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
-        chSr.ChartArea.AxisY.Text = "Cumulative Liquefaction-" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
+        chSr.ChartArea.AxisX.Text = "Cumulative Settlement" & IIf(Units = UnitSystem.English, " (in.)", " (cm.)")
+        chSr.ChartArea.AxisY.Text = "Cumulative Liquefaction-" & IIf(Units = UnitSystem.English, " (in.)", " (cm.)")
 
         chSr.ChartGroups(0).ChartData(0).SymbolStyle.Shape = C1.Win.C1Chart.SymbolShapeEnum.InvertedTri
         chSr.ChartGroups(0).ChartData(0).SymbolStyle.Size = 2
@@ -122,14 +122,14 @@ Partial Public Class frmLiquefaction
         ' The axis title is taken from the dgDrySand column caption, so that column must exist.
         ' The series label then reuses the same text.
         chDrySand.ChartArea.AxisX.Text = dgDrySand.Cols("Dry Sand Settlement").Caption
-        chDrySand.ChartArea.AxisY.Text = "Cumulative Settlement" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
+        chDrySand.ChartArea.AxisY.Text = "Cumulative Settlement" & IIf(Units = UnitSystem.English, " (in.)", " (cm.)")
         chDrySand.ChartGroups(0).ChartData(0).LineStyle.Thickness = 2
         chDrySand.ChartGroups(0).ChartData(0).Label = chDrySand.ChartArea.AxisX.Text
 
         chVD.ChartGroups(0).ChartData(0).LineStyle.Thickness = 2
 
         chLDI.ChartGroups(0).ChartData(0).LineStyle.Thickness = 2
-        chLDI.ChartArea.AxisX.Text = "Liquefaction Potential, LDI" & IIf(Units = enUnitSystem.US, " (in.)", " (cm.)")
+        chLDI.ChartArea.AxisX.Text = "Liquefaction Potential, LDI" & IIf(Units = UnitSystem.English, " (in.)", " (cm.)")
 
         chGammaMax.ChartArea.AxisX.Text = "Cyclic Shear Strain, %"
         chVerticalStrain.ChartArea.AxisX.Text = "Vertical Residual Strain, %"

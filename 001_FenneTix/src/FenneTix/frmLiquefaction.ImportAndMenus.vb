@@ -29,7 +29,7 @@ Partial Public Class frmLiquefaction
             End If
             ' The second argument is True only for metric units. If the import returns False, the
             ' grid keeps its current rows.
-            If CurrentProject.ImportFromExcel(xTestType, IIf(Units = enUnitSystem.Metric, True, False)) = False Then Exit Sub
+            If CurrentProject.ImportFromExcel(xTestType, IIf(Units = UnitSystem.Metric, True, False)) = False Then Exit Sub
 
             Dim I As Integer = 0
             ' Cutting to one row clears old data but keeps header row 0. The next line then adds
@@ -53,7 +53,7 @@ Partial Public Class frmLiquefaction
     Private Sub AdditionalOptions()
         ' A header assignment that fails is skipped, and the remaining captions are still set.
         On Error Resume Next
-        If Units = enUnitSystem.Imperial Then
+        If Units = UnitSystem.English Then
             lblUnits.Text = "ft and lb/ft3"
             lblUnits.ToolTipText = "A number of conversions has been carried out to convert the open data tyablee coordinates from degree decimal to meter,… Correlations used are applicable to the US geometrical system"
             chkGWT.Text = chkGWT.Text.Replace("m", "ft")
@@ -130,11 +130,11 @@ Partial Public Class frmLiquefaction
                 If d = SmartSync.enDatabaseType.LogPlot Then
                     ' The requested depth unit follows the form's unit system, so imported depths
                     ' arrive in the units already shown.
-                    .Import_LogPlot7(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
+                    .Import_LogPlot7(IIf(Units = UnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 ElseIf d = SmartSync.enDatabaseType.GeoSystems Then
-                    .Import_GeoSystem(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
+                    .Import_GeoSystem(IIf(Units = UnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 Else
-                    .Import_SmartSync(IIf(Units = enUnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
+                    .Import_SmartSync(IIf(Units = UnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
                 End If
                 ' If the user does not confirm, the project and grids are left untouched.
                 If .blnConfirmed = True Then

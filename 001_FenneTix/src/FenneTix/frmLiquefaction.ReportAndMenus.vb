@@ -14,7 +14,7 @@ Partial Public Class frmLiquefaction
             ' current input.
             tabMain.SelectedIndex = 3 : CalculateLiquefaction(False)
             ' L is the length-unit label used in the groundwater and interval rows.
-            Dim L As String = IIf(Units = UnitSystems.Metric, r.GetString(14154), r.GetString(14160))
+            Dim L As String = IIf(Units = UnitSystem.Metric, r.GetString(14154), r.GetString(14160))
             With assume
                 .Rows.Count = 0 : .Cols.Count = 0 : .Rows.Add(14) : .Cols.Add(2)
                 .Rows(0).Item(0) = r.GetString(19236) : .Rows(0).Item(1) = r.GetString(19272)

@@ -128,7 +128,7 @@ Partial Public Class frmLiquefaction
             If Not Me.dgSoil.Rows(i).Item(0) Is Nothing Then
                 intCurrentLayerWidth = Val(Me.dgSoil.Rows(i).Item(0).ToString)
                 If Not Me.dgSoil.Rows(i).Item(1) Is Nothing Then
-                    graph.DrawString((Me.dgSoil.Rows(i).Item(1)).ToString.ToUpper & ": " & intCurrentLayerWidth & "" & IIf(Units = unit.english, " ft", " m") & "", New Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, intX + 120, (intGraphStartyAt + intCurrentDepth * intScale))
+                    graph.DrawString((Me.dgSoil.Rows(i).Item(1)).ToString.ToUpper & ": " & intCurrentLayerWidth & "" & IIf(Units = UnitSystem.English, " ft", " m") & "", New Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, intX + 120, (intGraphStartyAt + intCurrentDepth * intScale))
                 End If
                 intCurrentDepth = intCurrentDepth + intCurrentLayerWidth
             End If
@@ -140,7 +140,7 @@ Partial Public Class frmLiquefaction
             ' Tick length is 3 * (2 - i Mod 2): 6 px at even depths and 3 px at odd depths.
             d.DrawLine(Pens.Gray, intLayerWidth + 5, intGraphStartyAt + i * intScale, intLayerWidth + 5 + 3 * (2 - i Mod 2), intGraphStartyAt + i * intScale)
             ' English units label every tick; metric units label every fifth.
-            If i Mod IIf(Units = unit.english, 1, 5) = 0 Then
+            If i Mod IIf(Units = UnitSystem.English, 1, 5) = 0 Then
                 d.DrawString(i, Me.Font, Brushes.Gray, intLayerWidth + 12, intGraphStartyAt + i * intScale - 5)
             End If
         Next
@@ -170,7 +170,7 @@ Partial Public Class frmLiquefaction
             d.DrawLine(TestPen, intX1 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY1 * intScale, intX2 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY2 * intScale)
             d.FillEllipse(Brushes.LightGray, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
             d.DrawEllipse(Pens.Black, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = unit.metric, "", ""), "N@1atm ~" & intX1), LabelFont, Brushes.Black, intX1 / FTmaxDepth * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
+            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = UnitSystem.Metric, "", ""), "N@1atm ~" & intX1), LabelFont, Brushes.Black, intX1 / FTmaxDepth * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
             intX1 = intX2
             intY1 = intY2
         Next

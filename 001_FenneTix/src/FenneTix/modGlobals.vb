@@ -7,15 +7,11 @@ Namespace FenneTix
 Public Module modGlobals
 
     ''' <summary>
-    ''' The one unit system of the program. UnitsEn, enUnitSystem, UnitSystems, unit and enumUnits name
-    ''' this same enum (project imports), so every version compares with the same values; 1 is metric, as
-    ''' stored under "Default.Units".
+    ''' The unit system of the program; 1 is metric, as stored under "Default.Units".
     ''' </summary>
     Public Enum UnitSystem
         Metric = 1
         English = 2
-        Imperial = 2
-        US = 2
     End Enum
 
     Public Units As UnitSystem = UnitSystem.Metric
