@@ -12,7 +12,7 @@ Partial Public Class frmLiquefaction
         InitializeComponent()
     End Sub
 
-    Private Sub ss_AxisAdd(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnAddSettings.Click
+    Private Sub btnAddSettings_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnAddSettings.Click
         ShowOptions(True)
         AppAndProjectVARS.LoadAppVARS()
         Call InitializeUnits(False)
@@ -53,7 +53,7 @@ Partial Public Class frmLiquefaction
         End Try
     End Sub
 
-    Private Sub lblInputDetails_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCorrectionDetails.LinkClicked, lnkJaldetiaSPT.LinkClicked
+    Private Sub lnkCorrectionDetails_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCorrectionDetails.LinkClicked, lnkJaldetiaSPT.LinkClicked
         ShowCorrectionDetails()
     End Sub
 
@@ -61,7 +61,7 @@ Partial Public Class frmLiquefaction
         ShowCorrectionDetails()
     End Sub
 
-    Private Sub AutoMITLink_Clicked(ByVal d As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
+    Private Sub Label2_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
         ' Errors while opening the page are ignored, so a failed help link does nothing.
         On Error Resume Next
 
@@ -84,29 +84,29 @@ Partial Public Class frmLiquefaction
         End If
     End Sub
 
-    Private Sub liqAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click, btnStart.Click
+    Private Sub btnNew_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click, btnStart.Click
         Call ResetBoard()
     End Sub
 
-    Private Sub liqEditProperty_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
+    Private Sub mnuNew_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
         Call ResetBoard()
     End Sub
 
-    Private Sub liqEditData_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnCorrections.Click
+    Private Sub btnCorrections_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles btnCorrections.Click
         Call DetailsClick(Nothing, Nothing)
     End Sub
 
-    Private Sub liqeditGraphs_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuCorrections.Click
+    Private Sub mnuCorrections_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuCorrections.Click
         Call DetailsClick(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuFileConfigureM_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles Label8.Click
+    Private Sub Label8_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles Label8.Click
 
         On Error Resume Next
         Call OpenFile(Me, "liquefaction/3analysis/configure_a_liquefaction_analysis.html")
     End Sub
 
-    Private Sub cmbCorrelation_SelectedIndexChanged(ByVal d As System.Object, ByVal e As System.EventArgs) Handles cmbBDT_Method.SelectedIndexChanged
+    Private Sub cmbBDT_Method_SelectedIndexChanged(ByVal d As System.Object, ByVal e As System.EventArgs) Handles cmbBDT_Method.SelectedIndexChanged
 
         ' Indexes 0 and 1 show the note; every later index hides it.
         If cmbBDT_Method.SelectedIndex < 2 Then
@@ -150,7 +150,7 @@ Partial Public Class frmLiquefaction
         OpenFile(Me, "")
     End Sub
 
-    Private Sub mnuInputOnlyGoFromStart_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuGettingStarted.Click, UserManualToolStripMenuItem.Click
+    Private Sub mnuGettingStarted_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuGettingStarted.Click, UserManualToolStripMenuItem.Click
         Call OpenFile(Me, "")
     End Sub
 
@@ -293,14 +293,14 @@ Partial Public Class frmLiquefaction
         NovoTools.Project.Navigate2("http://www.dallatix.com/")
     End Sub
 
-    Private Sub SlopeStabilityAnalysis_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuSeismicInfo.Click, btnSeismicInfo.Click, btnSiteSpecificData.Click
+    Private Sub mnuSeismicInfo_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles mnuSeismicInfo.Click, btnSeismicInfo.Click, btnSiteSpecificData.Click
 
 
         ShowSeismicInfo()
 
     End Sub
 
-    Private Sub menuLiqPlasticityIndex_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles chkShowPointLables.CheckedChanged
+    Private Sub chkShowPointLables_CheckedChanged(ByVal d As System.Object, ByVal e As System.EventArgs) Handles chkShowPointLables.CheckedChanged
 
         ' Drawing through CreateGraphics is not kept, so the next Paint of picSoil can overwrite
         ' it.
@@ -308,7 +308,7 @@ Partial Public Class frmLiquefaction
 
     End Sub
 
-    Private Sub lblGotoResultsPage1_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnk_dz.LinkClicked, lnk_dz2.LinkClicked, lnkLSI.LinkClicked
+    Private Sub lnk_dz_LinkClicked(ByVal d As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnk_dz.LinkClicked, lnk_dz2.LinkClicked, lnkLSI.LinkClicked
         Call OpenFile(Me, "liquefaction/4results/3result_display_settings.html")
     End Sub
 
@@ -330,13 +330,13 @@ Partial Public Class frmLiquefaction
         End Try
     End Sub
 
-    Private Sub mnuTemplatesAdvanced_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles DrySandSettlementToolStripMenuItem.Click
+    Private Sub DrySandSettlementToolStripMenuItem_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles DrySandSettlementToolStripMenuItem.Click
         ' These indexes follow the tab order set in the designer and must change with it.
         tabMain.SelectedIndex = 1
         tabOutputs.SelectedIndex = 4
     End Sub
 
-    Private Sub mnuLoadFromStartPage_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles lblUserCSR.Click
+    Private Sub lblUserCSR_Click(ByVal d As System.Object, ByVal e As System.EventArgs) Handles lblUserCSR.Click
         Call ShowSeismicInfo()
     End Sub
 

@@ -85,7 +85,7 @@ Partial Public Class frmLiquefaction
             dgPost(0, "VerticalSettlement") = "Vertical Settlement (cm)"
         End If
     End Sub
-    Private Sub tabMain_SelectedIndexChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.SelectedIndexChanged
+    Private Sub tabOutputs_SelectedIndexChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.SelectedIndexChanged
         Call setChart_Defaults()
     End Sub
     Private Sub tabOutputs_Resize(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.Resize

@@ -138,14 +138,14 @@ Partial Public Class frmLiquefaction
         UpdateCorrections()
     End Sub
 
-    Private Sub SamplerCombo_SelectedIndexChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles cmbCB.SelectedIndexChanged, cmbCS.SelectedIndexChanged, cmbCn.SelectedIndexChanged
+    Private Sub CorrectionCombo_SelectedIndexChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles cmbCB.SelectedIndexChanged, cmbCS.SelectedIndexChanged, cmbCn.SelectedIndexChanged
         UpdateCorrections()
     End Sub
 
     Private Sub chkCorrections_CheckedChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles chkCorrections.CheckedChanged
         On Error Resume Next
         txtER.Enabled = chkCorrections.Checked : cmbCB.Enabled = chkCorrections.Checked : cmbCS.Enabled = chkCorrections.Checked : cmbCr.Enabled = chkCorrections.Checked
-        ' Changing SelectedIndex also raises SamplerCombo_SelectedIndexChanged, so corrections can
+        ' Changing SelectedIndex also raises CorrectionCombo_SelectedIndexChanged, so corrections can
         ' be recalculated twice.
         If chkCorrections.Checked Then cmbCn.SelectedIndex = 1 Else cmbCn.SelectedIndex = cmbCn.Items.Count - 1
         UpdateCorrections()

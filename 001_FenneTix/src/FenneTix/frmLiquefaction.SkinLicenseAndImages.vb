@@ -339,7 +339,7 @@ Partial Public Class frmLiquefaction
     ''' <summary>
     ''' Clicking Label38 selects all of txtGWT's text.
     ''' </summary>
-    Private Sub SelectAllOnFocusEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label38.Click
+    Private Sub Label38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label38.Click
         On Error Resume Next
         SelectAllTextInControl(Me, "txtGWT")
     End Sub

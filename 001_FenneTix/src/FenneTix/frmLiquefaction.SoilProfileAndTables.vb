@@ -223,7 +223,7 @@ Partial Public Class frmLiquefaction
         CommonDeleteRow(Me.dgFieldTest)
     End Sub
 
-    Private Sub SetCheckBoolean(sender As Object, e As RowColEventArgs) Handles dgSoil.AfterEdit
+    Private Sub dgSoil_AfterEdit(sender As Object, e As RowColEventArgs) Handles dgSoil.AfterEdit
         ' Editing the soil type fills the description from the fines content, but only when the
         ' description is blank or missing.
         If e.Col = 1 Then
@@ -264,7 +264,7 @@ Partial Public Class frmLiquefaction
     End Sub
 
     'Enables the table menu when a table gets the focus
-    Private Sub dgFieldTests_EnterLeave(sender As Object, e As EventArgs) Handles dgFieldTest.Enter, dgPost.Enter, dgMovements.Enter, dgKsigma.Enter, dgCRR.Enter, dgDrySand.Enter, dgSoil.Enter
+    Private Sub dgFieldTests_Enter(sender As Object, e As EventArgs) Handles dgFieldTest.Enter, dgPost.Enter, dgMovements.Enter, dgKsigma.Enter, dgCRR.Enter, dgDrySand.Enter, dgSoil.Enter
         mnuTables.Enabled = True
 
 

@@ -266,7 +266,7 @@ Public Class frmPreview
     ''' <summary>
     ''' A click on the main part of the split button also resets the zoom to 100%.
     ''' </summary>
-    Private Sub btnZ110_Click(d As Object, e As System.EventArgs) Handles btnZ100.Click, btnZoom.ButtonClick
+    Private Sub btnZ100_Click(d As Object, e As System.EventArgs) Handles btnZ100.Click, btnZoom.ButtonClick
         prev1.Zoom = 1
 
     End Sub
@@ -279,7 +279,7 @@ Public Class frmPreview
         prev1.Zoom = 2
     End Sub
 
-    Private Sub mnuPrint_Click(d As Object, e As System.EventArgs) Handles btnPrint.Click
+    Private Sub btnPrint_Click(d As Object, e As System.EventArgs) Handles btnPrint.Click
         'Prints a page
         Try
             ' When LaserForceEnabled is set, printing is refused. PDF export has no such check.
