@@ -152,7 +152,7 @@ Partial Public Class frmLoading
     ''' The loading data the dialog edits (cls): a copy of the caller's, which the caller takes back
     ''' only when the user confirms.
     ''' </summary>
-    Public Property myProject As Cls_Loading
+    Public Property Loading As Cls_Loading
         Get
             Return cls
         End Get

@@ -29,7 +29,7 @@ Namespace FenneTix
                 ' Results in metres are multiplied by 100 and then divided by this factor. In
                 ' metric that gives centimetres (0.05 m -> 5), and in imperial it gives inches (5
                 ' / 2.54 ≈ 1.97).
-                Dim in2butFactor As Single = IIf(Units = UnitSystem.Metric, 1, 2.54)
+                Dim in2cmFactor As Single = IIf(Units = UnitSystem.Metric, 1, 2.54)
                 Dim psf2KPaFactor As Single = IIf(Units = UnitSystem.Metric, 1, 47.8803)
                 Dim ftpsec2MsFactor As Single = IIf(Units = UnitSystem.Metric, 1, 0.3048)
                 ' This is 1/6.24, so 120 * 0.16026 ≈ 19.23 when imperial.
@@ -38,7 +38,7 @@ Namespace FenneTix
                 Me.m_blResultsSaved = False
                 'Update project info
                 If CurrentProject.JobTitle.Trim = "" Then If Not CurrentProject.EditProjectInfo(True, False, True, False, True) Then Return False
-                If Not ViewInput() Then
+                If Not ValidateInput() Then
                     ' Switches to the input tab so the user can see what failed validation.
                     tabMain.SelectedIndex = 0
                     Return False
@@ -319,18 +319,18 @@ Namespace FenneTix
 
                             ' Metres * 100 give centimetres; the factor then turns them into
                             ' inches when imperial.
-                            .Item(StringTable.GetText(14262)) = Math.Round(CDbl(sl.z_t * 100.0F / in2butFactor), 2)
-                            .Item(StringTable.GetText(14284)) = Math.Round(CDbl(sl.z_b * 100.0F / in2butFactor), 2)
-                            .Item(StringTable.GetText(14220)) = Math.Round(CDbl(sl.dz * 100.0F / in2butFactor), 2)
+                            .Item(StringTable.GetText(14262)) = Math.Round(CDbl(sl.z_t * 100.0F / in2cmFactor), 2)
+                            .Item(StringTable.GetText(14284)) = Math.Round(CDbl(sl.z_b * 100.0F / in2cmFactor), 2)
+                            .Item(StringTable.GetText(14220)) = Math.Round(CDbl(sl.dz * 100.0F / in2cmFactor), 2)
                             .Item(StringTable.GetText(14306)) = True
                             .Item(StringTable.GetText(14388)) = Math.Round(CDbl(sl.MaxShearStrain), 1)
                             .Item(StringTable.GetText(14664)) = Math.Round(CDbl(sl.dVstrain), 1)
 
-                            .Item(StringTable.GetText(14558)) = Math.Round(CDbl(sl.dVD * 100.0F / in2butFactor), 2)
-                            .Item(StringTable.GetText(14656)) = Math.Round(CDbl(sl.VD * 100.0F / in2butFactor), 2)
+                            .Item(StringTable.GetText(14558)) = Math.Round(CDbl(sl.dVD * 100.0F / in2cmFactor), 2)
+                            .Item(StringTable.GetText(14656)) = Math.Round(CDbl(sl.VD * 100.0F / in2cmFactor), 2)
 
-                            .Item(StringTable.GetText(14546)) = Math.Round(CDbl(sl.dLDI * 100.0F / in2butFactor), 2)
-                            .Item(StringTable.GetText(14536)) = Math.Round(CDbl(sl.LDI * 100.0F / in2butFactor), 2)
+                            .Item(StringTable.GetText(14546)) = Math.Round(CDbl(sl.dLDI * 100.0F / in2cmFactor), 2)
+                            .Item(StringTable.GetText(14536)) = Math.Round(CDbl(sl.LDI * 100.0F / in2cmFactor), 2)
 
                             ' A negative residual strength is shown as text instead of a number.
                             .Item(StringTable.GetText(14316)) = IIf(sl.ResidualStrength.IdrissBoulanger.Lower < 0, StringTable.GetText(15416), Math.Round(CDbl(sl.ResidualStrength.IdrissBoulanger.Lower / psf2KPaFactor), 1))
@@ -352,12 +352,12 @@ Namespace FenneTix
 
                     With dgDrySand.Rows(dgDrySand.Rows.Count - 2)
                         .Item(StringTable.GetText(13758)) = Math.Round(CDbl(sl.Depth / fFeetToMFactor), 2)
-                        .Item(StringTable.GetText(14262)) = Math.Round(CDbl(sl.z_t * 100.0F / in2butFactor), 1)
-                        .Item(StringTable.GetText(14284)) = Math.Round(CDbl(sl.z_b * 100.0F / in2butFactor), 1)
-                        .Item(StringTable.GetText(14220)) = Math.Round(CDbl(sl.dz * 100.0F / in2butFactor), 1)
+                        .Item(StringTable.GetText(14262)) = Math.Round(CDbl(sl.z_t * 100.0F / in2cmFactor), 1)
+                        .Item(StringTable.GetText(14284)) = Math.Round(CDbl(sl.z_b * 100.0F / in2cmFactor), 1)
+                        .Item(StringTable.GetText(14220)) = Math.Round(CDbl(sl.dz * 100.0F / in2cmFactor), 1)
 
-                        .Item(StringTable.GetText(15036)) = Math.Round(CDbl(sl.DrySand.dS * 100.0F / in2butFactor), 1)
-                        .Item(StringTable.GetText(15056)) = Math.Round(CDbl(sl.DrySand.dS_accum * 100.0F / in2butFactor), 1)
+                        .Item(StringTable.GetText(15036)) = Math.Round(CDbl(sl.DrySand.dS * 100.0F / in2cmFactor), 1)
+                        .Item(StringTable.GetText(15056)) = Math.Round(CDbl(sl.DrySand.dS_accum * 100.0F / in2cmFactor), 1)
 
                         .Item(StringTable.GetText(15146)) = Math.Round(CDbl(sl.DrySand.T_ave / psf2KPaFactor), 2)
                         .Item(StringTable.GetText(15664)) = Math.Round(CDbl(sl.DrySand.Vol_Strain_1), 2)
@@ -428,17 +428,17 @@ Namespace FenneTix
                     .SetData(6, 1, StringTable.GetText(16046))
                     .SetData(7, 1, StringTable.GetText(16094))
 
-                    .SetData(1, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate1 * 100.0F / in2butFactor)))
+                    .SetData(1, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate1 * 100.0F / in2cmFactor)))
                     ' The chart bar takes the rounded grid value, so the chart and the table show
                     ' the same number.
                     chCompare.ChartGroups(0).ChartData(0).X(0) = .GetData(1, StringTable.GetText(14862))
 
-                    .SetData(2, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate2 * 100.0F / in2butFactor)))
+                    .SetData(2, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate2 * 100.0F / in2cmFactor)))
                     chCompare.ChartGroups(0).ChartData(1).X(0) = .GetData(2, StringTable.GetText(14862))
 
                     ' A negative estimate is shown as text, and its chart bar is cleared.
                     If m_LiqParams.Movements.Estimates.Estimate3 >= 0 Then
-                        .SetData(3, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate3 * 100.0F / in2butFactor)))
+                        .SetData(3, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate3 * 100.0F / in2cmFactor)))
                         chCompare.ChartGroups(0).ChartData(2).X(0) = .GetData(3, StringTable.GetText(14862))
 
                         ' Compared after rounding, so the replacement text applies to the rounded
@@ -450,7 +450,7 @@ Namespace FenneTix
                         chCompare.ChartGroups(0).ChartData(2).X(0) = 0
                     End If
                     If m_LiqParams.Movements.Estimates.Estimate4 >= 0 Then
-                        .SetData(4, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate4 * 100.0F / in2butFactor)))
+                        .SetData(4, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate4 * 100.0F / in2cmFactor)))
                         chCompare.ChartGroups(0).ChartData(3).X(0) = .GetData(4, StringTable.GetText(14862))
 
                         If .GetData(4, StringTable.GetText(14862)) = StringTable.GetText(16150) Then .SetData(4, StringTable.GetText(14862), StringTable.GetText(16156))
@@ -458,7 +458,7 @@ Namespace FenneTix
                         .SetData(4, StringTable.GetText(14862), StringTable.GetText(16174))
                         chCompare.ChartGroups(0).ChartData(3).X(0) = 0
                     End If
-                    .SetData(5, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate5 * 100.0F / in2butFactor)))
+                    .SetData(5, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Estimates.Estimate5 * 100.0F / in2cmFactor)))
                     chCompare.ChartGroups(0).ChartData(4).X(0) = .GetData(5, StringTable.GetText(14862))
                     .SetData(6, StringTable.GetText(14862), m_LiqParams.Movements.Estimates.LSI)
 
@@ -483,7 +483,7 @@ Namespace FenneTix
                     End Select
 
 
-                    .SetData(7, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Combined * 100.0F / in2butFactor)))
+                    .SetData(7, StringTable.GetText(14862), Math.Round(CDbl(m_LiqParams.Movements.Combined * 100.0F / in2cmFactor)))
                 End With
 
                 ' Called only after every grid is filled, because it displays them.

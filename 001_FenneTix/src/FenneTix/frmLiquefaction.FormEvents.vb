@@ -262,7 +262,7 @@ Partial Public Class frmLiquefaction
         ' The default project is loaded only if the flag set at the top is still set at this
         ' point.
         If gbLoadDefaults Then
-            thisLiquefactionAssessment.LoadFromFile(Application.StartupPath & ALL_DRIVERSLIQDEFINITIONS_LIQ)
+            thisLiquefactionAssessment.LoadFromFile(Application.StartupPath & DEFAULTS_FILE_LIQ)
             PrjOpenSuccessfully(True)
             tabMain.SelectedIndex = 0
         Else

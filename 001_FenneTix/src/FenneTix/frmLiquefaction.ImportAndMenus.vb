@@ -50,7 +50,7 @@ Partial Public Class frmLiquefaction
     ''' <summary>
     ''' Rewrites unit captions and grid headers to match UnitSystem.
     ''' </summary>
-    Private Sub AdditionalOptions()
+    Private Sub SetUnitCaptions()
         ' A header assignment that fails is skipped, and the remaining captions are still set.
         On Error Resume Next
         If Units = UnitSystem.English Then

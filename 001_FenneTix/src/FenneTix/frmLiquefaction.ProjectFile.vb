@@ -539,7 +539,7 @@ Err_ReadGridData:
     ''' Shows the borehole in the designated picSoil control
     ''' </summary>
     Private Sub picSoil_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picSoil.Paint
-        LiquefactionChart_printPage(e.Graphics)
+        DrawSoilProfile(e.Graphics)
     End Sub
 
     ''' <summary>
@@ -548,7 +548,7 @@ Err_ReadGridData:
     ''' <param name="strValue"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function ConvertToMM(ByVal strValue As String) As Single
+    Private Function MetersPerUnit(ByVal strValue As String) As Single
         ' Matching is done on the lower-cased text, so the unit constants must be lower case to
         ' match.
         Select Case strValue.ToLower

@@ -7,9 +7,9 @@ Partial Public Class frmLiquefaction
 
     Private Sub PrintReport_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles btnPrint.Click, ReportToolStripMenuItem.Click
         With New frmPreview()
-            Dim assume As New C1.Win.C1FlexGrid.C1FlexGrid, seis As New C1.Win.C1FlexGrid.C1FlexGrid
+            Dim assume As New C1.Win.C1FlexGrid.C1FlexGrid, methodTable As New C1.Win.C1FlexGrid.C1FlexGrid
             ' The report is not built at all when validation fails.
-            If Not ViewInput() Then .Dispose() : assume.Dispose() : seis.Dispose() : Exit Sub
+            If Not ValidateInput() Then .Dispose() : assume.Dispose() : methodTable.Dispose() : Exit Sub
             ' Outputs are recalculated before the charts are captured, so the images match the
             ' current input.
             tabMain.SelectedIndex = 3 : CalculateLiquefaction(False)
@@ -36,7 +36,7 @@ Partial Public Class frmLiquefaction
                 .Rows(11).Item(0) = r.GetString(20014) : .Rows(11).Item(1) = IIf(chkGI.Checked, r.GetString(20074) & txtGIfrom.Text & r.GetString(18360) & L & r.GetString(20088) & txtGIto.Text & r.GetString(18360) & L, r.GetString(20100))
                 .Rows(12).Item(0) = r.GetString(20112) : .Rows(12).Item(1) = CurrentProject.SeismicInfo.PGA
             End With
-            With seis
+            With methodTable
                 ' Row 0 is the header and each tlbCRR button takes the row after it, so this table
                 ' holds at most 10 buttons.
                 .Rows.Count = 0 : .Cols.Count = 0 : .Rows.Add(11) : .Cols.Add(2)
@@ -76,13 +76,13 @@ Partial Public Class frmLiquefaction
             .Images.Add(GenerateImage(chSr))
             .Images.Add(GenerateImage(chVD))
             .Assumptions.Add(assume)
-            .Assumptions.Add(seis)
+            .Assumptions.Add(methodTable)
             .Assumptions.Add(dgSoil)
             .Assumptions.Add(dgFieldTest)
             CalculateLiquefaction(False)
             .prev1.Show()
             .ShowDialog()
-            .Dispose() : assume.Dispose() : seis.Dispose()
+            .Dispose() : assume.Dispose() : methodTable.Dispose()
         End With
 
     End Sub
@@ -98,14 +98,14 @@ Partial Public Class frmLiquefaction
 
         ' The chart's legend, tag, size and location are saved here so Finally can put them back,
         ' even when ShowChart throws.
-        Dim leg As Boolean, chartMargine As New Point, chartSize As New Size
+        Dim leg As Boolean, chartLocation As New Point, chartSize As New Size
         With New JaldetiaTools.Project(False)
             Dim x As Object
 
             Try
                 x = d.Tag
                 leg = d.Legend.Visible
-                chartMargine = d.Location
+                chartLocation = d.Location
                 chartSize = d.Size
 
                 d.Style.BackColor = Color.White
@@ -123,7 +123,7 @@ Partial Public Class frmLiquefaction
                 d.Tag = x
                 d.Visible = True
                 d.Size = chartSize
-                d.Location = chartMargine
+                d.Location = chartLocation
             End Try
 
         End With

@@ -17,10 +17,10 @@ Partial Public Class frmLiquefaction
             Dim frm As New frmLoading
             ' The dialog edits this project; it is taken back and saved only when the user
             ' confirms, so a cancel leaves the label and data unchanged.
-            frm.myProject = Me.thisLiquefactionAssessment.Loading
+            frm.Loading = Me.thisLiquefactionAssessment.Loading
             frm.ShowDialog()
             If frm.blnConfirmed Then
-                Me.thisLiquefactionAssessment.Loading = frm.myProject
+                Me.thisLiquefactionAssessment.Loading = frm.Loading
                 If Me.thisLiquefactionAssessment.Loading.IsReady Then
                     lblLoading.Text = "Project: " & Me.thisLiquefactionAssessment.Loading.sngShield & "/ Location: " & Me.thisLiquefactionAssessment.Loading.sngAcTime & "/ Area: " & Me.thisLiquefactionAssessment.Loading.sngDisAhr
                 Else

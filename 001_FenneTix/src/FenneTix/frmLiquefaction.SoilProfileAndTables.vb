@@ -20,7 +20,7 @@ Partial Public Class frmLiquefaction
     End Sub
 
     'Draws the soil profile with the field test data
-    Private Sub LiquefactionChart_printPage(ByVal d As Graphics)
+    Private Sub DrawSoilProfile(ByVal d As Graphics)
         ' Any statement that fails is skipped and drawing carries on, so one bad cell does not
         ' blank the whole profile.
         On Error Resume Next
@@ -146,10 +146,10 @@ Partial Public Class frmLiquefaction
         Next
 
 
-        Dim FTmaxDepth As Single
+        Dim FTmaxValue As Single
         ' Returns the largest reading in column 1, not a depth. Readings are scaled so that this
         ' value reaches half the layer width.
-        FTmaxDepth = getFTmaxDepth()
+        FTmaxValue = getFTmaxValue()
 
         ' The first test point is read without a Nothing check. If it fails, the statement is
         ' skipped under the error handler above.
@@ -167,21 +167,21 @@ Partial Public Class frmLiquefaction
                 intX2 = Val(Me.dgFieldTest.Rows(i).Item(1).ToString)
                 intY2 = Val(Me.dgFieldTest.Rows(i).Item(0).ToString)
             End If
-            d.DrawLine(TestPen, intX1 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY1 * intScale, intX2 / FTmaxDepth * intLayerWidth / 2, intGraphStartyAt + intY2 * intScale)
-            d.FillEllipse(Brushes.LightGray, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-            d.DrawEllipse(Pens.Black, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = UnitSystem.Metric, "", ""), "N@1atm ~" & intX1), LabelFont, Brushes.Black, intX1 / FTmaxDepth * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
+            d.DrawLine(TestPen, intX1 / FTmaxValue * intLayerWidth / 2, intGraphStartyAt + intY1 * intScale, intX2 / FTmaxValue * intLayerWidth / 2, intGraphStartyAt + intY2 * intScale)
+            d.FillEllipse(Brushes.LightGray, intX1 / FTmaxValue * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+            d.DrawEllipse(Pens.Black, intX1 / FTmaxValue * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = UnitSystem.Metric, "", ""), "N@1atm ~" & intX1), LabelFont, Brushes.Black, intX1 / FTmaxValue * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
             intX1 = intX2
             intY1 = intY2
         Next
-        d.FillEllipse(Brushes.LightGray, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-        d.DrawEllipse(Pens.Black, intX1 / FTmaxDepth * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+        d.FillEllipse(Brushes.LightGray, intX1 / FTmaxValue * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
+        d.DrawEllipse(Pens.Black, intX1 / FTmaxValue * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
         TestPen.Dispose() : LabelFont.Dispose()
         graph = Nothing
     End Sub
 
-    'To get the max depth from all the field tests data
-    Private Function getFTmaxDepth() As Single
+    'To get the max value of all the field tests data
+    Private Function getFTmaxValue() As Single
         ' With no filled rows this returns Single.MinValue.
         Dim temp As Single = Single.MinValue
         For i = 1 To Me.dgFieldTest.Rows.Count - 2

@@ -250,7 +250,7 @@ Partial Public Class frmLiquefaction
     End Function
 
     Private Sub GridAdjustments()
-        AdditionalOptions()
+        SetUnitCaptions()
         FormatResultGridHeaders()
     End Sub
 

@@ -13,7 +13,7 @@ Partial Public Class frmLiquefaction
     ''' Stops at the first failed check after showing its message; returns True only when every
     ''' check passes.
     ''' </summary>
-    Private Function ViewInput() As Boolean
+    Private Function ValidateInput() As Boolean
 
         Dim i, j, r, c As Integer
         Dim sum As Single

@@ -439,7 +439,7 @@ Partial Public Class frmLiquefaction
 
     Private Sub tabInput_Leave(sender As Object, e As EventArgs) Handles tabInput.Leave
         ' Invalid input sends the user back to the input tab instead of letting them leave it.
-        If Not ViewInput() Then
+        If Not ValidateInput() Then
             tabMain.SelectedIndex = 0
         Else
             btnInput.Checked = False
@@ -457,7 +457,7 @@ Partial Public Class frmLiquefaction
 
     Private Sub tabPlot_Enter(sender As Object, e As EventArgs) Handles tabPlot.Enter
         ' Plots need valid input tables, so an invalid set returns to the first tab.
-        If Not ViewInput() Then
+        If Not ValidateInput() Then
             tabMain.SelectedIndex = 0
         End If
     End Sub

@@ -57,9 +57,9 @@ Public Class frmOptions
 
         ' These three load from program-wide values, not from the settings store, though they are
         ' saved to it.
-        cmbDr.SelectedIndex = CInt(STIDR_TEMP_FOR_OPTIONS) - 1
-        cmbMSF.SelectedIndex = CInt(MSF_STATIC) - 1
-        cmbLateralSpreading.SelectedIndex = CInt(LATERAL_SPREADING_STATIC) - 1
+        cmbDr.SelectedIndex = DR_STATIC - 1
+        cmbMSF.SelectedIndex = MSF_STATIC - 1
+        cmbLateralSpreading.SelectedIndex = LATERAL_SPREADING_STATIC - 1
         ' These are disabled single-item lists, always at index 0, so they save as 1.
         cmbFC_Cetin.SelectedIndex = 0
         cmbFC_Boulanger.SelectedIndex = 0

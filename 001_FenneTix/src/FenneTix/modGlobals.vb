@@ -41,7 +41,7 @@ Public Module modGlobals
 
     ' Project files
     Public Const EXT_LIQ As String = ".sle"
-    Public Const ALL_DRIVERSLIQDEFINITIONS_LIQ As String = "\Default" & EXT_LIQ
+    Public Const DEFAULTS_FILE_LIQ As String = "\Default" & EXT_LIQ
     Public Const DEFAULT_BH_NAME As String = "BH-1"
     Public Const ERRMSG_CANT_OPEN_FILE As String = "The file cannot be opened: "
     Public gbLoadDefaults As Boolean
@@ -71,7 +71,7 @@ Public Module modGlobals
     Public Const CENTIMETER_UNIT As String = "centimeter"
 
     ' Program-wide defaults of the options dialog (1-based choices, as stored)
-    Public STIDR_TEMP_FOR_OPTIONS As Integer = 1
+    Public DR_STATIC As Integer = 1
     Public MSF_STATIC As Integer = 1
     Public LATERAL_SPREADING_STATIC As Integer = 1
 
@@ -141,7 +141,7 @@ End Module
 ''' </summary>
 Public NotInheritable Class AppAndProjectVARS
     Public Shared Sub LoadAppVARS()
-        STIDR_TEMP_FOR_OPTIONS = Val(GetSetting(strProductName, "Settings", "Default.Dr", STIDR_TEMP_FOR_OPTIONS))
+        DR_STATIC = Val(GetSetting(strProductName, "Settings", "Default.Dr", DR_STATIC))
         MSF_STATIC = Val(GetSetting(strProductName, "Settings", "Default.MSF", MSF_STATIC))
         LATERAL_SPREADING_STATIC = Val(GetSetting(strProductName, "Settings", "Default.LateralSpreading", LATERAL_SPREADING_STATIC))
     End Sub
