@@ -55,7 +55,7 @@ Namespace FenneTix
                 'define liq parameters
                 Dim savedOptions As New clsLiqCalculationParameters.stOptions
                 Dim savedSeismicInfo As New BelbeVan.Project.stSeismicInfo
-                Dim savedUserCSRList As New Object
+                Dim savedUserCSRList As List(Of clsLiqCalculationParameters.stUserCSR)
 
                 ' Options, seismic info and the user CSR list must survive the replacement of
                 ' m_LiqParams.
@@ -75,7 +75,7 @@ Namespace FenneTix
                 ' run override anything the preferences set for these three members.
                 m_LiqParams.Options = savedOptions
                 m_LiqParams.SeismicInfo = savedSeismicInfo
-                m_LiqParams.UserCSRList = CType(savedUserCSRList, List(Of clsLiqCalculationParameters.stUserCSR))
+                m_LiqParams.UserCSRList = savedUserCSRList
 
                 dgPost.Cols(StringTable.GetText(14388)).Visible = Not rbVs.Checked
                 dgCRR.Cols(StringTable.GetText(15228)).Visible = Not rbVs.Checked
@@ -377,11 +377,11 @@ Namespace FenneTix
                 Dim resultcolumnlist As String
                 'visible CRR columns
                 For i As Integer = 0 To tlbCRR.Items.Count - 1
-                    Dim tlb As Object = tlbCRR.Items(i)
+                    Dim tlb As ToolStripButton = tlbCRR.Items(i)
                     ' Toolbar button i controls CRR column 13 + i and SF column 24 + i. The column
                     ' order must match the button order.
-                    dgCRR.Cols(13 + i).Visible = CType(tlb, ToolStripButton).Checked
-                    dgCRR.Cols(24 + i).Visible = CType(tlb, ToolStripButton).Checked
+                    dgCRR.Cols(13 + i).Visible = tlb.Checked
+                    dgCRR.Cols(24 + i).Visible = tlb.Checked
                     If dgCRR.Cols(13 + i).Visible Then resultcolumnlist &= StringTable.GetText(15544) + CStr(i + 1) + StringTable.GetText(15732)
                 Next
                 ' Removes only one character, so this relies on the separator being a single

@@ -174,7 +174,7 @@ Partial Public Class frmLiquefaction
                 Dim tmp As String = ""
                 If m_LiqParams.SeismicInfo.Custom_CSR = "" Then
                 Else
-                    tmp = m_LiqParams.SeismicInfo.Custom_CSR.Replace(",", ",")
+                    tmp = m_LiqParams.SeismicInfo.Custom_CSR
                 End If
 
                 If Not CurrentProject.EditSeismicInfo(.SeismicInfo.IsGentlySloped, .SeismicInfo.Slope, .SeismicInfo.H, .SeismicInfo.L, .SeismicInfo.M, .SeismicInfo.PGA, _
@@ -182,9 +182,9 @@ Partial Public Class frmLiquefaction
                                           .SeismicInfo.Lateral_IgnoreDepth, .SeismicInfo.Settlement_IgnoreDepth, tmp, _
                                           .SeismicInfo.Custom_PGA, .SeismicInfo.UseConstantPGA, .SeismicInfo.UseSimplifiedCSR, _
                                           .SeismicInfo.DistanceToFault, .SeismicInfo.ResidualPhi, .SeismicInfo.IgnoreFoS, .SeismicInfo.IgnoreFoS_Limit, _
-                                          Units = 1) Then Exit Sub
+                                          Units = UnitSystem.Metric) Then Exit Sub
 
-                ' LiqSSProv keeps the edited settings for this form after the dialog closes.
+                ' m_LiqParams keeps the edited settings for this form after the dialog closes.
                 m_LiqParams.SeismicInfo = CurrentProject.SeismicInfo
                 ' Cleared first so that each edit replaces the custom points instead of appending
                 ' to them.

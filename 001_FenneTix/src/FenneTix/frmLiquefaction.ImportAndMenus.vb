@@ -29,7 +29,7 @@ Partial Public Class frmLiquefaction
             End If
             ' The second argument is True only for metric units. If the import returns False, the
             ' grid keeps its current rows.
-            If CurrentProject.ImportFromExcel(xTestType, IIf(Units = UnitSystem.Metric, True, False)) = False Then Exit Sub
+            If CurrentProject.ImportFromExcel(xTestType, Units = UnitSystem.Metric) = False Then Exit Sub
 
             Dim I As Integer = 0
             ' Cutting to one row clears old data but keeps header row 0. The next line then adds
@@ -122,19 +122,19 @@ Partial Public Class frmLiquefaction
     ''' Imports one borehole from a logging database. Only the first borehole in the returned data
     ''' is used.
     ''' </summary>
-    Private Sub ImportSmartsync(ByVal d As SmartSync.enDatabaseType)
+    Private Sub ImportSmartsync(ByVal databaseType As SmartSync.enDatabaseType)
         Try
             Dim I As Integer = 0
             Dim cSS As New SmartSync
             With cSS
-                If d = SmartSync.enDatabaseType.LogPlot Then
+                If databaseType = SmartSync.enDatabaseType.LogPlot Then
                     ' The requested depth unit follows the form's unit system, so imported depths
                     ' arrive in the units already shown.
                     .Import_LogPlot7(IIf(Units = UnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
-                ElseIf d = SmartSync.enDatabaseType.GeoSystems Then
+                ElseIf databaseType = SmartSync.enDatabaseType.GeoSystems Then
                     .Import_GeoSystem(IIf(Units = UnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft))
                 Else
-                    .Import_SmartSync(IIf(Units = UnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, d)
+                    .Import_SmartSync(IIf(Units = UnitSystem.Metric, SmartSync.enDepthUnits.Meters, SmartSync.enDepthUnits.ft), "", False, databaseType)
                 End If
                 ' If the user does not confirm, the project and grids are left untouched.
                 If .blnConfirmed = True Then
@@ -154,7 +154,7 @@ Partial Public Class frmLiquefaction
                             I = I + 1
                             ' Depth is kept to two decimals, so 3.456 becomes 3.46.
                             dgFieldTest(I, 0) = Math.Round(Val(xSPT.Depth), 2)
-                            dgFieldTest(I, 1) = xSPT.N60
+                            dgFieldTest(I, vsCOL_GRIDTEST_SPT) = xSPT.N60
                         Next
                     End If
                     If MsgBox("Do you want to add all soil layers to the soil database", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -170,7 +170,7 @@ Partial Public Class frmLiquefaction
                             dgSoil(I, 0) = Math.Abs(Math.Round(Val(xLayer.ToDepth - xLayer.FromDepth), 2))
                             ' Every imported layer starts as Clay, whatever the source records.
                             dgSoil(I, 1) = "Clay"
-                            dgSoil(I, 5) = True
+                            dgSoil(I, CSL_SOIL_ConsiderBearing) = True
                         Next
                     End If
                     ' With no groundwater record, txtGWT keeps its previous text.
@@ -234,7 +234,7 @@ Partial Public Class frmLiquefaction
         On Error Resume Next
         tabMain.SelectedIndex = 1
         ' Going through -1 forces SelectedIndexChanged to fire even when tab 3 is already open, so
-        ' ModifyoutputBTNs runs.
+        ' tabOutputs_SelectedIndexChanged runs.
         tabOutputs.SelectedIndex = -1
         tabOutputs.SelectedIndex = 3
         tabTabular.SelectedIndex = 0

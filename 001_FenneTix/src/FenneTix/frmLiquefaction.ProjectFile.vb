@@ -27,7 +27,7 @@ Partial Public Class frmLiquefaction
     ''' </summary>
     Private Sub mnuProjectInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjectInfo.Click, mnuJobInfo.Click, btnProjectInfo.Click
         Try
-            If CurrentProject.EditProjectInfo(True, False, IIf(CurrentProgramLanguage = cvbEnglish, True, False), True, True) Then
+            If CurrentProject.EditProjectInfo(True, False, CurrentProgramLanguage = cvbEnglish, True, True) Then
                 thisLiquefactionAssessment.UserProjectInfo = CurrentProject
             End If
 
@@ -60,8 +60,7 @@ Partial Public Class frmLiquefaction
 
             Me.Cursor = Cursors.WaitCursor
             ' Compute the results before saving
-            Dim pInfos As Boolean = ComputeLS(False)
-            If pInfos Then
+            If ComputeLS(False) Then
                 thisLiquefactionAssessment.Boreholes = ReadGridData(dgSoil)
                 thisLiquefactionAssessment.FieldTests = ReadGridData(dgFieldTest)
                 thisLiquefactionAssessment.UserProjectInfo = CurrentProject
@@ -428,7 +427,7 @@ Err_ReadGridData:
         If Not rbSPT.Checked Then Exit Sub
 
         ' Change column headers
-        dgFieldTest.Rows(0).Item(1) = vsFIELDS_COL_HEADERS(1)
+        dgFieldTest.Rows(0).Item(vsCOL_GRIDTEST_SPT) = vsFIELDS_COL_HEADERS(1)
 
         ' if a demo file is available, load it.
         If DownloadDemoFile Then
@@ -476,8 +475,7 @@ Err_ReadGridData:
             If rbVs.Checked Then
 
                 ' Change column header
-                dgFieldTest.Rows(0).Item(vsCOL_GRIDTEST_SPT) = vsFIELDS_COL_HEADERS(7) _
-                                                       & IIf(CurrentProgramLanguage = cvbEnglish, " [m/s", " [m/s") & "]"
+                dgFieldTest.Rows(0).Item(vsCOL_GRIDTEST_SPT) = vsFIELDS_COL_HEADERS(7) & " [m/s]"
 
                 ' Shear-wave data uses only the Vs empirical curve (btnCRR8), and the toolbar is
                 ' disabled so no other curve can be picked.

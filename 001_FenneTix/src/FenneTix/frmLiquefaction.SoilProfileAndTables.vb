@@ -170,7 +170,7 @@ Partial Public Class frmLiquefaction
             d.DrawLine(TestPen, intX1 / FTmaxValue * intLayerWidth / 2, intGraphStartyAt + intY1 * intScale, intX2 / FTmaxValue * intLayerWidth / 2, intGraphStartyAt + intY2 * intScale)
             d.FillEllipse(Brushes.LightGray, intX1 / FTmaxValue * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
             d.DrawEllipse(Pens.Black, intX1 / FTmaxValue * intLayerWidth / 2 - 3, intGraphStartyAt + intY1 * intScale - 3, 6, 6)
-            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1 & IIf(Units = UnitSystem.Metric, "", ""), "N@1atm ~" & intX1), LabelFont, Brushes.Black, intX1 / FTmaxValue * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
+            If Me.chkShowPointLables.Checked Then d.DrawString(IIf(Me.rbVs.Checked, "Vs=" & intX1, "N@1atm ~" & intX1), LabelFont, Brushes.Black, intX1 / FTmaxValue * intLayerWidth / 2 + 3, intGraphStartyAt + intY1 * intScale - 6)
             intX1 = intX2
             intY1 = intY2
         Next
@@ -233,7 +233,7 @@ Partial Public Class frmLiquefaction
                 dgSoil.SetData(e.Row, CSL_SOIL_Description, DescribeSoil(CStr(dgSoil.Rows(e.Row).Item(CSL_SOIL_FC))), True)
             End If
 
-        ElseIf e.Col = 3 Then
+        ElseIf e.Col = CSL_SOIL_P200 Then
             ' At 50 or more passing the No. 200 sieve, the bearing flag is cleared.
             If Val(CStr(dgSoil.Rows(e.Row).Item(CSL_SOIL_P200))) >= 50 Then
                 dgSoil.Rows(e.Row).Item(CSL_SOIL_ConsiderBearing) = (False)

@@ -64,7 +64,7 @@ Partial Public Class frmLiquefaction
                         MsgBox(cCommon.RM.GetString("msg_CheckSoilLayer1") & j, MsgBoxStyle.Exclamation)
                         Return False
                     End If
-                ElseIf r = 3 Then
+                ElseIf r = CSL_SOIL_FC Then
                     If Val(dgSoil.Rows(j)(r)) < 0 Or Val(dgSoil.Rows(j)(r)) > 100 Then
                         MsgBox(cCommon.RM.GetString("msg_CheckSoilLayer2") & j & cCommon.RM.GetString("msg_CheckSoilLayer3"), MsgBoxStyle.Exclamation)
                         Return False

@@ -20,11 +20,11 @@ Public Class frmLoading
             With .ChartArea
                 .AxisX.GridMajor.Visible = True
                 .AxisX.Compass = CompassEnum.North
-                .AxisX.Text = "Feed Weight" & IIf(Units = UnitSystem.English, " (lb", " (lb") & ")"
+                .AxisX.Text = "Feed Weight (lb)"
                 .AxisX.Thickness = 1
                 .AxisY.Min = 0
                 .AxisY.Thickness = 1
-                .AxisY.Text = "Skin Dose" & IIf(Units = UnitSystem.English, " (rem", " (rem") & ")"
+                .AxisY.Text = "Skin Dose (rem)"
                 .AxisY.Reversed = True
                 .AxisY.GridMajor.Visible = True
             End With
@@ -41,7 +41,6 @@ Public Class frmLoading
         End With
         Label1.Text = Label1.Text.Replace("(lb)", CStr(IIf(Units = UnitSystem.Metric, "(kg)", "(lb)")))
         Label2.Text = Label2.Text.Replace("(lb)", CStr(IIf(Units = UnitSystem.Metric, "(kg)", "(lb)")))
-        Label3.Text = Label3.Text.Replace("(dis-%)", CStr(IIf(Units = UnitSystem.Metric, "(dis-%)", "(dis-%)")))
         If cls.sngShield > 0 Then txtB.Text = cls.sngShield
         If cls.sngAcTime > 0 Then txtL.Text = cls.sngAcTime
         If cls.sngDisAhr > 0 Then txtP.Text = cls.sngDisAhr
