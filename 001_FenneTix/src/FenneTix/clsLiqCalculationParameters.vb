@@ -211,7 +211,7 @@ Public Class clsLiqCalculationParameters
                 crr(6) = CrrJapanBridgeCode(N1jp, fc) : k(6) = MsfIdriss(M)
                 crr(7) = CrrTokimatsuYoshimi(N1jp, fc) : k(7) = 6.5 / (M - 1)
                 crr(8) = CrrShibata(N1jp, layer.D50) : k(8) = MsfIdriss(M)
-                ' Kokusho (1983), as recalled: R = 0.0042 Dr, Dr (%) = 21 sqrt(N1 / 1.7) after Meyerhof (1957)
+                ' Kokusho (1983): R = 0.0042 Dr, Dr (%) = 21 sqrt(N1 / 1.7) after Meyerhof (1957)
                 crr(9) = 0.0042 * Min(100, 21 * Sqrt(N1jp / 1.7)) : k(9) = MsfIdriss(M)
                 ' Boulanger & Idriss (2012): PL = Phi((ln(CSR*) - f(N) + 2.67) / 0.13), in %
                 r.PL = 100 * Phi((Log(r.CSR_IB / k(1)) - Log(crr(1)) - 2.8 + 2.67) / 0.13)

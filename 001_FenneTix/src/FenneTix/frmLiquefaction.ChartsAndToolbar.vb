@@ -2,7 +2,7 @@ Namespace FenneTix
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form
 
-#If False Then ' chart set-up of another version, on an analysis type no file holds; called by nothing (README)
+#If False Then ' chart set-up on an analysis type no file holds; nothing calls it
     Private bLiq As JaldetiaSoilPlus.LiquefactionAnalysis
 
     Private Sub frmResults(ByVal sCRRTitle As String)

@@ -4,8 +4,7 @@ Imports JaldetiaTools
 
 Namespace FenneTix
 ''' <summary>
-''' The members that the main window's files call and none of them holds: start-up, input, results
-''' and charts.
+''' Start-up, input, results and charts of the main window.
 ''' </summary>
 Partial Public Class frmLiquefaction
     Inherits System.Windows.Forms.Form

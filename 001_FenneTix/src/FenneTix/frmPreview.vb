@@ -18,7 +18,6 @@ Public Class frmPreview
     ''' print, PDF and page setup reset it first.
     ''' </summary>
     Dim pIndex As Integer
-    Dim TopCtrs As Object = 275
 #End Region
 #Region "Properties"
     'Input
@@ -35,7 +34,6 @@ Public Class frmPreview
         ' Row height is 13 when showTitle is set and 21 otherwise.
         Dim HeadH As Single = IIf(showTitle, 13, 21)
         Dim RC As RectangleF = New RectangleF
-        Dim headBkColor As Color = Color.Blue
 
         Dim obBrush As System.Drawing.Brush
         Dim EvenBrush, ForeHead, PartialHead As _
@@ -97,8 +95,6 @@ Public Class frmPreview
 
         e.Graphics.DrawString("Geotechnical Study - ", xFont, Brushes.Chocolate, e.MarginBounds.Width / 2 - 150, e.MarginBounds.Top)
         'put company stamps
-        Dim PenHdr As New Pen(Drawing.Color.Gray, 1)
-        PenHdr.DashStyle = DashStyle.Dash
 
         If File.Exists(CurrentProject.CompanyLogoPath) Then
             Dim bitm As Image
@@ -157,7 +153,7 @@ Public Class frmPreview
         e.Graphics.DrawString(FtInfo, ynFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Height + e.MarginBounds.Top)
 
         e.Graphics.DrawString("Page " & pIndex + 1, ynFont, Brushes.Black, e.MarginBounds.Right - 50, e.MarginBounds.Height + e.MarginBounds.Top)
-        xFont.Dispose() : gFont.Dispose() : ynFont.Dispose() : PenHdr.Dispose() : RulePen.Dispose()
+        xFont.Dispose() : gFont.Dispose() : ynFont.Dispose() : RulePen.Dispose()
 
     End Sub
 #End Region
@@ -172,10 +168,9 @@ Public Class frmPreview
         'Creates footers,headers of each page
         drawFooterHeader(e)
 
-        Dim locpoint As Single, sz As New SizeF, posX, pagew, ph As Single
+        Dim sz As New SizeF, posX, pagew, ph As Single
 
         Dim ypos As Single
-        locpoint = e.MarginBounds.Left
         sz.Width = e.MarginBounds.Width
 
         ' Every page asks for another except page index 4 (the result table), so a run always yields five pages.
