@@ -98,7 +98,7 @@ Public Class clsLiqCalculationParameters
     Public TestType As enTestType = enTestType.SPT_N
     Public FieldTests As New List(Of clsFieldTests)
     Public SoilMedia As New clsSoilMedia
-    Public Liquefaction As stGroundImprovement
+    Public GroundImprovement As stGroundImprovement
     Public AmaxFactor As Single = 1
     Public CRRMethods As stCRRMethods
     Public Results As New List(Of clsLiqAnalysisResult)
@@ -147,7 +147,7 @@ Public Class clsLiqCalculationParameters
 
             Dim saturated As Boolean = z > gwt
             Dim checkedRow As Boolean = layer.CheckLiquefaction AndAlso layer.SoilType <> enSoilType.Clay AndAlso
-                Not (Liquefaction.GIEnabled AndAlso z >= Liquefaction.GIFrom AndAlso z <= Liquefaction.GITo)
+                Not (GroundImprovement.GIEnabled AndAlso z >= GroundImprovement.GIFrom AndAlso z <= GroundImprovement.GITo)
             Dim crr(9), k(9), csr(9) As Double
             For j = 0 To 9 : csr(j) = r.CSR : Next
             csr(1) = r.CSR_IB

@@ -175,7 +175,7 @@ Namespace FenneTix
                 End With
 
                 'Liquefaction
-                With m_LiqParams.Liquefaction
+                With m_LiqParams.GroundImprovement
                     .GIEnabled = chkGI.Checked
                     ' The range is read only when enabled. Otherwise the new parameters object
                     ' keeps its own defaults.

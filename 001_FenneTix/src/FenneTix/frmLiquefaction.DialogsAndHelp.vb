@@ -171,15 +171,15 @@ Partial Public Class frmLiquefaction
 
             With CurrentProject
 
-                Dim tmp As String = ""
+                Dim customCSR As String = ""
                 If m_LiqParams.SeismicInfo.Custom_CSR = "" Then
                 Else
-                    tmp = m_LiqParams.SeismicInfo.Custom_CSR
+                    customCSR = m_LiqParams.SeismicInfo.Custom_CSR
                 End If
 
                 If Not CurrentProject.EditSeismicInfo(.SeismicInfo.IsGentlySloped, .SeismicInfo.Slope, .SeismicInfo.H, .SeismicInfo.L, .SeismicInfo.M, .SeismicInfo.PGA, _
                                           .SeismicInfo.IgnoreBelow2H, .SeismicInfo.IgnoreBelowDepth_Lateral, .SeismicInfo.IgnoreBelowDepth_Settlement, _
-                                          .SeismicInfo.Lateral_IgnoreDepth, .SeismicInfo.Settlement_IgnoreDepth, tmp, _
+                                          .SeismicInfo.Lateral_IgnoreDepth, .SeismicInfo.Settlement_IgnoreDepth, customCSR, _
                                           .SeismicInfo.Custom_PGA, .SeismicInfo.UseConstantPGA, .SeismicInfo.UseSimplifiedCSR, _
                                           .SeismicInfo.DistanceToFault, .SeismicInfo.ResidualPhi, .SeismicInfo.IgnoreFoS, .SeismicInfo.IgnoreFoS_Limit, _
                                           Units = UnitSystem.Metric) Then Exit Sub
@@ -190,18 +190,18 @@ Partial Public Class frmLiquefaction
                 ' to them.
                 m_LiqParams.UserCSRList.Clear()
 
-                Dim csr_arr As String = .SeismicInfo.Custom_CSR
+                Dim csrPairs As String = .SeismicInfo.Custom_CSR
 
                 ' Custom_CSR holds pairs separated by "|", each pair two numbers separated by ",".
                 ' For example, "0.1,0.2|0.3,0.4" adds the points (0.1, 0.2) and (0.3, 0.4).
-                For i As Int16 = 0 To csr_arr.Split("|").Length - 1 Step +1
+                For i As Int16 = 0 To csrPairs.Split("|").Length - 1 Step +1
                     ' Empty segments, such as one after a trailing "|", compare equal to Nothing
                     ' and are skipped.
-                    If Not csr_arr.Split("|")(i).ToString = Nothing Then
+                    If Not csrPairs.Split("|")(i) = Nothing Then
                         ' A segment without a comma or with a non-numeric part throws. The Catch
                         ' reports it, points added before it stay in the list, and no
                         ' recalculation is offered.
-                        m_LiqParams.UserCSRList.Add(New clsLiqCalculationParameters.stUserCSR(CSng(csr_arr.Split("|")(i).ToString.Split(",")(0)), CSng(csr_arr.Split("|")(i).ToString.Split(",")(1))))
+                        m_LiqParams.UserCSRList.Add(New clsLiqCalculationParameters.stUserCSR(CSng(csrPairs.Split("|")(i).Split(",")(0)), CSng(csrPairs.Split("|")(i).Split(",")(1))))
 
                     End If
                 Next i

@@ -86,12 +86,12 @@ Partial Public Class frmLiquefaction
         End If
     End Sub
     Private Sub tabOutputs_SelectedIndexChanged(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.SelectedIndexChanged
-        Call setChart_Defaults()
+        Call LayoutOutputCharts()
     End Sub
     Private Sub tabOutputs_Resize(ByVal d As Object, ByVal e As System.EventArgs) Handles tabOutputs.Resize
         'necessary to end an error caused by the autoscale function in some cases.
         On Error Resume Next
-        Call setChart_Defaults()
+        Call LayoutOutputCharts()
     End Sub
     Private Sub mnuCalculate_Click(ByVal d As Object, ByVal e As System.EventArgs) Handles mnuCalculate.Click
         Call CalculateLiquefaction(True)

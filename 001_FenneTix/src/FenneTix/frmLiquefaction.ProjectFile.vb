@@ -379,10 +379,8 @@ Err_ReadGridData:
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub ResetBoard()
-        Dim res As Integer = MsgBox(CPILiquefaction.SURE_CAPTION, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Nothing)
-
         ' Only an explicit No keeps the current data.
-        If res = MsgBoxResult.No Then Exit Sub
+        If MsgBox(CPILiquefaction.SURE_CAPTION, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.No Then Exit Sub
 
         Try
             ' Initialize a new Liquefaction assessment object

@@ -100,10 +100,10 @@ Partial Public Class frmLiquefaction
         ' even when ShowChart throws.
         Dim leg As Boolean, chartLocation As New Point, chartSize As New Size
         With New JaldetiaTools.Project(False)
-            Dim x As Object
+            Dim savedTag As Object
 
             Try
-                x = d.Tag
+                savedTag = d.Tag
                 leg = d.Legend.Visible
                 chartLocation = d.Location
                 chartSize = d.Size
@@ -111,7 +111,7 @@ Partial Public Class frmLiquefaction
                 d.Style.BackColor = Color.White
                 d.Legend.Visible = True
                 ' The Sr chart is the only one shown with False.
-                .ShowChart(d, IIf(d Is chSr, False, True))
+                .ShowChart(d, d IsNot chSr)
 
             Catch ex As Exception
                 MsgBox(ex.Message)
@@ -120,7 +120,7 @@ Partial Public Class frmLiquefaction
                 ' back into the form's layout.
                 d.Style.BackColor = Color.Transparent
                 d.Legend.Visible = leg
-                d.Tag = x
+                d.Tag = savedTag
                 d.Visible = True
                 d.Size = chartSize
                 d.Location = chartLocation

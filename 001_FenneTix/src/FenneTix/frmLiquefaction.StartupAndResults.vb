@@ -74,7 +74,7 @@ Partial Public Class frmLiquefaction
         mnuResults.Enabled = False
         mnuAllGraphs.Enabled = False
         btnResults2.Enabled = False
-        setChart_Defaults()
+        LayoutOutputCharts()
     End Sub
 
     ''' <summary>
@@ -213,7 +213,7 @@ Partial Public Class frmLiquefaction
     End Function
 
     Private Sub RefreshResultDisplays()
-        setChart_Defaults()
+        LayoutOutputCharts()
         tabOutputs.Refresh()
     End Sub
 

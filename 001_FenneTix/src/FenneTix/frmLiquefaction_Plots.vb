@@ -263,10 +263,10 @@ Partial Public Class frmLiquefaction
 
 
     Private Sub cmdReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        setChart_Defaults()
+        LayoutOutputCharts()
     End Sub
 
-    Private Sub setChart_Defaults()
+    Private Sub LayoutOutputCharts()
         ' A chart that fails to size is skipped and the rest are still laid out.
         On Error Resume Next
 
