@@ -87,7 +87,7 @@ Public Class CalcWindowTests
     End Sub
 
     <Fact>
-    Public Sub CalculateStopsOnInputThatViewInputRefuses()
+    Public Sub CalculateStopsOnInputThatValidateInputRefuses()
         Dim f = Open()
         TypeProfile(f)
         f.txtER.Text = "100"
