@@ -128,7 +128,7 @@ Partial Public Class frmLiquefaction
             If Not Me.dgSoil.Rows(i).Item(0) Is Nothing Then
                 intCurrentLayerWidth = Val(Me.dgSoil.Rows(i).Item(0).ToString)
                 If Not Me.dgSoil.Rows(i).Item(1) Is Nothing Then
-                    graph.DrawString((Me.dgSoil.Rows(i).Item(1)).ToString.ToUpper & ": " & intCurrentLayerWidth & "" & IIf(Units = UnitSystem.English, " ft", " m") & "", New Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, intX + 120, (intGraphStartyAt + intCurrentDepth * intScale))
+                    graph.DrawString((Me.dgSoil.Rows(i).Item(1)).ToString.ToUpper & ": " & intCurrentLayerWidth & IIf(Units = UnitSystem.English, " ft", " m"), New Font("Tahoma", 11, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, intX + 120, (intGraphStartyAt + intCurrentDepth * intScale))
                 End If
                 intCurrentDepth = intCurrentDepth + intCurrentLayerWidth
             End If
